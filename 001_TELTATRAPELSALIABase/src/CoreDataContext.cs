@@ -55,15 +55,15 @@ namespace TELTATRA.PELSALIA.Base
         public DbSet<DangerousGoodSea> DangerousGoodsSea { get; set; }
         public DbSet<DangerousGoodAir> DangerousGoodsAir { get; set; }
         public DbSet<ExceptedQuantity> ExceptedQuantities { get; set; }
-        public DbSet<GhsPictogram> GhsPictograms { get; set; }
+        public DbSet<Regulations.GhsPictogram> GhsPictograms { get; set; }
         public DbSet<GlossaryItem> GlossaryItems { get; set; }
-        public DbSet<HazardPhrase> HazardPhrases { get; set; }
+        public DbSet<Regulations.HazardPhrase> HazardPhrases { get; set; }
         public DbSet<InstructionInWritingRoad> InstructionInWritingsRoad { get; set; }
         public DbSet<PackageCode> PackageCodes { get; set; }
         public DbSet<PackageCodeString> PackageCodeStrings { get; set; }
         public DbSet<PackageType> PackageTypes { get; set; }
         public DbSet<PackageTypeString> PackageTypeStrings { get; set; }
-        public DbSet<PrecautionaryPhrase> PrecautionaryPhrases { get; set; }
+        public DbSet<Regulations.PrecautionaryPhrase> PrecautionaryPhrases { get; set; }
         public DbSet<Regulation> Regulations { get; set; }
         public DbSet<SignalWord> SignalWords { get; set; }
         public DbSet<SegregationGroup> SegregationGroups { get; set; }

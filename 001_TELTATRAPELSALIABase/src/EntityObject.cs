@@ -7,7 +7,6 @@ using System.Collections.Generic;
 using System.ComponentModel.DataAnnotations;
 using System.ComponentModel.DataAnnotations.Schema;
 using System.Data;
-using TELTATRA.PELSALIA.Base.Validation;
 using System.Linq.Dynamic;
 using System.Text;
 

@@ -5,8 +5,6 @@ namespace TELTATRA.PELSALIA.Base
 {
     using TELTATRA.PELSALIA.Base.Client;
     using TELTATRA.PELSALIA.Services.Config;
-    using TELTATRA.PELSALIA.Base.OutputGeneration;
-    using TELTATRA.PELSALIA.Base.App.UI;
     using System.Xml;
 
     public class TemplateHandler

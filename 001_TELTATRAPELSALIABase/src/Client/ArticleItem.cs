@@ -606,7 +606,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                 NotifyPropertyChanged("UseQuantityRule");
                 // Rebuilds the bool list from the bits so both forms stay in step. For example, a
                 // value of 5 switches rules 0 and 2 on and rule 1 off.
-                for (int i = 0; i < Enum.GetValues(typeof(QuantityRule)).Length; ++i)
+                for (int i = 0; i < useQuantityRules.Count; ++i)
                 {
                     useQuantityRules[i] = (value & (1 << i)) != 0;
                 }
@@ -649,9 +649,9 @@ namespace TELTATRA.PELSALIA.Base.Client
                 ExpiringTimePeriodString = EntityObject<LanguageStringClient4>.GetNew(),
 
                 HazardSubstance = HazardSubstanceItem.GetNew(),
-                TransportationProperty = Client.TransportationProperty.GetNew(),
+                TransportationProperty = Base.Client.TransportationProperty.GetNew(),
                 TotalQuantities = EntityObject<QuantitySet>.GetNew(),
-                Packaging = Client.Packaging.GetNew()
+                Packaging = Base.Client.Packaging.GetNew()
             };
         }
 
@@ -865,7 +865,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             {
                 if (TransportationProperty.DangerousGoods[(int)TransportMode] != null)
                 {
-                    foreach (var label in TransportationProperty.DangerousGoods[(int)TransportMode].LabelList)
+                    foreach (DangerousGoodLabel label in TransportationProperty.DangerousGoods[(int)TransportMode].LabelList)
                     {
                         result.Add(label);
                     }
@@ -1593,14 +1593,14 @@ namespace TELTATRA.PELSALIA.Base.Client
 
         public void SetDangerousGood(IDangerousGood DangerousGood, string TechnicalName = "")
         {
-            TransportationProperty.SetDangerousGood(DangerousGood, TechnicalName, Client.TransportationProperty.SetDangerousGoodMode.SingleTransportMode);
+            TransportationProperty.SetDangerousGood(DangerousGood, TechnicalName, Base.Client.TransportationProperty.SetDangerousGoodMode.SingleTransportMode);
             // Only the package state of the affected mode is recomputed.
             SetPackageState(DangerousGood.GetTransportMode());
         }
 
         public void SetDangerousGoodAllTransportModes(IDangerousGood DangerousGood, string TechnicalName = "")
         {
-            TransportationProperty.SetDangerousGood(DangerousGood, TechnicalName, Client.TransportationProperty.SetDangerousGoodMode.AllTransportMode);
+            TransportationProperty.SetDangerousGood(DangerousGood, TechnicalName, Base.Client.TransportationProperty.SetDangerousGoodMode.AllTransportMode);
             SetPackageStates();
         }
 

@@ -9,6 +9,10 @@ namespace TELTATRA.PELSALIA.Base.Client
         SinglePacking = 1,
         CompositePacking = 2,
         AllPackedInOne = 3,
-        Overpack = 4
+        Overpack = 4,
+        /// <summary>
+        /// A packaging whose type text is printed as written; no item is given this state.
+        /// </summary>
+        Normal = 5
     }
 }

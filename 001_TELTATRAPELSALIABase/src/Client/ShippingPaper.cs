@@ -16,6 +16,8 @@ using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;
 using System.Xml;
+using Margin = TELTATRA.PELSALIA.Base.Reports.PdfReportCreator.Margin;
+using Padding = TELTATRA.PELSALIA.Base.Reports.PdfReportCreator.Padding;
 
 namespace TELTATRA.PELSALIA.Base.Client {
     public abstract class ShippingPaper<T> : EntityObject<T> where T : class {
@@ -1413,7 +1415,7 @@ namespace TELTATRA.PELSALIA.Base.Client {
                 LoadTogether loadTogether = new LoadTogether { TransportMode = layout.TransportMode , ArticleItemsToCheck = this.ArticleItems};
                 // The load-together check runs only if items already exist or the new item's state
                 // is at least FUL. Otherwise no conflicts are reported.
-                if(ArticleItems.Count > 0 || state >= QuantityState.FUL)
+                if(ArticleItems.Count > 0 || state >= QuantityState.FullDangerousGood)
                     loadTogether.Check(ArticleItem);
                 result = loadTogether.ConflictMessages;
             }

@@ -15,8 +15,8 @@ using PdfSharp.Drawing;
 using PdfSharp.Pdf;
 using PdfSharp.Pdf.IO;
 using Image = System.Drawing.Image;
-using Margin = TELTATRA.PELSALIA.Services.PDF.Margin;
-using Padding = TELTATRA.PELSALIA.Services.PDF.Padding;
+using Margin = TELTATRA.PELSALIA.Base.Reports.PdfReportCreator.Margin;
+using Padding = TELTATRA.PELSALIA.Base.Reports.PdfReportCreator.Padding;
 
 namespace TELTATRA.PELSALIA.Base.Client
 {
@@ -380,7 +380,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             // Regulations enum, while the rail check uses this namespace's enum, so both enums
             // must give Road the same number. The custom code is returned as is, but the
             // configured code is lowercased, so "DE" and "de" lead to different resource names.
-            if ((int)TransportMode == (int) TELTATRA.PELSALIA.Base.Regulations.TransportMode.Road || TransportMode == Client.TransportMode.Rail)
+            if ((int)TransportMode == (int) TELTATRA.PELSALIA.Base.Client.TransportMode.Road || TransportMode == Base.Client.TransportMode.Rail)
             {
                 if (!string.IsNullOrEmpty(CustomTwoLetterLanguageCode)) return CustomTwoLetterLanguageCode;
                 return Configuration<AppConfiguration>.GetInstance().TwoLetterLanguageCode.ToLower();
@@ -542,13 +542,13 @@ namespace TELTATRA.PELSALIA.Base.Client
         {
             // Unicode encoding lets characters outside the WinAnsi set be drawn.
             var fontOption = new XPdfFontOptions(PdfFontEncoding.Unicode);
-            var fontStyle = XFontStyle.Regular;
+            var fontStyle = XFontStyleEx.Regular;
             // Expects family, size and style entries. Style matching is exact and case-sensitive,
             // and any other value gives Regular, so bold and italic cannot be combined.
             if (Font[2].Equals("Bold"))
-                fontStyle = XFontStyle.Bold;
+                fontStyle = XFontStyleEx.Bold;
             else if (Font[2].Equals("Italic"))
-                fontStyle = XFontStyle.Italic;
+                fontStyle = XFontStyleEx.Italic;
 
             return new XFont(Font[0], Convert.ToDouble(Font[1], CultureInfo.InvariantCulture), fontStyle, fontOption);
         }
@@ -622,7 +622,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                 // other ID falls through to the default four-column format further down. In this
                 // layout only dangerous-good and additional-text rows are emitted, and article
                 // rows are dropped.
-                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.General)
+                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.General)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodRoad)
                     {
@@ -658,7 +658,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                         // Replaces the number in the cell picked by the
                         // CalculatedExemptionQuantity constant with a text marker.
                         if (shipmentInfoRowDangerousGood.TransportCategory == "0") //ADR Transport Category 0: exempted under every circumstance and no need to compare with ExemptionQuantity
-                            shippingPaperDataRows.Last()[TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutDangerousGoodColumn.CalculatedExemptionQuantity] = Resources.ShippingPaperText_IsADR;
+                            shippingPaperDataRows.Last()[5] = Resources.ShippingPaperText_IsADR;
                     }
                     else if (shipmentInfoRow is ShipmentInfoAdditionalText)
                     {
@@ -668,7 +668,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                         shippingPaperDataRows.Add(new[] { string.Empty, string.Empty, string.Empty, shipmentInfoRowAdditionalText.Text, string.Empty, string.Empty });
                     }
                 }
-                else if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.General_OLD)
+                else if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.General_OLD)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodRoad)
                     {
@@ -690,7 +690,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                         shippingPaperDataRows.Add(new[] {shipmentInfoRowAdditionalText.Text});
                     }
                 }
-                else if (ID == (int)TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.Adr1992Countries_OLD || ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.AdrProhibitingCountries_OLD)
+                else if (ID == (int)TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.Adr1992Countries_OLD || ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.AdrProhibitingCountries_OLD)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodRoad)
                     {
@@ -720,7 +720,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                         shippingPaperDataRows.Add(new[] { shipmentInfoRowAdditionalText.Text, string.Empty, string.Empty, string.Empty});
                     }
                 }
-                else if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.Adr1992CountriesForArticles)
+                else if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.Adr1992CountriesForArticles)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodRoad)
                     {
@@ -824,7 +824,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             foreach (var shipmentInfoRow in
                 ArticleItem.GetShipmentInfoRows(TransportMode, out SkipNextArticleItemCounter, AppendPackageUnCode, AppendArticleReference))
             {
-                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.General_RIDEIGeneral || ID == (int)TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.General_RIDEIGeneral_OLD)
+                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.General_RIDEIGeneral || ID == (int)TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.General_RIDEIGeneral_OLD)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodRail)
                     {
@@ -942,7 +942,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             {
                 // Seven columns, one per field. Additional-text rows put their text in the fifth
                 // column, where quantity and packing go.
-                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayout.General_ICAO)
+                if (ID == (int) TELTATRA.PELSALIA.Base.Regulations.ShippingPaperLayoutId.General_ICAO)
                 {
                     if (shipmentInfoRow is ShipmentInfoDangerousGoodAir)
                     {

@@ -35,7 +35,7 @@ namespace TELTATRA.PELSALIA.Base.Client
         {
             // Adds this item's Rail net explosive mass to the running total, keeping it in step
             // with each single addition.
-            TotalNetExplosiveMass += NewArticleItem.GetTotalQuantity(QuantityType.NetExplosiveMass, TELTATRA.PELSALIA.Base.Regulations.TransportMode.Rail);
+            TotalNetExplosiveMass += NewArticleItem.GetTotalQuantity(QuantityType.NetExplosiveMass, TELTATRA.PELSALIA.Base.Client.TransportMode.Rail);
         }
 
         /** 
@@ -49,7 +49,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             TotalNetExplosiveMassText = "0 kg";
             foreach (ArticleItem item in ArticleItems)
             {
-                TotalNetExplosiveMass += item.GetTotalQuantity(QuantityType.NetExplosiveMass, TELTATRA.PELSALIA.Base.Regulations.TransportMode.Rail);
+                TotalNetExplosiveMass += item.GetTotalQuantity(QuantityType.NetExplosiveMass, TELTATRA.PELSALIA.Base.Client.TransportMode.Rail);
             }
         }
         public override void OnBeforeArticleItemRemoved(ArticleItem ArticleItemToRemove)

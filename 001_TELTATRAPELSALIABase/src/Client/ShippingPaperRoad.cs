@@ -1,7 +1,6 @@
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Properties;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.Base.View;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel.DataAnnotations;
@@ -455,10 +454,10 @@ namespace TELTATRA.PELSALIA.Base.Client
 			// A transport container contributes only through its children, each weighted by the
 			// container's CountOfArticles rather than by Multiplicator. Example: 3 containers
 			// holding an item with value 50 add 150 to that item's category and 150 to the total.
-			if (ArticleItem.PackageStates[0] >= PackageStates.HasTransportContainer)
+			if (ArticleItem.PackageStates[0] >= PackageState.CompositePacking)
 				foreach (ArticleItem childArticleItem in ArticleItem.ChildArticleItems)
 					AddExemptionQuantity(childArticleItem, ArticleItem.CountOfArticles);
-			else if (ArticleItem.GetQuantityState(TransportMode.Road) >= TransportationPropertyQuantityStates.HasExemptionQuantityArticleRule)
+			else if (ArticleItem.GetQuantityState(TransportMode.Road) >= QuantityState.FullDangerousGood)
 			{
 				var num = ArticleItem.TransportationProperty.DangerousGoodRoad.GetApplicableExemptionQuantityTransportCategory();
 				var exemptionQuantityItem = ArticleItem.GetExemptionQuantityItem(false);
@@ -493,10 +492,10 @@ namespace TELTATRA.PELSALIA.Base.Client
 			// This must follow the same recursion and multiplicators as AddExemptionQuantity so
 			// that a removal cancels the earlier addition exactly. A removal can keep or set
 			// IsFullAdr but never clear it.
-			if (ArticleItem.PackageStates[0] >= PackageStates.HasTransportContainer)
+			if (ArticleItem.PackageStates[0] >= PackageState.CompositePacking)
 				foreach (ArticleItem childArticleItem in ArticleItem.ChildArticleItems)
 					RemoveExemptionQuantity(childArticleItem, ArticleItem.CountOfArticles);
-			else if (ArticleItem.GetQuantityState(TransportMode.Road) >= TransportationPropertyQuantityStates.HasExemptionQuantityArticleRule)
+			else if (ArticleItem.GetQuantityState(TransportMode.Road) >= QuantityState.FullDangerousGood)
 			{
 				var num = ArticleItem.TransportationProperty.DangerousGoodRoad.GetApplicableExemptionQuantityTransportCategory();
 				var exemptionQuantityItem = ArticleItem.GetExemptionQuantityItem(false);
@@ -539,7 +538,7 @@ namespace TELTATRA.PELSALIA.Base.Client
 		{
 			if (!ArticleItem.IsSubjectOfDangerousGood(TransportMode.Road))
 				return;
-			if (ArticleItem.PackageStates[0] >= PackageStates.HasTransportContainer)
+			if (ArticleItem.PackageStates[0] >= PackageState.CompositePacking)
 			{
 				foreach (ArticleItem childArticleItem in ArticleItem.ChildArticleItems)
 					SetMostRestrictiveTunnelRestrictionCode(childArticleItem);
@@ -548,7 +547,7 @@ namespace TELTATRA.PELSALIA.Base.Client
 			{
 				// Items below the exemption-quantity article rule, or without a tunnel code, leave
 				// the index unchanged.
-				if (ArticleItem.GetQuantityState(TransportMode.Road) < TransportationPropertyQuantityStates.HasExemptionQuantityArticleRule || string.IsNullOrEmpty(ArticleItem.TransportationProperty.DangerousGoodRoad.TunnelRestrictionCode))
+				if (ArticleItem.GetQuantityState(TransportMode.Road) < QuantityState.FullDangerousGood || string.IsNullOrEmpty(ArticleItem.TransportationProperty.DangerousGoodRoad.TunnelRestrictionCode))
 					return;
 				var index = Array.IndexOf(DangerousGoodRoad.TunnelRestrictionCodes, ArticleItem.TransportationProperty.DangerousGoodRoad.TunnelRestrictionCode);
 				// IndexOf gives -1 for a code that is not in TunnelRestrictionCodes. Since the

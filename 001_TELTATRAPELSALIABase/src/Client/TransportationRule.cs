@@ -78,7 +78,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                 {
                     useQuantityRule = value;
                     NotifyPropertyChanged("UseQuantityRule");
-                    for (int i = 0; i < Enum.GetValues(typeof(QuantityRule)).Length; i++)
+                    for (int i = 0; i < useQuantityRules.Count; i++)
                     {
                         useQuantityRules[i] = (value & (byte)(1 << i)) > 0;
                     }

@@ -109,7 +109,7 @@ namespace TELTATRA.PELSALIA.Base.Common
         {
             // Ferry and Road use the user's language; every other mode writes English only. Get
             // reads the same way, so both must change together.
-            if (TransportMode == TransportMode.Ferry || TransportMode == TransportMode.Road)
+            if (TransportMode == TransportMode.Rail || TransportMode == TransportMode.Road)
                 CurrentCulture = Text;
             else
                 English = Text;
@@ -134,7 +134,7 @@ namespace TELTATRA.PELSALIA.Base.Common
             Italian = Text;
         }
 
-        public void SetFromArray(string[] LanguageStrings)
+        public void SetFromArray(params string[] LanguageStrings)
         {
             // One element fills all four languages. Four or more map in order to English, French,
             // German, Italian, and any extra elements are ignored. Null, an empty array, or two or
@@ -163,7 +163,7 @@ namespace TELTATRA.PELSALIA.Base.Common
 
         public string Get(TransportMode TransportMode)
         {
-            if (TransportMode == TransportMode.Ferry || TransportMode == TransportMode.Road)
+            if (TransportMode == TransportMode.Rail || TransportMode == TransportMode.Road)
                 return CurrentCulture;
 
             return English;

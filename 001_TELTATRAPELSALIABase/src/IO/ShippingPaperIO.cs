@@ -83,7 +83,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                             quantity = quantity > 0 ? quantity : 1;
                             Quantity netQuantityPerArticle = articleItem.GetApplicableDangerousGoodQuantityPerArticle(TransportMode.Road);
 
-                            if (articleItem.PackageStateRoad >= PackageState.Composite)
+                            if (articleItem.PackageStateRoad >= PackageState.CompositePacking)
                             {
                                 // Inner bottles per outer box, by net quantity per article: up to
                                 // 0.5 gives 8, up to 1 gives 6, up to 5 gives 4, and above 5 gives
@@ -418,7 +418,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 {
                     // Single packages and overpacks take the count directly. Composites are split
                     // into packages up to the weight cap.
-                    if (article.PackageStates[(int)TransportMode] < PackageState.Composite || 
+                    if (article.PackageStates[(int)TransportMode] < PackageState.CompositePacking || 
                         article.PackageStates[(int)TransportMode] == PackageState.Overpack)
                     {
                         article.CountOfArticles = quantityPerArticle > 0 ? quantityPerArticle : (int)Math.Round(totalNetQuantity / totalGrossWeight);

@@ -1696,7 +1696,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 if (!string.IsNullOrEmpty(articleItemDataRow["SPI_USE_TOTAL_QUANTITIES"]?.ToString() ?? string.Empty))
                     articleItem.IsTotalQuantity = bool.Parse(articleItemDataRow["SPI_USE_TOTAL_QUANTITIES"].ToString());
 
-                if ((int)packageState <= (int)PackageState.Addon)
+                if ((int)packageState <= (int)PackageState.SinglePacking)
                 {
                     // try to set dangerous good first from article list if index number of the article list is > 0
                     if (articleListRowIndexNumber > 0 && articleListRowIndexNumber <= articleListDataTable.Rows.Count)
@@ -1735,7 +1735,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 }
 
 
-                if ((int)packageState >= (int)PackageState.Addon && (int)packageState <= (int)PackageState.EmergencyPackaging)
+                if ((int)packageState >= (int)PackageState.SinglePacking && (int)packageState <= (int)PackageState.AllPackedInOne)
                 {
                     // A stored UN code takes precedence. With no code and no type, the default
                     // packaging code and its type name are filled in. An alternative type keeps an
@@ -1765,7 +1765,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             dataView.RowFilter = string.Format("SPI_PARENT_SHIPPING_PAPER_ITEM_ID = {0}", ArticleItemId);
 
             // Only states from Undertaking up have child items.
-            if ((int)packageState >= (int)PackageState.Undertaking)
+            if ((int)packageState >= (int)PackageState.CompositePacking)
             {
                 foreach (DataRow articleItemChildDataRow in dataView.ToTable().Rows)
                     articleItem.AddArticleItem(GetShippingPaperItem(DangerousGoodItems, int.Parse(articleItemChildDataRow["SPI_ID"].ToString())));
@@ -1816,7 +1816,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             else
             {
                 // Dangerous-good data is written only up to Addon, matching what the reader takes.
-                if ((int)ArticleItem.PackageStates[(int)TransportMode] <= (int)PackageState.Addon)
+                if ((int)ArticleItem.PackageStates[(int)TransportMode] <= (int)PackageState.SinglePacking)
                 {
                     articleItemDataRow["SPI_DANGEROUS_GOOD_ID"] = ArticleItem.TransportationProperty.DangerousGoods[(int)TransportMode]?.ID ?? 0;
                     articleItemDataRow["SPI_ALTERNATIVE_PROPER_SHIPPING_NAME"] = ArticleItem.TransportationProperty.AlternativeProperShippingName.GetString(LANGUAGE_STRING_DELIMITER);

@@ -7,6 +7,10 @@ namespace TELTATRA.PELSALIA.Base.Models
         /// </summary>
         ButtonCell = 0,
         SingleCell = 1,
-        Battery = 2
+        Battery = 2,
+        /// <summary>
+        /// Button cells in equipment have no limit per package.
+        /// </summary>
+        None = ButtonCell
     }
 }

@@ -8,6 +8,10 @@ namespace TELTATRA.PELSALIA.Base.Models
         BatteriesOnly = 0,
         WithOrInDevice = 1,
         InVehicle = 2,
-        InCargoTransportUnit = 3
+        InCargoTransportUnit = 3,
+        /// <summary>
+        /// Batteries shipped on their own, neither in a device nor in a vehicle or unit.
+        /// </summary>
+        None = BatteriesOnly
     }
 }

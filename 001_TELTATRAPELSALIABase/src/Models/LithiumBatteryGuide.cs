@@ -94,7 +94,7 @@ namespace TELTATRA.PELSALIA.Base.Models
             {
                 // "TransportMode <= Ground" relies on the enum order: every mode ordered at or
                 // below Ground counts as ground transport.
-                if (ApplicableDangerousGood.TransportStatus == TransportState.ForbiddenToTransport || (Condition == Condition.InVehicle && TransportMode <= Client.TransportMode.Ground))
+                if (ApplicableDangerousGood.TransportStatus == TransportState.ForbiddenToTransport || (Condition == Condition.InVehicle && TransportMode <= Client.TransportMode.Rail))
                     return true;
                 else if (IsFullDangerousGood == false & ShippingMethode == ShippingMethode.InEquipment)
                 {
@@ -118,7 +118,7 @@ namespace TELTATRA.PELSALIA.Base.Models
             {
                 // Checks run top-down. Vehicle and cargo-unit conditions win over any battery
                 // values.
-                if (Condition == Condition.InVehicle && TransportMode <= Client.TransportMode.Ground) // Assembled with vehicle
+                if (Condition == Condition.InVehicle && TransportMode <= Client.TransportMode.Rail) // Assembled with vehicle
                     return false;
                 else if ((Condition == Condition.InVehicle && TransportMode == Client.TransportMode.Air) || (Condition == Condition.InCargoTransportUnit)) // Assembled with vehicle is shipped by air or Assembled with Cargo Transport Unit
                     return true;
@@ -213,7 +213,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                     }
                     else if (IsFullDangerousGood)
                     {
-                        if (TransportMode <= Client.TransportMode.Ground)
+                        if (TransportMode <= Client.TransportMode.Rail)
                             return "400 kg";
                         else
                         {
@@ -228,7 +228,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                     }
                     else
                     {
-                        if (TransportMode <= Client.TransportMode.Ground)
+                        if (TransportMode <= Client.TransportMode.Rail)
                         {
                             if (ShippingMethode == ShippingMethode.Separately)
                                 return "30 kg";
@@ -273,7 +273,7 @@ namespace TELTATRA.PELSALIA.Base.Models
             {
                 if (Condition == Condition.InVehicle || Condition == Condition.InCargoTransportUnit)
                     return false;
-                else if (TransportMode <= Client.TransportMode.Ground)
+                else if (TransportMode <= Client.TransportMode.Rail)
                 {
                     if(IsFullDangerousGood)
                     {
@@ -329,7 +329,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                 #endregion;
 
                 #region "Add Lithium labels"
-                if ((TransportMode <= Client.TransportMode.Ground && !IsNotRestricted && !IsFullDangerousGood) ||
+                if ((TransportMode <= Client.TransportMode.Rail && !IsNotRestricted && !IsFullDangerousGood) ||
                     (TransportMode == Client.TransportMode.Air && ShipmentModeAir <= ShipmentModeAir.II))
                     labelList.Add(DangerousGoodLabel.Get("LIB"));
                 #endregion

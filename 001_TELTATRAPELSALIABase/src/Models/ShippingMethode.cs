@@ -9,6 +9,10 @@ namespace TELTATRA.PELSALIA.Base.Models
         SingleBatteries = 0,
         InEquipment = 1,
         WithEquipment = 2,
-        InAndWithEquipment = 3
+        InAndWithEquipment = 3,
+        /// <summary>
+        /// Batteries shipped on their own, as UN 3xx0.
+        /// </summary>
+        Separately = SingleBatteries
     }
 }

@@ -59,7 +59,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         {
             // Single and mixed packing (states up to MixedPacking) produce one row for this item.
             // Other states recurse into the child items, so only those levels are reported.
-            if (ArticleItem.PackageStates[(int)TransportMode] <= PackageState.MixedPacking)
+            if (ArticleItem.PackageStates[(int)TransportMode] <= PackageState.SinglePacking)
             {
                 DataRow dataRow = AnnualReportShipments.NewRow();
                 Quantity quantity = ArticleItem.GetApplicableTotalDangerousGoodQuantity(TransportMode);

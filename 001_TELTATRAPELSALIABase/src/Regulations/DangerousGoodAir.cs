@@ -10,7 +10,7 @@ using TELTATRA.PELSALIA.Services;
 namespace TELTATRA.PELSALIA.Base.Regulations
 {
     [Table("OBDALIO_REG_IATA_DGLIST")]
-    public class DangerousGoodAir : DangerousGood<DangerousGoodAir>, IDangerousGood
+    public class DangerousGoodAir : DangerousGood<DangerousGoodAir>, IDangerousGood, ICoreEntityObject
     {
         #region Persisted Properties
 

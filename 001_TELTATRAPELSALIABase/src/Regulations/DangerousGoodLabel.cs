@@ -11,7 +11,7 @@ using TELTATRA.PELSALIA.Services;
 namespace TELTATRA.PELSALIA.Base.Regulations
 {
     [Table("OBDALIO_REG_LABEL")]
-    public class DangerousGoodLabel : Label<DangerousGoodLabel>
+    public class DangerousGoodLabel : Label<DangerousGoodLabel>, ICoreEntityObject
     {
         #region Constants
 

@@ -8,7 +8,7 @@ using TELTATRA.PELSALIA.Services;
 namespace TELTATRA.PELSALIA.Base.Regulations
 {
     [Table("OBDALIO_REG_RID_DGLIST")]
-    public class DangerousGoodRail : DangerousGood<DangerousGoodRail>, IDangerousGood
+    public class DangerousGoodRail : DangerousGood<DangerousGoodRail>, IDangerousGood, ICoreEntityObject
     {
         #region Persisted Properties
 

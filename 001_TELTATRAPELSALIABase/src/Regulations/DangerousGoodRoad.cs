@@ -1,7 +1,5 @@
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
-using TELTATRA.PELSALIA.Base.Common.Exceptions;
-using TELTATRA.PELSALIA.Base.Extensions;
 using System;
 using System.ComponentModel.DataAnnotations.Schema;
 

@@ -1,6 +1,4 @@
 using TELTATRA.PELSALIA.Base.Client;
-using TELTATRA.PELSALIA.Base.Common.Exceptions;
-using TELTATRA.PELSALIA.Base.Extensions;
 using System;
 using System.ComponentModel.DataAnnotations.Schema;
 using System.Linq;

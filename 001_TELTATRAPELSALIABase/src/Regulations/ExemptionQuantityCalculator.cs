@@ -41,7 +41,15 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             DifferentExemptionQuantity,
             NoQuantityLimitation,
 
-            NotSubjectOfRegulations
+            NotSubjectOfRegulations,
+
+            /// <summary>
+            /// Names the calculator form uses: the forbidden state, the zero limit that any
+            /// quantity exceeds, and the state without limit.
+            /// </summary>
+            Invalid = ForbiddenToTransport,
+            Quantity_LimitExceeded = ZeroQuantityLimitation,
+            Quantity_ValidForHighRiskUNs = NoQuantityLimitation
         }
 
         //---------------------------------------------------------------------------------------------------------

@@ -8,7 +8,6 @@ namespace TELTATRA.PELSALIA.Base.Regulations
 
     using TELTATRA.PELSALIA.Base.Client;
     using TELTATRA.PELSALIA.Base.Common;
-    using TELTATRA.PELSALIA.Base.DataAccess;
 
     /// <summary>
     /// Represents a type of container for goods (E. g., Canister, Barrel, Gas cylinder).
@@ -371,7 +370,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
 
             // The entry with ID 14 is dropped for road transport unless it is enabled or tanks are
             // already hidden. For None, GetList returns an empty list, so nothing is removed here.
-            if (((TransportMode == TransportMode.None) || (TransportMode == TransportMode.Road)) && !IsContructionSiteTankEnabled && !HideTanks)
+            if (((TransportMode < TransportMode.Road) || (TransportMode == TransportMode.Road)) && !IsContructionSiteTankEnabled && !HideTanks)
             {
                 if (packageTypes.FindIndex(item => item.ID == 14) > 0)
                 {

@@ -30,6 +30,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             }
         }
 
+        private int mID;
+
         /// <summary>
         /// Setters notify only on a real change. The date comparison is by value.
         /// </summary>
@@ -47,6 +49,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             }
         }
 
+        private TransportMode mTransportMode;
+
         [Column("REGULATION_NAME")]
         public string Name
         {
@@ -60,6 +64,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 }
             }
         }
+
+        private string mName = string.Empty;
 
         [Column("REGULATION_VERSION")]
         public string Version
@@ -75,6 +81,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             }
         }
 
+        private string mVersion = string.Empty;
+
         [Column("REGULATION_MANDATORY")]
         public DateTime Mandatory
         {
@@ -88,6 +96,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 }
             }
         }
+
+        private DateTime mMandatory;
 
         #endregion
 

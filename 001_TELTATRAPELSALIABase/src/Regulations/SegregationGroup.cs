@@ -30,6 +30,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             }
         }
 
+        private int mID;
+
         [Column("SEGREGATION_GROUP")]
         public int Group
         {
@@ -43,6 +45,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 }
             }
         }
+
+        private int mGroup;
 
         [Column("SEGREGATION_GROUP_NAME_DE")]
         public string GroupNameGerman

@@ -1,4 +1,3 @@
-using TELTATRA.PELSALIA.Base.Environment;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Regulations;
 

@@ -9,7 +9,6 @@ namespace TELTATRA.PELSALIA.Base.Regulations
     using System.Reflection;
 
     using TELTATRA.PELSALIA.Base.Client;
-    using TELTATRA.PELSALIA.Base.DataAccess;
 
     /// <summary>
     /// Represents a GHS signal word.

@@ -7,7 +7,6 @@ namespace TELTATRA.PELSALIA.Base.Regulations
     using System.Text;
 
     using TELTATRA.PELSALIA.Base.Client;
-    using TELTATRA.PELSALIA.Base.DataAccess;
 
     /// <summary>
     /// Represents an interlink entity between State and SpecialProvision.

@@ -4,7 +4,6 @@ namespace TELTATRA.PELSALIA.Base.Regulations
     using System.ComponentModel.DataAnnotations.Schema;
 
     using TELTATRA.PELSALIA.Base.Client;
-    using TELTATRA.PELSALIA.Base.DataAccess;
 
     /// <summary>
     /// Represents a State of Origin.

@@ -8,6 +8,18 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         /// </summary>
         ForbiddenToTransport = -1,
         NotSubjectOfRegulation = 0,
-        Accepted = 1
+        Accepted = 1,
+
+        /// <summary>
+        /// Other names the callers use for the three states.
+        /// </summary>
+        Forbidden = ForbiddenToTransport,
+        FORBIDDEN = ForbiddenToTransport,
+        DangerousGoodsForbidden = ForbiddenToTransport,
+        NotPermitted = ForbiddenToTransport,
+        Free = NotSubjectOfRegulation,
+        ExemptTransport = NotSubjectOfRegulation,
+        Regulated = Accepted,
+        AllowedToTransport = Accepted
     }
 }

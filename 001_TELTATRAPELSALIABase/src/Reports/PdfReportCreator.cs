@@ -395,14 +395,14 @@ namespace TELTATRA.PELSALIA.Base.Reports
         /// </summary>
         public static XFont GetFont(string[] Font)
         {
-            XFontStyle xFontStyle = XFontStyle.Regular;
+            XFontStyleEx xFontStyle = XFontStyleEx.Regular;
                     if (Font[2].Equals("Bold"))
             {
-                xFontStyle = XFontStyle.Bold;
+                xFontStyle = XFontStyleEx.Bold;
             }
             else if (Font[2].Equals("Italic"))
             {
-                xFontStyle = XFontStyle.Italic;
+                xFontStyle = XFontStyleEx.Italic;
             }
 
             return new XFont(Font[0], Convert.ToDouble(Font[1], CultureInfo.InvariantCulture), xFontStyle, new XPdfFontOptions(PdfFontEncoding.Unicode));

@@ -1,0 +1,122 @@
+namespace TELTATRA.PELSALIA.App.Security
+{
+    using System;
+
+    /// <summary>
+    /// The program's licence, one instance shared through GetInstance. A paid licence type is in
+    /// force only once its activation key has been verified. No key scheme exists here, so no key
+    /// is accepted: whatever type is set, the demo licence stays in force with all its limits.
+    /// </summary>
+    public class License
+    {
+        public const string LICENSE_TYPE_DEMO = "DEMO";
+        private const string LICENSE_TYPE_ULTIMATE = "ULTIMATE";
+
+        public enum InstallationTypes
+        {
+            SingleUserEdition = 0,
+            WorkstationEdition = 1,
+            ServerEdition = 2,
+            ServerInstallation = 3
+        }
+
+        private static License instance = new License();
+
+        /// <summary>
+        /// Set only by a verified activation key, which nothing here can produce.
+        /// </summary>
+        private bool isActivated = false;
+
+        /// <summary>
+        /// Name of the licensed program
+        /// </summary>
+        public string ProductName { get; set; } = string.Empty;
+
+        /// <summary>
+        /// E.g. DEMO, LIGHT, PREMIUM or ULTIMATE
+        /// </summary>
+        public string LicenseType { get; set; } = LICENSE_TYPE_DEMO;
+
+        public InstallationTypes InstallationType { get; set; } = InstallationTypes.SingleUserEdition;
+
+        public bool TrialEnabled { get; set; } = true;
+
+        public int MaximumCountOfUsers { get; set; } = 1;
+
+        /// <summary>
+        /// Whether users of a server installation log in.
+        /// </summary>
+        public bool ServerInstallationLogin { get; set; } = false;
+
+        public DateTime ActivationDate { get; set; } = DateTime.Today;
+
+        public int PeriodTimeInMonths { get; set; } = 0;
+
+        public static License GetInstance()
+        {
+            return instance;
+        }
+
+        /// <summary>
+        /// Replaces the shared licence; null puts a new demo licence in its place.
+        /// </summary>
+        public static void SetLicense(License License)
+        {
+            instance = License ?? new License();
+        }
+
+        /// <summary>
+        /// Verifies the activation key and puts the licence type in force. No key scheme exists
+        /// here, so the activation is refused and false returned.
+        /// </summary>
+        public bool ActivateLicense()
+        {
+            return isActivated;
+        }
+
+        /// <summary>
+        /// True for the demo type and for every licence that is not activated.
+        /// </summary>
+        public bool IsLicenseTypeDemo()
+        {
+            return !isActivated || IsLicenseType(LICENSE_TYPE_DEMO);
+        }
+
+        public bool IsLicenseTypeUltimate()
+        {
+            return isActivated && IsLicenseType(LICENSE_TYPE_ULTIMATE);
+        }
+
+        /// <summary>
+        /// A server edition in force; the demo licence is a single-user licence.
+        /// </summary>
+        public bool IsServerVersion()
+        {
+            return isActivated && (InstallationType == InstallationTypes.ServerEdition || InstallationType == InstallationTypes.ServerInstallation);
+        }
+
+        /// <summary>
+        /// ActivationDate plus PeriodTimeInMonths.
+        /// </summary>
+        public DateTime GetLicenseExpiringDate()
+        {
+            return ActivationDate.AddMonths(PeriodTimeInMonths);
+        }
+
+        /// <summary>
+        /// Days from today to the expiring date, negative once it has passed.
+        /// </summary>
+        public double DaysLeftToLicenseRenewal()
+        {
+            return (GetLicenseExpiringDate() - DateTime.Today).TotalDays;
+        }
+
+        /// <summary>
+        /// Compares the end of the type, so "SE ULTIMATE" is of type ULTIMATE.
+        /// </summary>
+        private bool IsLicenseType(string Type)
+        {
+            return (LicenseType ?? string.Empty).Trim().ToUpperInvariant().EndsWith(Type);
+        }
+    }
+}
