@@ -11,6 +11,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View
     using TELTATRA.PELSALIA.Services;
     using TELTATRA.PELSALIA.OBDALIO.View.Properties;
     using TELTATRA.PELSALIA.App.Security;
+    using License = TELTATRA.PELSALIA.App.Security.License;
 
 
 
@@ -37,7 +38,11 @@ namespace TELTATRA.PELSALIA.OBDALIO.View
             SimplyShipping,
             QuickShip,
             ADRCheck,
-            PackingInspector
+            PackingInspector,
+            // The manager program (GUI): its normal start, and its start with the shipping paper
+            // wizard. Not an alias of SimplyShipping, whose name FormAppSettings stores.
+            StartOBDALIO = Default,
+            StartOBDALIOWizardShippingPaper
         }
 
         public static string APPLICATION_DEFAULT_DATA_DIRECTORY = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData);

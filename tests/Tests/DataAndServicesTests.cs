@@ -9,6 +9,7 @@ using Xunit;
 
 namespace Tests
 {
+    [Collection("AppConfiguration")]
     public class DataAndServicesTests : IDisposable
     {
         private readonly string folder = Path.Combine(Path.GetTempPath(), "dgtests_" + Guid.NewGuid().ToString("N"));

@@ -593,15 +593,15 @@ INSERT INTO OBDALIO_MESSAGE_STRING (STRING_ID, STRING_EN, STRING_FR, STRING_DE) 
   (2, 'Error', 'Erreur', 'Fehler'),
   (3, 'Please fill in all mandatory fields.', 'Veuillez remplir tous les champs obligatoires.', 'Bitte füllen Sie alle Pflichtfelder aus.'),
   (4, 'Missing input', 'Saisie manquante', 'Fehlende Eingabe'),
-  (5, 'Please select an entry first.', 'Veuillez dabord sélectionner une entrée.', 'Bitte wählen Sie zuerst einen Eintrag aus.'),
+  (5, 'Please select an entry first.', 'Veuillez d''abord sélectionner une entrée.', 'Bitte wählen Sie zuerst einen Eintrag aus.'),
   (6, 'No selection', 'Aucune sélection', 'Keine Auswahl'),
-  (7, 'The data import was canceled.', 'Limportation des données a été annulée.', 'Der Datenimport wurde abgebrochen.'),
+  (7, 'The data import was canceled.', 'L''importation des données a été annulée.', 'Der Datenimport wurde abgebrochen.'),
   (8, 'Data import', 'Importation des données', 'Datenimport'),
   (9, 'Loading these dangerous goods together is restricted or forbidden:', 'Le chargement en commun de ces marchandises dangereuses est restreint ou interdit :', 'Die Zusammenladung dieser Gefahrgüter ist eingeschränkt oder verboten:'),
   (10, 'Mixed loading', 'Chargement en commun', 'Zusammenladung'),
-  (11, 'The database could not be created.', 'La base de données na pas pu être créée.', 'Die Datenbank konnte nicht erstellt werden.'),
+  (11, 'The database could not be created.', 'La base de données n''a pas pu être créée.', 'Die Datenbank konnte nicht erstellt werden.'),
   (12, 'Database', 'Base de données', 'Datenbank'),
-  (13, 'The SQL server could not be reached.', 'Le serveur SQL nest pas accessible.', 'Der SQL-Server ist nicht erreichbar.'),
+  (13, 'The SQL server could not be reached.', 'Le serveur SQL n''est pas accessible.', 'Der SQL-Server ist nicht erreichbar.'),
   (14, 'Database', 'Base de données', 'Datenbank');
 INSERT INTO OBDALIO_MESSAGE (MESSAGE_ID, MESSAGE_REFERENCE, MESSAGE_ICON, MESSAGE_TEXT_STRING_ID, MESSAGE_CAPTION_STRING_ID) VALUES
   (1, 'CustomError', 16, 1, 2),
@@ -661,14 +661,14 @@ INSERT INTO OBDALIO_CLT_TITLE (TITLE_ID, TITLE_NAME_STRING_ID, TITLE_LETTER_STRI
 INSERT INTO OBDALIO_CLT_PERSONTYPE_STRING (STRING_ID, STRING_EN, STRING_FR, STRING_DE) VALUES
   (1, 'Contact person', 'Personne de contact', 'Kontaktperson'),
   (2, 'Signatory', 'Signataire', 'Unterzeichner'),
-  (3, 'Emergency contact', 'Contact durgence', 'Notfallkontakt');
+  (3, 'Emergency contact', 'Contact d''urgence', 'Notfallkontakt');
 INSERT INTO OBDALIO_CLT_PERSONTYPE (PERSONTYPE_ID, PERSONTYPE_NAME_STRING_ID) VALUES
   (1, 1),
   (2, 2),
   (3, 3);
 INSERT INTO OBDALIO_CLT_PERSONFUNCTION_STRING (STRING_ID, STRING_EN, STRING_FR, STRING_DE) VALUES
   (1, 'Dangerous goods safety adviser', 'Conseiller à la sécurité', 'Gefahrgutbeauftragter'),
-  (2, 'Shipping manager', 'Responsable de lexpédition', 'Versandleiter'),
+  (2, 'Shipping manager', 'Responsable de l''expédition', 'Versandleiter'),
   (3, 'Managing director', 'Directeur général', 'Geschäftsführer'),
   (4, 'Clerk', 'Collaborateur', 'Sachbearbeiter');
 INSERT INTO OBDALIO_CLT_PERSONFUNCTION (PERSONFUNCTION_ID, PERSONFUNCTION_NAME_STRING_ID) VALUES
@@ -722,9 +722,9 @@ INSERT INTO OBDALIO_CLT_SHIPPINGPAPERLAYOUT_STRING (STRING_ID, STRING_EN, STRING
   (7, 'Dangerous goods declaration IMDG', 'Déclaration de marchandises dangereuses IMDG', 'Gefahrgutdeklaration IMDG', 'Dichiarazione di merci pericolose IMDG'),
   (8, 'Multimodal dangerous goods form (IMDG Code 5.4)', 'Formulaire multimodal pour marchandises dangereuses (Code IMDG 5.4)', 'Multimodales Gefahrgutformular (IMDG-Code 5.4)', 'Modulo multimodale per merci pericolose (Codice IMDG 5.4)'),
   (9, 'Multimodal Dangerous Goods Form', 'Multimodal Dangerous Goods Form', 'Multimodal Dangerous Goods Form', 'Multimodal Dangerous Goods Form'),
-  (10, 'Shippers declaration IATA', 'Déclaration de lexpéditeur IATA', 'Shippers Declaration IATA', 'Dichiarazione dello speditore IATA'),
-  (11, 'Shippers declaration for dangerous goods (IATA DGR 8.1)', 'Déclaration de lexpéditeur pour marchandises dangereuses (IATA DGR 8.1)', 'Gefahrguterklärung des Versenders (IATA DGR 8.1)', 'Dichiarazione dello speditore per merci pericolose (IATA DGR 8.1)'),
-  (12, 'Shippers Declaration for Dangerous Goods', 'Shippers Declaration for Dangerous Goods', 'Shippers Declaration for Dangerous Goods', 'Shippers Declaration for Dangerous Goods');
+  (10, 'Shipper''s declaration IATA', 'Déclaration de l''expéditeur IATA', 'Shipper''s Declaration IATA', 'Dichiarazione dello speditore IATA'),
+  (11, 'Shipper''s declaration for dangerous goods (IATA DGR 8.1)', 'Déclaration de l''expéditeur pour marchandises dangereuses (IATA DGR 8.1)', 'Gefahrguterklärung des Versenders (IATA DGR 8.1)', 'Dichiarazione dello speditore per merci pericolose (IATA DGR 8.1)'),
+  (12, 'Shipper''s Declaration for Dangerous Goods', 'Shipper''s Declaration for Dangerous Goods', 'Shipper''s Declaration for Dangerous Goods', 'Shipper''s Declaration for Dangerous Goods');
 INSERT INTO OBDALIO_CLT_SHIPPINGPAPERLAYOUT (SHIPPINGPAPERLAYOUT_ID, SHIPPINGPAPERLAYOUT_TRANSPORT_MODE, SHIPPINGPAPERLAYOUT_NAME_STRING_ID, SHIPPINGPAPERLAYOUT_DESCRIPTION_STRING_ID, SHIPPINGPAPERLAYOUT_DEFAULT_TITLE_STRING_ID, SHIPPINGPAPERLAYOUT_COUNTRY_FILTER, SHIPPINGPAPERLAYOUT_COMPANY_FILTER, SHIPPINGPAPERLAYOUT_DANGEROUS_GOODS_FILTER, SHIPPINGPAPERLAYOUT_FILENAME, SHIPPINGPAPERLAYOUT_IS_DEFAULT_LAYOUT) VALUES
   (1, 0, 1, 2, 3, 'NONE', 'NONE', '', 'ShippingPaperRoad.xml', 1),
   (2, 1, 4, 5, 6, 'NONE', 'NONE', '', 'ShippingPaperRail.xml', 1),

@@ -12,7 +12,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
 		public enum ArticleItemTypeSelection
 		{
 			SinglePackaging,
-			CompositePackaging
+			CompositePackaging,
+			// Names the SimplyShipping program uses: an article, or a set holding child articles.
+			SetArticle = SinglePackaging,
+			SetChildArticle = CompositePackaging
 		}
 
 		public ArticleItemTypeSelection ArticleItemType { get; set; }

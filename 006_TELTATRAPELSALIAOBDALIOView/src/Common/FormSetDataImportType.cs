@@ -12,7 +12,12 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
 		public enum ImportDataTypeSelection
 		{
 			AddressData,
-			MaterialData
+			MaterialData,
+			// Names the SimplyShipping program uses for the same two choices.
+			Addresses = AddressData,
+			ShippingPaper = AddressData,
+			Articles = MaterialData,
+			SpecificDangerousGoods = MaterialData
 		}
 
 		public ImportDataTypeSelection ImportDataType { get; set; }

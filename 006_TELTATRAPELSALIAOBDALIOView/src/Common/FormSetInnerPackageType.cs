@@ -19,7 +19,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
         public enum CreateInnerPackageSelection
         {
             FromArticleData,
-            FromDangerousGoodList
+            FromDangerousGoodList,
+            FromArticleList = FromArticleData
         }
 
         /// <summary>

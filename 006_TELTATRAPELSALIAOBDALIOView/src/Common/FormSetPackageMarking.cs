@@ -18,7 +18,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
         /// runs only on Click, so checking it from code on load leaves these fields as they are.
         /// The two must stay in step.
         /// </summary>
-        private DinPageSize dinPageSize = DinPageSize.DinA5;
+        private DinPageSize dinPageSize = DinPageSize.A5;
         /// <summary>
         /// Defines the DIN-size of the package marking
         /// default value = DinA5
@@ -132,22 +132,22 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
 
         private void RadioButtonDinA5Landscape_Click(object sender, EventArgs e)
         {
-            this.DinPageSize = DinPageSize.DinA5;
+            this.DinPageSize = DinPageSize.A5;
             this.PageOrientation = PageOrientation.Landscape;
         }
         private void RadioButtonDinA5Portrait_CheckedChanged(object sender, EventArgs e)
         {
-            this.DinPageSize = DinPageSize.DinA5;
+            this.DinPageSize = DinPageSize.A5;
             this.PageOrientation = PageOrientation.Portrait;
         }
         private void RadioButtonDinA4Landscape_CheckedChanged(object sender, EventArgs e)
         {
-            this.DinPageSize = DinPageSize.DinA4;
+            this.DinPageSize = DinPageSize.A4;
             this.PageOrientation = PageOrientation.Landscape;
         }
         private void RadioButtonDinA4Portrait_CheckedChanged(object sender, EventArgs e)
         {
-            this.DinPageSize = DinPageSize.DinA4;
+            this.DinPageSize = DinPageSize.A4;
             this.PageOrientation = PageOrientation.Portrait;
         }
         #endregion selection radiobuttons

@@ -17,7 +17,15 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
             NewExceptedQuantityPacking,
             NewLimitedQuantityPacking,
             NewSinglePacking,
-            NewCompositePacking
+            NewCompositePacking,
+            // Names the SimplyShipping program uses. It opens the composite packing dialog for
+            // the last three, with limited quantity off (excepted quantity packing), with both
+            // rules on (limited quantity packing), or with both rules off (full composite packing).
+            CreatePackageFromArticleData = FromArticleData,
+            CreateOuterPacking = NewExceptedQuantityPacking,
+            CreateCompositePacking = NewLimitedQuantityPacking,
+            CreateSinglePacking = NewSinglePacking,
+            CreateOverpack = NewCompositePacking
         }
         public bool IsArticleDataEnabled { get; set; } = true;
         public bool IsExceptedQuantityEnabled { get; set; } = true;

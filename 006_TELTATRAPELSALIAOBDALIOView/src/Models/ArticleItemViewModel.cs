@@ -949,16 +949,16 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             QuantityType quantityRequirement = this.ArticleItemModel.GetApplicableDangerousGoodQuantityType(TransportMode);
             QuantityState quantityState = this.ArticleItemModel.GetQuantityState(TransportMode);
 
-            this.IsNetWeightMandatory = quantityRequirement == QuantityType.WeightOrVolume && !this.ArticleItemModel.Packaging.IsEmpty;
+            this.IsNetWeightMandatory = quantityRequirement == QuantityType.NetWeight && !this.ArticleItemModel.Packaging.IsEmpty;
             // Net volume is editable for a Volume requirement, or while AreAllUnset reports true.
-            this.IsNetVolumeEnabled = (quantityRequirement == QuantityType.Volume || this.ArticleItemModel.TransportationProperty.AreAllUnset()) && !this.ArticleItemModel.Packaging.IsEmpty;
+            this.IsNetVolumeEnabled = (quantityRequirement == QuantityType.NetVolume || this.ArticleItemModel.TransportationProperty.AreAllUnset()) && !this.ArticleItemModel.Packaging.IsEmpty;
             if (!this.IsNetVolumeEnabled)
                 this.NetExplosiveMassValue = 0;
-            this.IsNetVolumeMandatory = quantityRequirement == QuantityType.Volume && !this.ArticleItemModel.Packaging.IsEmpty;
+            this.IsNetVolumeMandatory = quantityRequirement == QuantityType.NetVolume && !this.ArticleItemModel.Packaging.IsEmpty;
             // Gross weight is required for a Weight requirement, or when the quantity state is
             // WeightOrVolume. Net weight, above, is required only for a WeightOrVolume
             // requirement.
-            this.IsGrossWeightMandatory = (quantityRequirement == QuantityType.Weight || quantityState == QuantityState.WeightOrVolume) && !this.ArticleItemModel.Packaging.IsEmpty;
+            this.IsGrossWeightMandatory = (quantityRequirement == QuantityType.GrossWeight || quantityState == QuantityState.LimitedQuantity) && !this.ArticleItemModel.Packaging.IsEmpty;
             this.IsNetExplosiveMassEnabled = this.ArticleItemModel.IsNetExplosiveMassRequired(TransportMode) && !this.ArticleItemModel.Packaging.IsEmpty;
             if (!this.IsNetExplosiveMassEnabled)
                 this.NetExplosiveMassValue = 0;

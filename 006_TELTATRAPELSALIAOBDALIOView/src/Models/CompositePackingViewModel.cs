@@ -2,7 +2,6 @@ using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.OBDALIO.View.Attributes;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -113,7 +112,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 // True at sea, when neither limit rule is set, or by air with only the 955 rule.
                 // For example road or rail with the 955 rule gives false, and any mode except sea
                 // with the freight aircraft limit gives false.
-                return TransportMode == TransportMode.SEA || (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]) || (TransportMode == TransportMode.AIR && !ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]);
+                return TransportMode == TransportMode.Sea || (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]) || (TransportMode == TransportMode.Air && !ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]);
             }
         }
 
@@ -192,7 +191,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             {
                 // Optional only at sea while one of the two limit rules is set; in every other
                 // case a code is required.
-                return TransportMode == TransportMode.SEA && (ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] || ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]);
+                return TransportMode == TransportMode.Sea && (ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] || ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]);
             }
         }
 
@@ -225,7 +224,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         /// <summary>
         /// Freigestellte Mengen sichtbar erlaubt?
         /// </summary>
-        public bool HasExemptionQuantity { get { return TransportMode == TransportMode.ROAD && (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]); } }
+        public bool HasExemptionQuantity { get { return TransportMode == TransportMode.Road && (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]); } }
 
         /// <summary>
         /// Mengenbestimmung
@@ -263,7 +262,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         /// <summary>
         /// Sichtbar wenn IATA Cargo Only
         /// </summary>
-        public bool HasCargoAircraftOnly { get { return TransportMode == TransportMode.AIR && (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]); } }
+        public bool HasCargoAircraftOnly { get { return TransportMode == TransportMode.Air && (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit]); } }
 
         /// <summary>
         /// Als Luftfracht deklariert?
@@ -278,7 +277,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         /// <summary>
         /// UN 3480 Übergreifende Verpackung erlaubt?
         /// </summary>
-        public bool HasAllPackedInOneQuantityValue { get { return TransportMode == TransportMode.AIR && !ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit]; } }
+        public bool HasAllPackedInOneQuantityValue { get { return TransportMode == TransportMode.Air && !ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit]; } }
 
         /// <summary>
         /// UN 3480 Mengenberechnung
@@ -571,7 +570,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         public void AddChildArticleItem(ArticleItem ChildArticleItem)
         {
             ArticleItem.AddArticleItem(ChildArticleItem);
-            if (ChildArticleItem.GetQuantityState(TransportMode) == QuantityState.MIX && ArticleItem.UseQuantityRules[(int)QuantityRule.CargoAircraftOnly])
+            if (ChildArticleItem.GetQuantityState(TransportMode) == QuantityState.CargoAircraftOnly && ArticleItem.UseQuantityRules[(int)QuantityRule.CargoAircraftOnly])
             {
                 // Adding a MIX inner packing clears the CargoAircraftOnly flag.
                 // UseCargoAircraftOnlyRule is the negation of this flag, so clearing it turns that
@@ -613,7 +612,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         protected void SetGrossWeightProperties()
         {
             // Gross weight is required at sea and whenever the 955 rule is set.
-            IsGrossWeightMandatory = TransportMode == TransportMode.SEA || ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit];
+            IsGrossWeightMandatory = TransportMode == TransportMode.Sea || ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit];
             if (IsGrossWeightMandatory && ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit])
             {
                 // Each package may weigh up to 30. With total quantities the limit covers all
@@ -641,7 +640,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             var qs = ArticleItem.GetQuantityState(TransportMode);
             // A prohibited state never counts as exceeding the per-package limits. The four
             // branches that follow cover every combination of the three rule flags.
-            if (qs == QuantityState.PROHIBITED)
+            if (qs == QuantityState.ForbiddenToTransport)
             {
                 LimitsPerPackageNotExceeded = true;
             }
@@ -649,24 +648,24 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             {
                 // No rule flag set: within limits up to MIX. The checks depend on the ordering of
                 // QuantityState values, lower meaning smaller quantities.
-                LimitsPerPackageNotExceeded = qs <= QuantityState.MIX;
+                LimitsPerPackageNotExceeded = qs <= QuantityState.CargoAircraftOnly;
             }
             else if (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && !ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit] && ArticleItem.UseQuantityRules[(int)QuantityRule.CargoAircraftOnly])
             {
                 // Only the cargo aircraft only flag set: the threshold rises to PIView.
-                LimitsPerPackageNotExceeded = qs <= QuantityState.PIView;
+                LimitsPerPackageNotExceeded = qs <= QuantityState.FullDangerousGood;
             }
             else if (!ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit] && ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit])
             {
                 // Packaging instruction 955 without the freight aircraft limit: the threshold is
                 // LIMIT, whatever the cargo aircraft only flag says.
-                LimitsPerPackageNotExceeded = qs <= QuantityState.LIMIT;
+                LimitsPerPackageNotExceeded = qs <= QuantityState.LimitedQuantity;
             }
             else if (ArticleItem.UseQuantityRules[(int)QuantityRule.FreightAircraftLimit])
             {
                 // The freight aircraft limit takes precedence over both other flags: the threshold
                 // is VIEW.
-                LimitsPerPackageNotExceeded = qs <= QuantityState.VIEW;
+                LimitsPerPackageNotExceeded = qs <= QuantityState.ExceptedQuantity;
             }
             // Runs after the rule branches and can only turn a true result into false. Where the
             // all-packed-in-one value applies (air, no freight aircraft limit) and inner
@@ -684,7 +683,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 // state; otherwise the article's current state for this transport mode is used.
                 // When the freight aircraft limit rule is set, nothing is recomputed and the field
                 // keeps its last value.
-                allPackedInOneQuantityValue = ArticleItem.GetAllPackedInOneQuantityValue(ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit] ? QuantityState.LIMIT : ArticleItem.GetQuantityState(TransportMode));
+                allPackedInOneQuantityValue = ArticleItem.GetAllPackedInOneQuantityValue(ArticleItem.UseQuantityRules[(int)QuantityRule.PackagingInstruction955Limit] ? QuantityState.LimitedQuantity : ArticleItem.GetQuantityState(TransportMode));
                 NotifyPropertyChanged("AllPackedInOneQuantityValue");
             }
         }

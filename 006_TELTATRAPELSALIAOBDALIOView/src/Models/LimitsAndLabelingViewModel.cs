@@ -322,7 +322,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         ArticleItem QuantityStateArticleItemModel = articleItemModel.HasChildArticles? articleItemModel.ChildArticleItems[0] : articleItemModel;
         QuantityState quantityState = articleItemModel.GetQuantityState(transportMode);
 
-        if (quantityState == QuantityState.FreeLimited)
+        if (quantityState == QuantityState.ExceptedQuantity)
         {
           // OuterQuantity is shown as ml/g, and dividing by 1000 puts it on the scale of the
           // per-article Number. Example: 1000 / 1000 / 0.25 = 4, shown as "ca. 4".
@@ -330,13 +330,13 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
           this.MaxNetAmount = string.Format("{0} ml/g", QuantityStateArticleItemModel.TransportationProperty.DangerousGoods[(int)transportMode].ExceptedQuantity.OuterQuantity);
           this.PackingInstruction = QuantityStateArticleItemModel.TransportationProperty.DangerousGoods[(int)transportMode].ExceptedQuantity.Code;
         }
-        else if (quantityState == QuantityState.TransportGoodLabelLimited)
+        else if (quantityState == QuantityState.LimitedQuantity)
         {
           // A fixed 30 kg gross limit. Example: 30 / 0.4 = 75, shown as "ca. 75".
           this.MaxCountOfArticlesPerPackage = string.Format("ca. {0}", Math.Floor(30 / QuantityStateArticleItemModel.GetApplicableDangerousGoodQuantityPerArticle(transportMode).Number));
           this.MaxGrossWeight = "30 kg";
         }
-        else if (transportationRuleModel.GetRelevantTransportMode() == TransportMode.Aire && QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir != null)
+        else if (transportationRuleModel.GetRelevantTransportMode() == TransportMode.Air && QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir != null)
         {
           this.MaxCountOfArticlesPerPackage = string.Format("ca. {0}", Math.Floor(Quantity.FromString( QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.NetQuantityPerPackage).Number / QuantityStateArticleItemModel.GetApplicableDangerousGoodQuantityPerArticle(transportMode).Number));
           this.MaxNetAmount = QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.NetQuantityPerPackage;
@@ -362,11 +362,11 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
           System.Text.StringBuilder AdditionalMarking = new System.Text.StringBuilder();
           // The quantity state is taken once for the whole article and applies to every row. Rows
           // below TransportGoodLabelFree add nothing.
-          if (quantityState >= TELTATRA.PELSALIA.Base.Regulations.QuantityState.TransportGoodLabelFree)
+          if (quantityState >= TELTATRA.PELSALIA.Base.Regulations.QuantityState.LimitedQuantity)
           {
             AdditionalMarking.Append((shipmentInfo as ShipmentInfoDangerousGood).UnNumber);
             // The shipping name is added only for modes ordered at or after Inland.
-            if (transportMode >= TransportMode.Inland)
+            if (transportMode >= TransportMode.Sea)
               AdditionalMarking.Append(", " + (shipmentInfo as ShipmentInfoDangerousGood).ProperShippingName);
 
             // One CRLF-terminated line per dangerous-good row. Other row types are skipped.

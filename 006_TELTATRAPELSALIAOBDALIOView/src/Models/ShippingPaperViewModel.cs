@@ -312,7 +312,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         public bool IsSeaOrAirfreight
         {
             // Relies on the enum order: AirFreight and every mode above it count as sea or air.
-            get { return TransportMode >= TransportMode.AirFreight; }
+            get { return TransportMode >= TransportMode.Air; }
         }
 
         public string AirWaybill
@@ -558,7 +558,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
 
         public bool HasPackingCertificate
         {
-            get { return TransportMode == TransportMode.AirFreight; }
+            get { return TransportMode == TransportMode.Air; }
         }
 
         public bool Printed

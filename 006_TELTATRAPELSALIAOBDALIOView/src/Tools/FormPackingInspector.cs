@@ -13,9 +13,9 @@ using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Models;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.OBDALIO.Model.Entity;
 using TELTATRA.PELSALIA.OBDALIO.View.Common;
 using TELTATRA.PELSALIA.OBDALIO.View.Common.Edit;
+using Message = TELTATRA.PELSALIA.Base.App.Message;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
 {

@@ -221,31 +221,31 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             // Adding a second binding for the same property throws, so each control is cleared
             // first. This also rebinds to whatever objects Client holds now.
             comboBoxAddressTitle.DataBindings.Clear();
-            comboBoxAddressTitle.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Adress.Title));
+            comboBoxAddressTitle.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Address.Title));
             textIOCompanyName.DataBindings.Clear();
-            textIOCompanyName.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.CompanyName));
+            textIOCompanyName.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.CompanyName));
             textIOCompanyAddon.DataBindings.Clear();
-            textIOCompanyAddon.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.CompanyAddon));
+            textIOCompanyAddon.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.CompanyAddon));
             textIOAdressline1.DataBindings.Clear();
-            textIOAdressline1.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.AddressLine1));
+            textIOAdressline1.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.AddressLine1));
             textIOAdressline2.DataBindings.Clear();
-            textIOAdressline2.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.AddressLine2));
+            textIOAdressline2.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.AddressLine2));
             textIOAdressline3.DataBindings.Clear();
-            textIOAdressline3.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.AddressLine3));
+            textIOAdressline3.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.AddressLine3));
             textIOPoBox.DataBindings.Clear();
-            textIOPoBox.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.PoBox));
+            textIOPoBox.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.PoBox));
             textIOZipCode.DataBindings.Clear();
-            textIOZipCode.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.ZipCode));
+            textIOZipCode.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.ZipCode));
             textIOPlace.DataBindings.Clear();
-            textIOPlace.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.Place));
+            textIOPlace.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.Place));
             textIOState.DataBindings.Clear();
-            textIOState.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Adress.State));
+            textIOState.DataBindings.Add("Value", Client.OwnerAdress, nameof(Base.Client.Address.State));
             comboBoxCountry.DataBindings.Clear();
-            comboBoxCountry.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Adress.Country));
+            comboBoxCountry.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Address.Country));
             checkBoxNotationUsa.DataBindings.Clear();
-            checkBoxNotationUsa.DataBindings.Add("Checked", Client.OwnerAdress, nameof(Base.Client.Adress.IsNotationUsa));
+            checkBoxNotationUsa.DataBindings.Add("Checked", Client.OwnerAdress, nameof(Base.Client.Address.IsNotationUsa));
             labelAddressData.DataBindings.Clear();
-            labelAddressData.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Adress.FullPostAdress));
+            labelAddressData.DataBindings.Add("Text", Client.OwnerAdress, nameof(Base.Client.Address.FullPostAdress));
             labelContactData.DataBindings.Clear();
             // The contact summary is bound here rather than in ReSetOwnerContactPersonDataBinding,
             // so it is rebound only when this method runs.
@@ -276,7 +276,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             labelSignatoryTitle.DataBindings.Clear();
             labelSignatoryTitle.DataBindings.Add("Visible", this, nameof(HasSignatoryWorkingTitle), false, DataSourceUpdateMode.OnPropertyChanged);
             textIOSignatoryTitle.DataBindings.Clear();
-            textIOSignatoryTitle.DataBindings.Add("Value", Client.ContactPerson.WorkingTitle, nameof(Base.App.MultilingualText.CurrentCulture),
+            textIOSignatoryTitle.DataBindings.Add("Value", Client.ContactPerson.WorkingTitle, nameof(Base.Common.LanguageStringClient4.CurrentCulture),
                                                   false,
                                                   DataSourceUpdateMode.OnPropertyChanged);
             textIOSignatoryTitle.DataBindings.Add("Visible", this, nameof(HasSignatoryWorkingTitle), false, DataSourceUpdateMode.OnPropertyChanged);
@@ -581,7 +581,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
         {
             CommonOpenFileDialog dialog = new CommonOpenFileDialog();
 
-            dialog.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal);
+            dialog.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal);
             dialog.IsFolderPicker = true;
 
             if (dialog.ShowDialog() == CommonFileDialogResult.Ok)

@@ -121,7 +121,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 }
                 else
                 {
-                    App.Message.ShowMissingMandatoryInput();
+                    Base.App.Message.ShowMissingMandatoryInput();
                     // Keeps the dialog open so the user can complete the input; textIOCompanyName
                     // and textIOPlace are marked mandatory in the designer.
                     e.Cancel = true;

@@ -49,19 +49,19 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             if (ids[0] > 0)
                 comboBoxShippingPaperLayoutRoad.Text = Base.EntityObject<Base.Client.ShippingPaperLayout>.Get(ids[0]).Name.CurrentCulture;
             else
-                comboBoxShippingPaperLayoutRoad.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.RoadTransport).Name.CurrentCulture;
+                comboBoxShippingPaperLayoutRoad.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.Road).Name.CurrentCulture;
             if (ids[1] > 0)
                 comboBoxShippingPaperLayoutRail.Text = Base.EntityObject<Base.Client.ShippingPaperLayout>.Get(ids[1]).Name.CurrentCulture;
             else
-                comboBoxShippingPaperLayoutRail.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.RailTransport).Name.CurrentCulture;
+                comboBoxShippingPaperLayoutRail.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.Rail).Name.CurrentCulture;
             if (ids[2] > 0)
                 comboBoxShippingPaperLayoutSea.Text = Base.EntityObject<Base.Client.ShippingPaperLayout>.Get(ids[2]).Name.CurrentCulture;
             else
-                comboBoxShippingPaperLayoutSea.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.SeaTransport).Name.CurrentCulture;
+                comboBoxShippingPaperLayoutSea.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.Sea).Name.CurrentCulture;
             if (ids[3] > 0)
                 comboBoxShippingPaperLayoutAir.Text = Base.EntityObject<Base.Client.ShippingPaperLayout>.Get(ids[3]).Name.CurrentCulture;
             else
-                comboBoxShippingPaperLayoutAir.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.AirTransport).Name.CurrentCulture;
+                comboBoxShippingPaperLayoutAir.Text = Base.Client.ShippingPaperLayout.GetDefault(Base.Client.TransportMode.Air).Name.CurrentCulture;
 
             // A combo box with one layout or none is disabled, since there is nothing to choose.
             comboBoxShippingPaperLayoutRoad.Enabled = comboBoxShippingPaperLayoutRoad.Items.Count > 1;

@@ -8,6 +8,8 @@ using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.View.Controls;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
 using TELTATRA.PELSALIA.OBDALIO.View.Properties;
+using HazardPhrase = TELTATRA.PELSALIA.Base.Client.HazardPhrase;
+using PrecautionaryPhrase = TELTATRA.PELSALIA.Base.Client.PrecautionaryPhrase;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 {

@@ -71,7 +71,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 }
                 else
                 {
-                    App.Message.ShowMissingMandatoryInput();
+                    Base.App.Message.ShowMissingMandatoryInput();
 
                     // Keeps the dialog open with the edits still pending.
                     e.Cancel = true;

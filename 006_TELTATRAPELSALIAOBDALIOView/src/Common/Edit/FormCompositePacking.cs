@@ -16,6 +16,7 @@ using TELTATRA.PELSALIA.OBDALIO.View.Models;
 using TELTATRA.PELSALIA.OBDALIO.View.Properties;
 using TELTATRA.PELSALIA.Services.Config;
 using Message = TELTATRA.PELSALIA.Base.App.Message;
+using TransportStatus = TELTATRA.PELSALIA.Base.Regulations.TransportState;
 
 #endregion
 
@@ -252,7 +253,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 labelExemptionQuantitySumValue.Visible = false;
                 tableLayoutPanelFields.RowStyles[11].Height = 0.0F;
             }
-            if (compositePackingViewModel.TransportMode != TransportMode.CargoAircraft)
+            if (compositePackingViewModel.TransportMode != TransportMode.Air)
             {
                 labelQuantityValue.Visible = false;
                 labelQuantityValueValue.Visible = false;
@@ -532,15 +533,15 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             {
                 var quantityTypes = new[]
                 {
-                    QuantityType.Piece,
-                    QuantityType.Mass,
-                    QuantityType.Volume
+                    QuantityType.GrossWeight,
+                    QuantityType.NetWeight,
+                    QuantityType.NetVolume
                 };
                 foreach (var quantityType in quantityTypes)
                 {
                     // Quantities are added as plain numbers with no unit conversion.
                     decimal quantity = innerPackage.GetTotalQuantity(quantityType, compositePackingViewModel.TransportMode).Number;
-                    if (quantityType == QuantityType.Volume)
+                    if (quantityType == QuantityType.NetVolume)
                     {
                         quantity *= innerPackage.HazardSubstance.RelativeDensity;
                     }

@@ -92,19 +92,19 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                     {
                         if (!CreateClientDatabase(connectionStringBuilder.ConnectionString))
                         {
-                            App.Message.Show("CouldNotCreateDatabase");
+                            Base.App.Message.Show("CouldNotCreateDatabase");
                             e.Cancel = true;
                         }
                     }
                     else
                     {
-                        App.Message.Show("CouldNotAccessSqlServer");
+                        Base.App.Message.Show("CouldNotAccessSqlServer");
                         e.Cancel = true;
                     }
                 }
                 else
                 {
-                    App.Message.ShowMissingMandatoryInput();
+                    Base.App.Message.ShowMissingMandatoryInput();
                     e.Cancel = true;
                 }
             }

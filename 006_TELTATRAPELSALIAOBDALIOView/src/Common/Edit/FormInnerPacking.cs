@@ -10,6 +10,7 @@ using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
+using TransportStatus = TELTATRA.PELSALIA.Base.Regulations.TransportState;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 {

@@ -9,7 +9,6 @@ using TELTATRA.PELSALIA.OBDALIO.View.Controls;
 using TELTATRA.PELSALIA.OBDALIO.View.Properties;
 using TELTATRA.PELSALIA.OBDALIO.View.Wizards;
 using TELTATRA.PELSALIA.OBDALIOControllerFactory;
-using TELTATRA.PELSALIA.SystemFunctions;
 using Message = TELTATRA.PELSALIA.Base.App.Message;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
@@ -105,7 +104,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonImportLicenseData_Click(object sender, EventArgs e)
         {
             OpenFileDialog openFileDialog = new OpenFileDialog();
-            openFileDialog.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal);
+            openFileDialog.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal);
             openFileDialog.Filter = Resources.OpenDialogFilter_XmlFiles + "|";
             openFileDialog.FilterIndex = 0;
             openFileDialog.RestoreDirectory = true;

@@ -9,8 +9,6 @@ using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.OBDALIO.View.Controls;
 using TELTATRA.PELSALIA.OBDALIO.View.Properties;
 using TELTATRA.PELSALIA.OBDALIOControllerFactory;
-using TELTATRA.PELSALIA.SystemFunctions;
-using MimeTypes;
 using Message = TELTATRA.PELSALIA.Base.App.Message;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit

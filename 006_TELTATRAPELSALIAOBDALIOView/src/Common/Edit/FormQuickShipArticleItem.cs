@@ -1,7 +1,6 @@
 using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.App;
 using TELTATRA.PELSALIA.Base.Client;
-using TELTATRA.PELSALIA.Base.CommercialGoods;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Models;
 using TELTATRA.PELSALIA.Base.Regulations;
@@ -13,6 +12,7 @@ using System.ComponentModel;
 
 using System.Drawing;
 using System.Windows.Forms;
+using Message = TELTATRA.PELSALIA.Base.App.Message;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 {

@@ -4,8 +4,8 @@ using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
 using System;
 using System.Windows.Forms;
-using TELTATRA.PELSALIA.OBDALIO.View.Common.Generators;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
+using Message = TELTATRA.PELSALIA.Base.App.Message;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 {

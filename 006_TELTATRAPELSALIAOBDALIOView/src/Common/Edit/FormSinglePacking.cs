@@ -11,6 +11,7 @@ using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.View.Common.View;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
 using TELTATRA.PELSALIA.OBDALIO.View.Properties;
+using TransportStatus = TELTATRA.PELSALIA.Base.Regulations.TransportState;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 {
@@ -83,7 +84,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             checkBoxHasNoFlashpoint.DataBindings.Add("Checked", singlePackingViewModel, "HasNoFlashpoint", false, DataSourceUpdateMode.OnPropertyChanged);
 
             // The segregation group is bound only for SEA. For other modes the combo is hidden.
-            if (singlePackingViewModel.TransportMode == TransportMode.SEA)
+            if (singlePackingViewModel.TransportMode == TransportMode.Sea)
             {
                 comboBoxSegregationGroup.DataBindings.Add("Enabled", singlePackingViewModel, "IsOptionalSegregationGroup", false, DataSourceUpdateMode.OnPropertyChanged);
                 comboBoxSegregationGroup.DataBindings.Add("DataSource", singlePackingViewModel, "SegregationGroups", false, DataSourceUpdateMode.OnPropertyChanged);
@@ -139,7 +140,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             textIONetExplosiveMassValue.MinValue = 0.0m;
             comboBoxNetExplosiveMassUnit.SelectedItem = singlePackingViewModel.NetExplosiveMassUnitSymbol;
 
-            if ((singlePackingViewModel.IsNetExplosiveMassEnabled == true) && (singlePackingViewModel.IsNetExplosiveMassMandatory == true) && (singlePackingViewModel.TransportMode == TransportMode.AIR))
+            if ((singlePackingViewModel.IsNetExplosiveMassEnabled == true) && (singlePackingViewModel.IsNetExplosiveMassMandatory == true) && (singlePackingViewModel.TransportMode == TransportMode.Air))
             {
                 textIONetVolumeValue.MaxValue = singlePackingViewModel.LimitPerPackageCargoAircraftOnlyValue;
             }
@@ -340,7 +341,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void HideUnusedControls()
         {
             // Hide unused controls
-            if (singlePackingViewModel.TransportMode != TransportMode.ROAD)
+            if (singlePackingViewModel.TransportMode != TransportMode.Road)
             {
                 labelTransportCategoryAndExemptionQuantity.Visible = false;
                 labelTransportCategoryValue.Visible = false;
@@ -350,7 +351,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 tableLayoutPanelFields.RowStyles[18].Height = 0;
             }
 
-            if (singlePackingViewModel.TransportMode != TransportMode.SEA)
+            if (singlePackingViewModel.TransportMode != TransportMode.Sea)
             {
                 labelFlashpoint.Visible = false;
                 textIOFlashpoint.Visible = false;
@@ -363,7 +364,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 tableLayoutPanelFields.RowStyles[8].Height = 0;
             }
 
-            if (singlePackingViewModel.TransportMode != TransportMode.AIR)
+            if (singlePackingViewModel.TransportMode != TransportMode.Air)
             {
                 labelTitleRules.Visible = false;
                 labelUseRuleAir.Visible = false;
@@ -376,7 +377,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             
             // Row 6 also holds checkBoxIsWaist, in column 6. Giving the row zero height hides that
             // checkbox for AIR as well, even though its Visible stays true.
-            if (singlePackingViewModel.TransportMode == TransportMode.AIR)
+            if (singlePackingViewModel.TransportMode == TransportMode.Air)
             {
                 labelAdditionalProperties.Visible = false;
                 checkBoxIsEnvironmentallyHazardous.Visible = false;
@@ -418,7 +419,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             // This runs after HideUnusedControls and has the last word on the rules title and
             // lithium battery controls. For AIR they show only when the dangerous good is a
             // lithium battery.
-            Boolean LithiumBatteryShipmentMode = (this.singlePackingViewModel.TransportMode == TransportMode.AIR) && (this.singlePackingViewModel.IsLithiumBattery);
+            Boolean LithiumBatteryShipmentMode = (this.singlePackingViewModel.TransportMode == TransportMode.Air) && (this.singlePackingViewModel.IsLithiumBattery);
             labelTitleRules.Visible = LithiumBatteryShipmentMode;
             labelLithiumbatteryShippingMode.Visible = LithiumBatteryShipmentMode;
             checkBoxLithiumBatteryShipmentModeIB.Visible = LithiumBatteryShipmentMode;
@@ -596,7 +597,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         /// </summary>
         private void SetQuantityLimits()
         {
-            if (singlePackingViewModel.IsNetWeightEnabled && singlePackingViewModel.IsNetWeightMandatory && singlePackingViewModel.TransportMode == TransportMode.AIR)
+            if (singlePackingViewModel.IsNetWeightEnabled && singlePackingViewModel.IsNetWeightMandatory && singlePackingViewModel.TransportMode == TransportMode.Air)
             {
                 textIONetWeightValue.MaxValue = singlePackingViewModel.LimitPerPackageCargoAircraftOnlyValue;
 
@@ -619,7 +620,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 textIONetWeightValue.HelpText = string.Empty;
             }
 
-            if (singlePackingViewModel.IsNetVolumeEnabled && singlePackingViewModel.IsNetVolumeMandatory && singlePackingViewModel.TransportMode == TransportMode.AIR)
+            if (singlePackingViewModel.IsNetVolumeEnabled && singlePackingViewModel.IsNetVolumeMandatory && singlePackingViewModel.TransportMode == TransportMode.Air)
             {
                 textIONetVolumeValue.MaxValue = singlePackingViewModel.LimitPerPackageCargoAircraftOnlyValue;
 

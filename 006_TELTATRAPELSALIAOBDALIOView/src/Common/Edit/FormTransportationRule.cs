@@ -60,7 +60,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             // Cancelling the close keeps the dialog open for correction.
             if (DialogResult == DialogResult.OK && !ValidateChildren())
             {
-                App.Message.ShowMissingMandatoryInput();
+                Base.App.Message.ShowMissingMandatoryInput();
                 e.Cancel = true;
             }
         }

@@ -1,6 +1,8 @@
 namespace TELTATRA.PELSALIA.App.Security
 {
     using System;
+    using System.IO;
+    using System.Xml.Serialization;
 
     /// <summary>
     /// The program's licence, one instance shared through GetInstance. A paid licence type is in
@@ -12,6 +14,22 @@ namespace TELTATRA.PELSALIA.App.Security
         public const string LICENSE_TYPE_DEMO = "DEMO";
         private const string LICENSE_TYPE_ULTIMATE = "ULTIMATE";
 
+        private const string LICENSE_FILENAME = "License.xml";
+
+        /// <summary>
+        /// Valid is 0. The second names of a value are those SimplyShipping uses.
+        /// </summary>
+        public enum Validation
+        {
+            Valid = 0,
+            WithinGracePeriod = 1,
+            Expired = 2,
+            WrongActivationKey = 3,
+            WrongChecksumHash = 4,
+            IsValid = Valid,
+            ExpiredOrBlocked = Expired
+        }
+
         public enum InstallationTypes
         {
             SingleUserEdition = 0,
@@ -21,6 +39,8 @@ namespace TELTATRA.PELSALIA.App.Security
         }
 
         private static License instance = new License();
+
+        private static string licenseDirectory = string.Empty;
 
         /// <summary>
         /// Set only by a verified activation key, which nothing here can produce.
@@ -52,6 +72,8 @@ namespace TELTATRA.PELSALIA.App.Security
 
         public int PeriodTimeInMonths { get; set; } = 0;
 
+        public string ActivationKey { get; set; } = string.Empty;
+
         public static License GetInstance()
         {
             return instance;
@@ -63,6 +85,48 @@ namespace TELTATRA.PELSALIA.App.Security
         public static void SetLicense(License License)
         {
             instance = License ?? new License();
+        }
+
+        /// <summary>
+        /// The folder of the licence file; a licence file kept there (License.xml) becomes the
+        /// shared licence.
+        /// </summary>
+        public static void SetLicenseDirectory(string Directory)
+        {
+            licenseDirectory = Directory ?? string.Empty;
+            string fileName = Path.Combine(licenseDirectory, LICENSE_FILENAME);
+            if (File.Exists(fileName))
+                SetLicense(LoadFromXml(fileName));
+        }
+
+        /// <summary>
+        /// Reads a licence written as XML with the public properties as elements. The licence
+        /// read is not activated.
+        /// </summary>
+        public static License LoadFromXml(string FileName)
+        {
+            using (FileStream stream = File.OpenRead(FileName))
+            {
+                return (License)new XmlSerializer(typeof(License)).Deserialize(stream);
+            }
+        }
+
+        public License GetCopy()
+        {
+            return (License)MemberwiseClone();
+        }
+
+        /// <summary>
+        /// The demo licence is valid. Any other type would need its activation key verified; with
+        /// no key scheme here the key is wrong, unless the licence has already expired.
+        /// </summary>
+        public Validation IsValid()
+        {
+            if (IsLicenseType(LICENSE_TYPE_DEMO))
+                return Validation.Valid;
+            if (PeriodTimeInMonths > 0 && DaysLeftToLicenseRenewal() < 0)
+                return Validation.Expired;
+            return isActivated ? Validation.Valid : Validation.WrongActivationKey;
         }
 
         /// <summary>
