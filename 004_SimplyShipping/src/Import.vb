@@ -27,7 +27,7 @@ Public Class Import
 
                 ' The limited-quantity question is asked only for PDF files; answering Yes passes
                 ' True to the importer.
-                dg = ShippingPaperIO.ImportFromPdf(FileName, TELTATRA.PELSALIA.Base.Client.TransportMode.Unknown, MessageBox.Show("Möchten Sie die Regel für begrenzte Mengen anwenden?", "Regelanwendung", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
+                dg = ShippingPaperIO.ImportFromPdf(FileName, TELTATRA.PELSALIA.Base.Client.TransportMode.Road, MessageBox.Show("Möchten Sie die Regel für begrenzte Mengen anwenden?", "Regelanwendung", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes)
 
             End If
 

@@ -1291,7 +1291,7 @@ Public Class Update
                     NewDgItemRow("SPI_ID") = CInt(ShippingPaperItemTable.Rows.Count + 1)
                     NewDgItemRow("SPI_SHIPPING_PAPER_ID") = ShippingPaperItemTable.Rows(RowIndex)("SPI_SHIPPING_PAPER_ID")
                     NewDgItemRow("SPI_PARENT_SHIPPING_PAPER_ITEM_ID") = ShippingPaperItemTable.Rows(RowIndex)("SPI_ID")
-                    NewDgItemRow("SPI_PACKAGE_STATE") = PackageState.None.ToString()
+                    NewDgItemRow("SPI_PACKAGE_STATE") = PackageState.InnerPacking.ToString()
                     NewDgItemRow("SPI_ARTICLE_LIST_ID") = ShippingPaperItemTable.Rows(RowIndex)("SPI_ARTICLE_LIST_ID")
                     NewDgItemRow("SPI_USE_EQ") = False.ToString()
                     NewDgItemRow("SPI_USE_LQ") = (Not ShippingPaperItemTable.Rows(RowIndex)("DG_ITEM_OPTION").ToString().Contains(EXCEPT_LQ_EXPRESSION)).ToString()
@@ -1317,7 +1317,7 @@ Public Class Update
 
                     ' Update the existing shipping paper item
                     Dim ExistingShippingPaperItemRow As DataRow = ShippingPaperItemTable.Rows(RowIndex)
-                    ExistingShippingPaperItemRow("SPI_PACKAGE_STATE") = PackageState.Package.ToString()
+                    ExistingShippingPaperItemRow("SPI_PACKAGE_STATE") = PackageState.CompositePacking.ToString()
                     ExistingShippingPaperItemRow("SPI_USE_TOTAL_QUANTITIES") = False.ToString()
                     ExistingShippingPaperItemRow("SPI_USE_EQ") = False.ToString()
                     ExistingShippingPaperItemRow("SPI_USE_LQ") = (Not ShippingPaperItemTable.Rows(RowIndex)("DG_ITEM_OPTION").ToString().Contains(EXCEPT_LQ_EXPRESSION)).ToString()
@@ -1361,7 +1361,7 @@ Public Class Update
                     Else
                         ShippingPaperItemTable.Rows(RowIndex)("SPI_PARENT_SHIPPING_PAPER_ITEM_ID") = "0"
                     End If
-                    ShippingPaperItemTable.Rows(RowIndex)("SPI_PACKAGE_STATE") = PackageState.Pieces.ToString()
+                    ShippingPaperItemTable.Rows(RowIndex)("SPI_PACKAGE_STATE") = PackageState.SinglePacking.ToString()
                     ShippingPaperItemTable.Rows(RowIndex)("SPI_USE_TOTAL_QUANTITIES") = False.ToString()
                     ShippingPaperItemTable.Rows(RowIndex)("SPI_USE_EQ") = False.ToString()
                     ShippingPaperItemTable.Rows(RowIndex)("SPI_USE_LQ") = False.ToString()

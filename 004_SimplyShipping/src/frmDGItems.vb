@@ -105,12 +105,12 @@ Public Class frmDGItems
                             ' Overpack and above.
                             If ArticleItem.PackageStates(ShippingPaperViewModel.TransportMode) <= PackageState.SinglePacking Then
                                 formAddItem = New FormSinglePacking(ArticleItem, ShippingPaperViewModel.TransportMode, AppClient.OwnerAdress.IsSwissAddress)
-                            ElseIf ArticleItem.PackageStates(ShippingPaperViewModel.TransportMode) >= PackageState.CompositePacking And ArticleItem.PackageStates(ShippingPaperViewModel.TransportMode) <= PackageState.ValuePacking Then
+                            ElseIf ArticleItem.PackageStates(ShippingPaperViewModel.TransportMode) >= PackageState.CompositePacking And ArticleItem.PackageStates(ShippingPaperViewModel.TransportMode) <= PackageState.AllPackedInOne Then
                                 Dim articleQuantityState As QuantityState = ArticleItem.GetQuantityState(ShippingPaperViewModel.TransportMode)
                                 ' This relies on the order of QuantityState. At ValuePacking or
                                 ' above, limited quantity is switched off. At LimitedQuantity or
                                 ' above, excepted quantity is also switched off.
-                                If articleQuantityState >= QuantityState.ValuePacking Then ArticleItem.SetUseQuantityRule(QuantityRule.Limited, False)
+                                If articleQuantityState >= QuantityState.FullDangerousGood Then ArticleItem.SetUseQuantityRule(QuantityRule.Limited, False)
                                 If articleQuantityState >= QuantityState.LimitedQuantity Then ArticleItem.SetUseQuantityRule(QuantityRule.Excepted, False)
                                 For Each childItem As ArticleItem In ArticleItem.ChildArticleItems
                                     ' Children take over the parent's quantity-rule flags after
@@ -122,7 +122,7 @@ Public Class frmDGItems
                                     ' weight if that is positive, otherwise net volume times
                                     ' relative density. For example, a volume of 2 at density 1.2
                                     ' gives 2.4. With neither value set it stays 0.
-                                    If articleQuantityState = QuantityState.ValuePacking And childItem.HazardSubstance.Quantities.GrossWeight.Number = 0 Then
+                                    If articleQuantityState = QuantityState.FullDangerousGood And childItem.HazardSubstance.Quantities.GrossWeight.Number = 0 Then
                                         If childItem.HazardSubstance.Quantities.NetWeight.Number > 0 Then
                                             childItem.HazardSubstance.Quantities.GrossWeight.Number = childItem.HazardSubstance.Quantities.NetWeight.Number
                                         Else
@@ -158,7 +158,7 @@ Public Class frmDGItems
                     formArticleList.Dispose()
                 Else
                     Dim packingDialogResult As DialogResult = DialogResult.Cancel
-                    Dim ArticleItem As ArticleItem = Client.ArticleItem.GetNew
+                    Dim ArticleItem As ArticleItem = ArticleItem.GetNew
                     ' The default type and code are set first so the packing dialogs open with
                     ' them filled in.
                     Dim PackageType As PackageType = PackageCode.Get(DEFAULT_OUTER_PACKAGING_UNCODE).PackageType
@@ -406,7 +406,7 @@ Public Class frmDGItems
 
                     Dim formAddItemSinglePacking As New FormSinglePacking(TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem), ShippingPaperViewModel.TransportMode, False)
                     formAddItemSinglePacking.ShowDialog()
-                ElseIf TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.CompositePacking OrElse TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.ValuePacking Then
+                ElseIf TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.CompositePacking OrElse TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.AllPackedInOne Then
                     Dim formEditCompositePacking As New FormCompositePacking(TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem), ShippingPaperViewModel.TransportMode) With {.CustomArticleSelectionForm = New frmArticleList(0), .CustomUser = AppUser}
                     formEditCompositePacking.ShowDialog()
                 ElseIf TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack Then

@@ -97,7 +97,7 @@ Public Class frmSettings
         CheckBoxUseLimitedQuantityRule.Checked = My.Settings.UseLimitedQuantityRule
         CheckBoxUseExemptionQuantityRule.Checked = My.Settings.UseExemptionQuantityRule
 
-        For Each country As Client.Country In Client.Country.GetSupportedCountries
+        For Each country As Country In Country.GetSupportedCountries
             RichTextBoxSupport.AppendText($"[{country.EnglishName}]{ControlChars.Lf}{country.Distributor.FullName}{ControlChars.Lf}https://{country.Distributor.Homepage}{ControlChars.Lf}mailto:{country.Distributor.Mail}{ControlChars.Lf}{ControlChars.Lf}")
         Next
 
@@ -106,7 +106,7 @@ Public Class frmSettings
         ComboBoxGuiLanguage.SelectedIndex = My.Settings.GuiLanguage
     End Sub
 
-    Private Function GetShippingPaperLayoutList(TransportMode As Client.TransportMode) As IList(Of ShippingPaperLayout)
+    Private Function GetShippingPaperLayoutList(TransportMode As TransportMode) As IList(Of ShippingPaperLayout)
         Dim criteria As Dictionary(Of String, Object) = New Dictionary(Of String, Object) From {
             {"TransportMode", TransportMode},
             {"CountryFilter", ApplicationConfiguration.GetAppConfiguration("LayoutCountryFilter", False)},

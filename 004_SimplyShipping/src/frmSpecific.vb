@@ -43,7 +43,7 @@ Public Class frmSpecific
         CheckBoxHasUnknownShippingDate.Enabled = ShippingPaperViewModel.TransportMode <= 2
 
         '____________________ HAS ELECTRONIC RECEIVED ORIGINAL  ON PLANE ONLY ___________________________
-        If ShippingPaperViewModel.TransportMode = TransportMode.Plane Then
+        If ShippingPaperViewModel.TransportMode = TransportMode.Air Then
             ' Bound with OnPropertyChanged, so the view model changes as soon as the box is
             ' ticked; SaveDataToDatabase does not copy it. For other modes the box is hidden and
             ' the flag is left untouched.
@@ -239,7 +239,7 @@ Public Class frmSpecific
     Private Sub SetVisbilityOfInstructionInWritingControls()
 
         ' we simply check if shipping paper transport mode is road
-        Dim Availability As Boolean = ShippingPaperViewModel.TransportMode = TransportMode.Truck
+        Dim Availability As Boolean = ShippingPaperViewModel.TransportMode = TransportMode.Road
 
         ' if shipping paper transport mode is road, we also check is shipping address has enough informations (street, city, zip...)
         If Availability Then Availability = DirectCast(ShippingPaperViewModel.ShippingPaper, ShippingPaperRoad).IsFullAdr
@@ -432,7 +432,7 @@ Public Class frmSpecific
         '   'Translated" template could not be the same for each language'
         '   In a more complete situation, we would need to have specifique and coherent (with regulation and legislation) templates
         '   for each USA state, UK, France and Germany only
-        If (ShippingPaperViewModel.TransportMode = TransportMode.Truck Or ShippingPaperViewModel.TransportMode = TransportMode.Rail) And ComboDataIOShippingPaperLanguage.SelectedIndex >= 0 Then
+        If (ShippingPaperViewModel.TransportMode = TransportMode.Road Or ShippingPaperViewModel.TransportMode = TransportMode.Rail) And ComboDataIOShippingPaperLanguage.SelectedIndex >= 0 Then
             ' Only road and rail let the user pick the language, so only there is the code set and
             ' the templates reloaded.
             ShippingPaperLayout.CustomTwoLetterLanguageCode =
@@ -458,7 +458,7 @@ Public Class frmSpecific
 
         If ShippingPaperViewModel.TransportMode = TransportMode.Sea Then
             DirectCast(ShippingPaperViewModel.ShippingPaper, ShippingPaperSea).SignatoryCompanyName = TextDataIOCustomField0.ValueText
-        ElseIf ShippingPaperViewModel.TransportMode = TransportMode.Plane Then
+        ElseIf ShippingPaperViewModel.TransportMode = TransportMode.Air Then
             ShippingPaperViewModel.AirWaybill = TextDataIOCustomField0.ValueText
         End If
 

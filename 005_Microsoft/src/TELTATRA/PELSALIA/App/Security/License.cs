@@ -12,7 +12,10 @@ namespace TELTATRA.PELSALIA.App.Security
     public class License
     {
         public const string LICENSE_TYPE_DEMO = "DEMO";
+        private const string LICENSE_TYPE_LIGHT = "LIGHT";
+        private const string LICENSE_TYPE_PREMIUM = "PREMIUM";
         private const string LICENSE_TYPE_ULTIMATE = "ULTIMATE";
+        private const int RENEWAL_REMINDER_DAYS = 30;
 
         private const string LICENSE_FILENAME = "License.xml";
 
@@ -139,16 +142,51 @@ namespace TELTATRA.PELSALIA.App.Security
         }
 
         /// <summary>
-        /// True for the demo type and for every licence that is not activated.
+        /// The type in force with the product's name, e.g. "SimplyShipping DEMO".
         /// </summary>
-        public bool IsLicenseTypeDemo()
+        public string FullLicenseTypeName
         {
-            return !isActivated || IsLicenseType(LICENSE_TYPE_DEMO);
+            get { return string.Format("{0} {1}", ProductName, IsLicenseTypeDemo() ? LICENSE_TYPE_DEMO : LicenseType).Trim(); }
         }
 
-        public bool IsLicenseTypeUltimate()
+        /// <summary>
+        /// Transportation rules come with the ultimate licence only.
+        /// </summary>
+        public bool HasOptionTransportRules
         {
-            return isActivated && IsLicenseType(LICENSE_TYPE_ULTIMATE);
+            get { return IsLicenseTypeUltimate(); }
+        }
+
+        /// <summary>
+        /// True for the demo type and for every licence that is not activated. Edition is the
+        /// part written before the type, e.g. "SE " in "SE DEMO".
+        /// </summary>
+        public bool IsLicenseTypeDemo(string Edition = "")
+        {
+            return !isActivated || IsLicenseType(Edition + LICENSE_TYPE_DEMO);
+        }
+
+        public bool IsLicenseTypeLight(string Edition = "")
+        {
+            return isActivated && IsLicenseType(Edition + LICENSE_TYPE_LIGHT);
+        }
+
+        public bool IsLicenseTypePremium(string Edition = "")
+        {
+            return isActivated && IsLicenseType(Edition + LICENSE_TYPE_PREMIUM);
+        }
+
+        public bool IsLicenseTypeUltimate(string Edition = "")
+        {
+            return isActivated && IsLicenseType(Edition + LICENSE_TYPE_ULTIMATE);
+        }
+
+        /// <summary>
+        /// A licence with a period whose renewal is due within the reminder days.
+        /// </summary>
+        public bool IsWithinRenewalReminderTime()
+        {
+            return PeriodTimeInMonths > 0 && DaysLeftToLicenseRenewal() <= RENEWAL_REMINDER_DAYS;
         }
 
         /// <summary>

@@ -21,5 +21,29 @@ namespace TELTATRA.PELSALIA.App.Security
                 return BitConverter.ToString(hash, 0, 8).Replace("-", string.Empty);
             }
         }
+
+        /// <summary>
+        /// No key scheme exists here: no activation key is made, the result is empty.
+        /// </summary>
+        public static string GetActivationKey(string ProductId)
+        {
+            return string.Empty;
+        }
+
+        /// <summary>
+        /// The key or ID in groups of four, e.g. "0A1B-2C3D".
+        /// </summary>
+        public static string ConvertToReadable(string Key)
+        {
+            return System.Text.RegularExpressions.Regex.Replace(Key ?? string.Empty, "(.{4})(?=.)", "$1-");
+        }
+
+        /// <summary>
+        /// The product key of the Windows installation; there is none outside Windows.
+        /// </summary>
+        public static string GetWindowsProductKey()
+        {
+            return string.Empty;
+        }
     }
 }
