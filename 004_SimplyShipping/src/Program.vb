@@ -174,10 +174,10 @@ Module Program
 
             ' An ID of zero or less leaves the address from GetNew in place.
             AppClient.OwnerAdressId = CType(ApplicationConfiguration.GetAppConfiguration("OwnerAdressId"), Integer)
-            If AppClient.OwnerAdressId > 0 Then AppClient.OwnerAdress = TELTATRA.PELSALIA.Base.IO.SimplyShippingIO.GetAddress(AppClient.OwnerAdressId)
+            If AppClient.OwnerAdressId > 0 Then AppClient.OwnerAdress = TELTATRA.PELSALIA.Base.IO.SimplyShippingIO.GetAddress(AppClient.OwnerAdressId, Nothing)
 
             AppClient.ContactPersonId = CType(ApplicationConfiguration.GetAppConfiguration("OwnerContactId"), Integer)
-            If AppClient.ContactPersonId > 0 Then AppClient.ContactPerson = TELTATRA.PELSALIA.Base.IO.SimplyShippingIO.GetPerson(AppClient.ContactPersonId)
+            If AppClient.ContactPersonId > 0 Then AppClient.ContactPerson = TELTATRA.PELSALIA.Base.IO.SimplyShippingIO.GetPerson(AppClient.ContactPersonId, Nothing)
 
         End If
 

@@ -9,7 +9,7 @@ Public Class frmLayout
     ''' <summary>
     ''' If AppClient is Nothing, this is False.
     ''' </summary>
-    Private Property IsSwissInstallation As Boolean = AppClient?.OwnerAdress.IsSwissAddress
+    Private Property IsSwissInstallation As Boolean = If(AppClient?.OwnerAdress.IsSwissAddress, False)
 
     Private Sub frmLayout_Load(sender As Object, e As EventArgs) Handles Me.Load
         textIOShippingPaperName.DataBindings.Add("Value", ShippingPaperViewModel, "Name", False, DataSourceUpdateMode.OnPropertyChanged)

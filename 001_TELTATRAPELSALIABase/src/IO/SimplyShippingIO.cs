@@ -1478,7 +1478,7 @@ namespace TELTATRA.PELSALIA.Base.IO
         /// This overload doesn't trigger an import, so the tables must already be loaded. A missing
         /// row gives an empty address.
         /// </summary>
-        public static Client.Address GetAddress(int AddressId, string UserName = "")
+        private static Client.Address GetAddress(int AddressId, string UserName = "")
         {
             var address = EntityObject<Client.Address>.GetNew();
             if (AddressId > 0)
@@ -1566,7 +1566,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             return GetPerson(PersonId, User?.Login ?? string.Empty);
         }
 
-        public static Client.Person GetPerson(int PersonId, string UserName = "")
+        private static Client.Person GetPerson(int PersonId, string UserName = "")
         {
             var person = TELTATRA.PELSALIA.Base.Client.Person.GetNew();
             if (PersonId > 0)
