@@ -8,3 +8,4 @@ Imports System.Reflection
 <Assembly: AssemblyVersion("3.4.242.1")>
 <Assembly: AssemblyFileVersion("3.4.242.1")>
 <Assembly: AssemblyInformationalVersion("3.4.242.1")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests.VB")>
