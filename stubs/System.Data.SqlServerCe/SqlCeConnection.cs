@@ -36,9 +36,12 @@ namespace System.Data.SqlServerCe
                 value = value ?? string.Empty;
                 if (value == connectionString) return;
                 connectionString = value;
-                Inner.ConnectionString = new SQLiteConnectionStringBuilder { DataSource = GetFileName(value), FailIfMissing = true }.ConnectionString;
+                FileName = GetFileName(value);
+                Inner.ConnectionString = new SQLiteConnectionStringBuilder { DataSource = FileName, FailIfMissing = true }.ConnectionString;
             }
         }
+
+        internal string FileName { get; private set; }
 
         private static string GetFileName(string ConnectionString)
         {

@@ -1,7 +1,11 @@
 // Stands in for the Entity Framework 6 provider of SQL Server Compact, registered for the
 // invariant name "System.Data.SqlServerCe.4.0" in entityFramework/providers. SQL is made by
-// System.Data.SQLite.EF6; its commands run as SqlCeCommands on the SqlCeConnection.
+// System.Data.SQLite.EF6; its commands run as SqlCeCommands on the SqlCeConnection. A database is
+// a SQLite file, made empty here; Code First Migrations make its tables (SqlCeMigrationSqlGenerator).
 using System.Data.Common;
+using System.Data.Entity.Core.Metadata.Edm;
+using System.Data.Entity.Infrastructure.DependencyResolution;
+using System.Data.Entity.Migrations.Sql;
 using System.Data.Entity.Core.Common;
 using System.Data.Entity.Core.Common.CommandTrees;
 using System.Data.SQLite;
@@ -16,6 +20,21 @@ namespace System.Data.SqlServerCe
         // The SQLite provider services class is internal; its factory class can't be used here.
         private static readonly DbProviderServices SQLite = (DbProviderServices)Type.GetType("System.Data.SQLite.EF6.SQLiteProviderServices, System.Data.SQLite.EF6", true)
             .GetField("Instance", BindingFlags.Static | BindingFlags.Public | BindingFlags.NonPublic).GetValue(null);
+
+        private SqlCeProviderServices()
+        {
+            AddDependencyResolver(new SingletonDependencyResolver<Func<MigrationSqlGenerator>>(() => new SqlCeMigrationSqlGenerator(), "System.Data.SqlServerCe.4.0"));
+        }
+
+        protected override bool DbDatabaseExists(DbConnection connection, int? commandTimeout, StoreItemCollection storeItemCollection)
+        {
+            return IO.File.Exists(((SqlCeConnection)connection).FileName);
+        }
+
+        protected override void DbCreateDatabase(DbConnection connection, int? commandTimeout, StoreItemCollection storeItemCollection)
+        {
+            SQLiteConnection.CreateFile(((SqlCeConnection)connection).FileName);
+        }
 
         protected override DbCommandDefinition CreateDbCommandDefinition(DbProviderManifest providerManifest, DbCommandTree commandTree)
         {
