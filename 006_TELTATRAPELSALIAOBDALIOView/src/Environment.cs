@@ -41,8 +41,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View
             PackingInspector,
             // The manager program (GUI): its normal start, and its start with the shipping paper
             // wizard. Not an alias of SimplyShipping, whose name FormAppSettings stores.
-            StartOBDALIO = Default,
-            StartOBDALIOWizardShippingPaper
+            StartOBDALIOWizardShippingPaper,
+            StartOBDALIO = Default
         }
 
         public static string APPLICATION_DEFAULT_DATA_DIRECTORY = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData);
