@@ -11,7 +11,7 @@ namespace TELTATRA.PELSALIA.Base.Client
     /// </summary>
     public class TransportationRule : EntityObject<TransportationRule>
     {
-        private string _Name;
+        private string _Name = String.Empty;
 
         #region Persistent
 
