@@ -11,6 +11,9 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
     /// control from a plain object only through a "[Property]Changed" event that TypeDescriptor
     /// finds, so every INotifyPropertyChanged type is given such an event for each property that has
     /// none, raised from PropertyChanged. Registered once, when this assembly is loaded.
+    /// A plain object (no INotifyPropertyChanged, no component, no list) gets the same events, raised
+    /// when a binding writes one of its properties: .NET then refreshes every other binding of that
+    /// object (its PropertyManager pushes them all), Mono only the written one.
     /// </summary>
     internal static class NotifyPropertyChangedBinding
     {
@@ -29,17 +32,39 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
             public override ICustomTypeDescriptor GetTypeDescriptor(Type ObjectType, object Instance)
             {
                 ICustomTypeDescriptor descriptor = base.GetTypeDescriptor(ObjectType, Instance);
-                return typeof(INotifyPropertyChanged).IsAssignableFrom(ObjectType) ? new Descriptor(descriptor, ObjectType) : descriptor;
+                if (typeof(INotifyPropertyChanged).IsAssignableFrom(ObjectType))
+                    return new Descriptor(descriptor, ObjectType, true);
+                bool isPlain = ObjectType.IsClass && ObjectType != typeof(string) && !typeof(IComponent).IsAssignableFrom(ObjectType) && !typeof(System.Collections.IEnumerable).IsAssignableFrom(ObjectType);
+                return isPlain ? new Descriptor(descriptor, ObjectType, false) : descriptor;
             }
         }
 
         private class Descriptor : CustomTypeDescriptor
         {
             private readonly Type componentType;
+            private readonly bool isNotifying;
 
-            public Descriptor(ICustomTypeDescriptor Parent, Type ComponentType) : base(Parent)
+            public Descriptor(ICustomTypeDescriptor Parent, Type ComponentType, bool IsNotifying) : base(Parent)
             {
                 componentType = ComponentType;
+                isNotifying = IsNotifying;
+            }
+
+            public override PropertyDescriptorCollection GetProperties()
+            {
+                return WrapProperties(base.GetProperties());
+            }
+
+            public override PropertyDescriptorCollection GetProperties(Attribute[] Attributes)
+            {
+                return WrapProperties(base.GetProperties(Attributes));
+            }
+
+            private PropertyDescriptorCollection WrapProperties(PropertyDescriptorCollection Properties)
+            {
+                if (isNotifying)
+                    return Properties;
+                return new PropertyDescriptorCollection(Properties.Cast<PropertyDescriptor>().Select(property => property is WritingProperty ? property : new WritingProperty(property)).ToArray(), true);
             }
 
             public override EventDescriptorCollection GetEvents()
@@ -58,7 +83,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
                 foreach (PropertyDescriptor property in GetProperties())
                 {
                     if (Events.Find(property.Name + "Changed", false) == null)
-                        events.Add(new ChangedEvent(componentType, property.Name));
+                        events.Add(isNotifying ? new ChangedEvent(componentType, property.Name) : (EventDescriptor)new WrittenEvent(componentType, property.Name));
                 }
                 return new EventDescriptorCollection(events.ToArray(), true);
             }
@@ -102,6 +127,99 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
                 {
                     ((INotifyPropertyChanged)Component).PropertyChanged -= entry.Item3;
                     list.Remove(entry);
+                }
+            }
+        }
+
+        /// <summary>
+        /// A plain object's property: setting it raises the WrittenEvents of the object's other
+        /// properties (the binding that writes is not refreshed from its own value, as in .NET).
+        /// </summary>
+        private class WritingProperty : PropertyDescriptor
+        {
+            private readonly PropertyDescriptor inner;
+
+            public WritingProperty(PropertyDescriptor Inner) : base(Inner)
+            {
+                inner = Inner;
+            }
+
+            public override Type ComponentType => inner.ComponentType;
+
+            public override bool IsReadOnly => inner.IsReadOnly;
+
+            public override Type PropertyType => inner.PropertyType;
+
+            public override bool CanResetValue(object Component) => inner.CanResetValue(Component);
+
+            public override object GetValue(object Component) => inner.GetValue(Component);
+
+            public override void ResetValue(object Component) => inner.ResetValue(Component);
+
+            public override bool ShouldSerializeValue(object Component) => inner.ShouldSerializeValue(Component);
+
+            public override void SetValue(object Component, object Value)
+            {
+                inner.SetValue(Component, Value);
+                WrittenEvent.Raise(Component, Name);
+            }
+        }
+
+        /// <summary>
+        /// "[Property]Changed" of a plain object, raised by WritingProperty. A write made while the
+        /// object's handlers run (a refreshed control writing back) raises nothing again.
+        /// </summary>
+        private class WrittenEvent : EventDescriptor
+        {
+            private class Listeners
+            {
+                public bool IsRaising;
+                public readonly List<Tuple<string, EventHandler>> Handlers = new List<Tuple<string, EventHandler>>();
+            }
+
+            private static readonly ConditionalWeakTable<object, Listeners> listeners = new ConditionalWeakTable<object, Listeners>();
+            private readonly Type componentType;
+            private readonly string propertyName;
+
+            public WrittenEvent(Type ComponentType, string PropertyName) : base(PropertyName + "Changed", null)
+            {
+                componentType = ComponentType;
+                propertyName = PropertyName;
+            }
+
+            public override Type ComponentType => componentType;
+
+            public override Type EventType => typeof(EventHandler);
+
+            public override bool IsMulticast => true;
+
+            public override void AddEventHandler(object Component, Delegate Value)
+            {
+                listeners.GetOrCreateValue(Component).Handlers.Add(Tuple.Create(propertyName, (EventHandler)Value));
+            }
+
+            public override void RemoveEventHandler(object Component, Delegate Value)
+            {
+                listeners.GetOrCreateValue(Component).Handlers.RemoveAll(entry => entry.Item1 == propertyName && entry.Item2.Equals(Value));
+            }
+
+            public static void Raise(object Component, string WrittenPropertyName)
+            {
+                Listeners entry;
+                if (Component == null || !listeners.TryGetValue(Component, out entry) || entry.IsRaising)
+                    return;
+                entry.IsRaising = true;
+                try
+                {
+                    foreach (Tuple<string, EventHandler> handler in entry.Handlers.ToList())
+                    {
+                        if (handler.Item1 != WrittenPropertyName)
+                            handler.Item2(Component, EventArgs.Empty);
+                    }
+                }
+                finally
+                {
+                    entry.IsRaising = false;
                 }
             }
         }

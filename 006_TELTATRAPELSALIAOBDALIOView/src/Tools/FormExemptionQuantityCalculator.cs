@@ -54,7 +54,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
                 "SelectedItemIndex", false, DataSourceUpdateMode.OnPropertyChanged);
 
             textBoxAmountValue.DataBindings.Add("Text", modelExQtyCalc, "QuantityValue",
-                false, DataSourceUpdateMode.OnPropertyChanged);
+                true, DataSourceUpdateMode.OnPropertyChanged);
 
             labelAmountUnit.DataBindings.Add("Text", modelExQtyCalc, "QuantityUnitSymbol",
                 false, DataSourceUpdateMode.OnPropertyChanged);
