@@ -59,6 +59,7 @@ namespace TELTATRA.PELSALIA.Base
         public DbSet<GlossaryItem> GlossaryItems { get; set; }
         public DbSet<Regulations.HazardPhrase> HazardPhrases { get; set; }
         public DbSet<InstructionInWritingRoad> InstructionInWritingsRoad { get; set; }
+        public DbSet<PackingInstructionAir> PackingInstructionsAir { get; set; }
         public DbSet<PackageCode> PackageCodes { get; set; }
         public DbSet<PackageCodeString> PackageCodeStrings { get; set; }
         public DbSet<PackageType> PackageTypes { get; set; }

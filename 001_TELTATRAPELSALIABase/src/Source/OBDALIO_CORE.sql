@@ -264,6 +264,55 @@ CREATE TABLE OBDALIO_REG_IATA_DGLIST (
     DGLIST_NET_QUANTITY_CAO nvarchar,
     DGLIST_ERG_CODE nvarchar
 );
+CREATE TABLE OBDALIO_REG_IATA_PACKINGINSTRUCTION (
+    PACKINGINSTRUCTION_ID INTEGER PRIMARY KEY,
+    PACKINGINSTRUCTION_NUMBER nvarchar,
+    PACKINGINSTRUCTION_GENERAL_REQUIREMENTS bit NOT NULL,
+    PACKINGINSTRUCTION_COMPATIBILITY_REQUIREMENTS nvarchar,
+    PACKINGINSTRUCTION_CLOSURE_REQUIREMENTS nvarchar,
+    PACKINGINSTRUCTION_IS_SINGLE_PACKAGING_PERMITTED bit NOT NULL,
+    TotalNetQuantityPerPackagePassengerAircraftText nvarchar,
+    TotalNetQuantityPerPackageCargoAircraftOnlyText nvarchar
+);
+CREATE TABLE OBDALIO_REG_IATA_QUANTITYPERINNERPACKAGE_ITEM (
+    ITEM_ID INTEGER PRIMARY KEY,
+    ITEM_PACKINGINSTRUCTION_ID int NOT NULL,
+    NetQuantityPerInnerPackageText nvarchar,
+    ITEM_INNERPACKAGETYPENAME_STRING_ID int NOT NULL
+);
+CREATE TABLE OBDALIO_REG_IATA_SPECIALPROVISIONAIRLINE (
+    SPECIALPROVISIONAIRLINE_ID INTEGER PRIMARY KEY,
+    SPECIALPROVISIONAIRLINE_AIRLINE_ID int NOT NULL,
+    SPECIALPROVISIONAIRLINE_INDEX int NOT NULL,
+    SPECIALPROVISIONAIRLINE_TEXT_DE nvarchar
+);
+CREATE TABLE OBDALIO_REG_IATA_SPECIALPROVISIONSTATE (
+    SPECIALPROVISIONSTATE_ID INTEGER PRIMARY KEY,
+    SPECIALPROVISIONSTATE_STATE_ID int NOT NULL,
+    SPECIALPROVISIONSTATE_INDEX int NOT NULL,
+    SPECIALPROVISIONSTATE_TEXT_DE nvarchar
+);
+CREATE TABLE OBDALIO_REG_IATA_STATE (
+    STATE_ID INTEGER PRIMARY KEY,
+    STATE_CODE nvarchar,
+    STATE_COUNTRY_ID int NOT NULL
+);
+CREATE TABLE OBDALIO_REG_INNERPACKAGETYPENAME_STRING (
+    STRING_ID INTEGER PRIMARY KEY,
+    STRING_EN nvarchar,
+    STRING_FR nvarchar,
+    STRING_DE nvarchar
+);
+CREATE TABLE SpecialProvisionAirlinePackingInstructionAirs (
+    SpecialProvisionAirline_ID int NOT NULL,
+    PackingInstructionAir_ID int NOT NULL,
+    PRIMARY KEY (SpecialProvisionAirline_ID, PackingInstructionAir_ID)
+);
+CREATE TABLE SpecialProvisionStateAirPackingInstructionAirs (
+    SpecialProvisionStateAir_ID int NOT NULL,
+    PackingInstructionAir_ID int NOT NULL,
+    PRIMARY KEY (SpecialProvisionStateAir_ID, PackingInstructionAir_ID)
+);
 CREATE TABLE OBDALIO_REG_IMDG_DGLIST (
     DGLIST_ID INTEGER PRIMARY KEY,
     DGLIST_ACCEPTANCE int NOT NULL,
@@ -769,7 +818,10 @@ INSERT INTO OBDALIO_GLOSSARY (GLOSSARY_ID, GLOSSARY_TERM, GLOSSARY_DEFINITION, G
   (9, 'Outer packaging', 'The outer protection of a composite or combination packaging together with any absorbent materials, cushioning and any other components necessary to contain and protect inner receptacles or inner packagings (ADR 1.2.1).', 1),
   (10, 'Combination packaging', 'A combination of packagings for carriage purposes, consisting of one or more inner packagings secured in an {9} in accordance with 4.1.1.5 (ADR 1.2.1).', 1),
   (11, 'Single packaging', 'A packaging that needs no {9} for carriage, e.g. a drum or a jerrican.', 1),
-  (12, 'Overpack', 'An enclosure used by a single consignor to contain one or more packages and to form one unit for convenience of handling and stowage during carriage (ADR 1.2.1).', 1);
+  (12, 'Overpack', 'An enclosure used by a single consignor to contain one or more packages and to form one unit for convenience of handling and stowage during carriage (ADR 1.2.1).', 1),
+  (13, 'Benennung', 'Die offizielle Benennung für die Beförderung: der Teil der Eintragung in Kapitel 3.2 Tabelle A Spalte 2, der das Gut am genauesten beschreibt; sie steht im Beförderungspapier und auf dem Versandstück (ADR 3.1.2).', 2),
+  (14, 'Verpackungsart', 'Die Art der Verpackung, z. B. Fass, Kanister, Kiste oder Sack; sie ist die Ziffer am Anfang des Verpackungscodes, z. B. 4 für Kiste in 4G (ADR 6.1.2.1).', 2),
+  (15, 'Nettoexplosivstoffmasse', 'Die Gesamtmasse der explosiven Stoffe ohne Verpackungen, Gehäuse usw. (ADR 1.2.1).', 2);
 INSERT INTO OBDALIO_REGULATION (REGULATION_ID, REGULATION_TRANSPORT_MODE, REGULATION_NAME, REGULATION_VERSION, REGULATION_MANDATORY) VALUES
   (1, 0, 'ADR', '2023', '2023-07-01 00:00:00'),
   (2, 1, 'RID', '2023', '2023-07-01 00:00:00'),
@@ -821,7 +873,7 @@ INSERT INTO OBDALIO_REG_LABEL (LABEL_ID, LABEL_NAME, LABEL_CLASS_ID, LABEL_LAYOU
   (29, 'Kennzeichen für freigestellte Mengen', NULL, 'EQ'),
   (30, 'Kennzeichen nur mit Frachtflugzeug zulässig', NULL, 'CAO'),
   (31, 'Kennzeichen für Lithiumbatterien', NULL, 'LIB'),
-  (32, 'Kennzeichen für Beförderung unter Temperaturkontrolle', NULL, 'TSU'),
+  (32, 'Ausrichtungspfeile (This Side Up)', NULL, 'TSU'),
   (33, 'Nicht den Gefahrgutvorschriften unterstellt', NULL, 'NotSubjectOfRegulation');
 INSERT INTO OBDALIO_REG_EXCEPTEDQUANTITY (EXCEPTEDQUANTITY_ID, EXCEPTEDQUANTITY_CODE, EXCEPTEDQUANTITY_INNER_QUANTITY, EXCEPTEDQUANTITY_OUTER_QUANTITY, EXCEPTEDQUANTITY_UNIT_DECADE) VALUES
   (1, 'E0', 0, 0, -3),
@@ -975,5 +1027,15 @@ INSERT INTO OBDALIO_REG_IATA_DGLIST (DGLIST_ID, DGLIST_ACCEPTANCE, DGLIST_UN_NUM
   (9, 1, '3480', 'LITHIUM-IONEN-BATTERIEN (einschliesslich Lithium-Ionen-Polymer-Batterien)', 'Lithium ion batteries', '', '', 13, '', '9A', 0, 1, 'forbidden', 'A88; A99; A154; A164; A183; A201; A331; A334; A802', NULL, 0, 'forbidden', 'forbidden', 'forbidden', '965', 'see 965', '12FZ'),
   (10, 1, '3481', 'LITHIUM-IONEN-BATTERIEN IN AUSRÜSTUNGEN oder LITHIUM-IONEN-BATTERIEN, MIT AUSRÜSTUNGEN VERPACKT (einschliesslich Lithium-Ionen-Polymer-Batterien)', 'Lithium ion batteries contained in equipment', '', '', 13, '', '9A', 0, 1, 'forbidden', 'A48; A99; A154; A164; A181; A185', NULL, 0, 'forbidden', '967', '5 kg', '967', '35 kg', '12FZ'),
   (11, 1, '3481', 'LITHIUM-IONEN-BATTERIEN IN AUSRÜSTUNGEN oder LITHIUM-IONEN-BATTERIEN, MIT AUSRÜSTUNGEN VERPACKT (einschliesslich Lithium-Ionen-Polymer-Batterien)', 'Lithium ion batteries packed with equipment', '', '', 13, '', '9A', 0, 1, 'forbidden', 'A88; A99; A154; A164; A181; A185', NULL, 0, 'forbidden', '966', '5 kg', '966', '35 kg', '12FZ');
+INSERT INTO OBDALIO_REG_IATA_PACKINGINSTRUCTION (PACKINGINSTRUCTION_ID, PACKINGINSTRUCTION_NUMBER, PACKINGINSTRUCTION_GENERAL_REQUIREMENTS, PACKINGINSTRUCTION_COMPATIBILITY_REQUIREMENTS, PACKINGINSTRUCTION_CLOSURE_REQUIREMENTS, PACKINGINSTRUCTION_IS_SINGLE_PACKAGING_PERMITTED, TotalNetQuantityPerPackagePassengerAircraftText, TotalNetQuantityPerPackageCargoAircraftOnlyText) VALUES
+  (1, '353', 1, 'Die Stoffe müssen mit ihren Verpackungen verträglich sein (5;0.1.3).', 'Die Verschlüsse müssen den Vorschriften von 5;0.1.4 entsprechen.', 0, '5 l', '5 l');
+INSERT INTO OBDALIO_REG_INNERPACKAGETYPENAME_STRING (STRING_ID, STRING_EN, STRING_FR, STRING_DE) VALUES
+  (1, 'Glass', 'Verre', 'Glas'),
+  (2, 'Metal', 'Métal', 'Metall'),
+  (3, 'Plastic', 'Plastique', 'Kunststoff');
+INSERT INTO OBDALIO_REG_IATA_QUANTITYPERINNERPACKAGE_ITEM (ITEM_ID, ITEM_PACKINGINSTRUCTION_ID, NetQuantityPerInnerPackageText, ITEM_INNERPACKAGETYPENAME_STRING_ID) VALUES
+  (1, 1, '1 l', 1),
+  (2, 1, '1 l', 2),
+  (3, 1, '1 l', 3);
 
 COMMIT;
