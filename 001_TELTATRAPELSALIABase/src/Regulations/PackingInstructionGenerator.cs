@@ -252,8 +252,8 @@ namespace TELTATRA.PELSALIA.Base.Regulations
 
         string GetFullQualifiedResourceName(HtmlNode HtmlNode)
         {
-            // For example, "Images.logo.png" becomes "CH.PELSALIA.Base.Images.logo.png".
-            return string.Format("CH.PELSALIA.Base.{0}", TemplateManager.GetApplicationResourceAttribute(HtmlNode).Value);
+            // For example, "Images.logo.png" becomes "TELTATRA.PELSALIA.Base.Images.logo.png".
+            return string.Format("TELTATRA.PELSALIA.Base.{0}", TemplateManager.GetApplicationResourceAttribute(HtmlNode).Value);
         }
 
         #endregion
