@@ -338,7 +338,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         }
         else if (transportationRuleModel.GetRelevantTransportMode() == TransportMode.Air && QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir != null)
         {
-          this.MaxCountOfArticlesPerPackage = string.Format("ca. {0}", Math.Floor(Quantity.FromString( QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.NetQuantityPerPackage).Number / QuantityStateArticleItemModel.GetApplicableDangerousGoodQuantityPerArticle(transportMode).Number));
+          this.MaxCountOfArticlesPerPackage = string.Format("ca. {0}", Math.Floor(QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.GetNetQuantityPerPackage().Number / QuantityStateArticleItemModel.GetApplicableDangerousGoodQuantityPerArticle(transportMode).Number));
           this.MaxNetAmount = QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.NetQuantityPerPackage;
           this.PackingInstruction = QuantityStateArticleItemModel.TransportationProperty.DangerousGoodAir.PackingInstruction;
         }
