@@ -20,14 +20,22 @@ Imports System.Text
 Public Class Update
 #Region "Datafields"
     ''' <summary>
-    ''' Stores the server url, where the application update is located
+    ''' Stores the server url, where the application update is located (the setting UpdatePath)
     ''' </summary>
-    Private Const UPDATE_SERVER_URL As String = "http://updates.example/"
+    Private Shared ReadOnly Property UPDATE_SERVER_URL As String
+        Get
+            Return TELTATRA.PELSALIA.Services.Config.AppConfiguration.GetInstance().UpdatePath
+        End Get
+    End Property
 
     ''' <summary>
     ''' Stores the subfolder of the update directory on the update server
     ''' </summary>
-    Private Const DEFAULT_REMOTE_UPDATE_PATH As String = "http://updates.example/update/"
+    Private Shared ReadOnly Property DEFAULT_REMOTE_UPDATE_PATH As String
+        Get
+            Return $"{UPDATE_SERVER_URL}update/"
+        End Get
+    End Property
 
     ''' <summary>
     ''' Stores the filename of the last revision update file
@@ -35,9 +43,16 @@ Public Class Update
     Private Const LAST_REVISION_FILENAME As String = "LastRevisionUpdate.txt"
 
     ''' <summary>
-    ''' URL to mail server
+    ''' URL to mail server (host and port of the configuration's system.net/mailSettings)
     ''' </summary>
-    Private Const MAIL_HOST As String = "http://shop.example/"
+    Private Shared ReadOnly Property MAIL_HOST As String
+        Get
+            With New SmtpClient()
+                Return $"smtp://{ .Host}:{ .Port}/"
+            End With
+        End Get
+    End Property
+
 
     ''' <summary>
     ''' Stores the filename of the previous application file

@@ -36,7 +36,7 @@ namespace TELTATRA.PELSALIA.Services
                         downloader.DownloadFile(GetHelpfileUri(), localFilename);
                     }
                 }
-                Process.Start(localFilename);
+                HtmlMail.OpenWithDesktop(localFilename);
                 return true;
             }
             catch (Exception)

@@ -84,8 +84,20 @@ namespace TELTATRA.PELSALIA.Services
                 message.Headers.Add("X-Unsent", "1");
                 smtpClient.Send(message);
             }
-            Process.Start(Directory.GetFiles(folder, "*.eml").Single());
+            OpenWithDesktop(Directory.GetFiles(folder, "*.eml").Single());
         }
+
+        /// <summary>
+        /// Opens a file with the program the desktop associates with it. Mono's shell execute fails
+        /// for documents on Linux, so there the desktop's opener xdg-open is started directly.
+        /// </summary>
+        internal static Process OpenWithDesktop(string Filename)
+        {
+            if (Environment.OSVersion.Platform == PlatformID.Unix)
+                return Process.Start(new ProcessStartInfo("xdg-open", "\"" + Filename + "\"") { UseShellExecute = false });
+            return Process.Start(Filename);
+        }
+
 
         private MailMessage CreateMailMessage()
         {

@@ -94,7 +94,7 @@ namespace TELTATRA.PELSALIA.Services.Config
         public string StartupMode { get; set; } = "SimplyShipping";
         public string TwoLetterCountryCode { get; set; } = "CH";
         public string TwoLetterLanguageCode { get; set; } = "de";
-        public string UpdatePath { get; set; } = "http://updates.example/download/";
+        public string UpdatePath { get; set; } = System.Configuration.ConfigurationManager.AppSettings["UpdatePath"] ?? string.Empty;
         public int OwnerClientId { get; set; }
         public string GuiLanguage { get; set; } = "german";
 
