@@ -1565,8 +1565,8 @@ Public Class Update
                 sb.Append($"{AppClient.OwnerAdress.CompanyAddon}<br>")
             End If
             sb.Append($"{AppClient.OwnerAdress.AddressLine1}<br>")
-            If Not String.IsNullOrEmpty(AppClient.OwnerAdress.AddressLine1) Then
-                sb.Append($"{AppClient.OwnerAdress.AddressLine1}<br>")
+            If Not String.IsNullOrEmpty(AppClient.OwnerAdress.AddressLine2) Then
+                sb.Append($"{AppClient.OwnerAdress.AddressLine2}<br>")
             End If
             sb.Append($"{AppClient.OwnerAdress.ZipCode} {AppClient.OwnerAdress.Place}<br>{AppClient.OwnerAdress.Country}")
 

@@ -203,7 +203,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub lnkTopLink_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkTopLink_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelWebsite.LinkClicked
 
         If ConnectionHelper.IsHostAvailable(New Uri($"https://{LinkLabelWebsite.Text}/")) Then Process.Start($"https://{LinkLabelWebsite.Text}/")
 
