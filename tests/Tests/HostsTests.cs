@@ -7,7 +7,12 @@ using System.Net.Mail;
 using System.Net.Sockets;
 using System.Threading;
 using netDumbster.smtp;
+using TELTATRA.PELSALIA.Base;
+using TELTATRA.PELSALIA.Base.Regulations;
+using TELTATRA.PELSALIA.Base.Templates;
 using TELTATRA.PELSALIA.Services;
+using TELTATRA.PELSALIA.Services.Config;
+using TELTATRA.PELSALIA.Services.HTML;
 using TELTATRA.PELSALIA.Services.Web;
 using Xunit;
 
@@ -109,6 +114,7 @@ namespace Tests
         /// <summary>
         /// Serves the files of the test's folder over HTTP (GET and HEAD) on a free port until disposed.
         /// </summary>
+
         private sealed class FileServer : IDisposable
         {
             private readonly HttpListener listener = new HttpListener();
@@ -193,6 +199,32 @@ namespace Tests
                 Assert.True(completed.WaitOne(10000));
                 Assert.NotNull(result.Error);
             }
+        }
+    }
+
+    /// <summary>
+    /// The label request of FormLabel: its mail template filled with a label of the core database.
+    /// </summary>
+    [Collection("AppConfiguration")]
+    public class LabelRequestTests
+    {
+        public LabelRequestTests()
+        {
+            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+        }
+
+        [Fact]
+        public void LabelRequestOfALabelOfADangerousGoodFillsTheMailTemplate()
+        {
+            DangerousGoodLabel label = CoreDataContext.GetInstance().DangerousGoodsRoad.First(dangerousGood => dangerousGood.UnNumber == "1090").LabelList.Cast<DangerousGoodLabel>().First();
+            HtmlModifier htmlModifier = new HtmlModifier();
+            htmlModifier.LoadHtmlFromString(TemplateManager.GetHtmlTemplate("labelrequest.html"));
+
+            htmlModifier.SetElementInnerHtmlByPropertyNamesAndTypes(label);
+
+            Assert.False(string.IsNullOrWhiteSpace(htmlModifier.HtmlDocument.DocumentNode.SelectSingleNode("//head/title").InnerText));
+            Assert.Equal(label.Name, htmlModifier.HtmlDocument.GetElementbyId("Name").InnerHtml);
+            Assert.Equal("3", htmlModifier.HtmlDocument.GetElementbyId("Layout").InnerHtml);
         }
     }
 }
