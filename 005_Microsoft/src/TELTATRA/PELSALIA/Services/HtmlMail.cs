@@ -98,7 +98,6 @@ namespace TELTATRA.PELSALIA.Services
             return Process.Start(Filename);
         }
 
-
         private MailMessage CreateMailMessage()
         {
             MailMessage message = new MailMessage();
