@@ -161,7 +161,7 @@ namespace Tests
                 Assert.Equal(new[] { "UN 3480", "UN 3481" }, shown().Select(entry => entry.Substring(0, 7)));
 
                 Find<TextBox>(form, "textBoxFilter").Text = string.Empty;
-                Assert.Equal(12, shown().Length);
+                Assert.Equal(TELTATRA.PELSALIA.Base.CoreDataContext.GetInstance().DangerousGoodsRoad.Count(), shown().Length);
             }
         }
 
