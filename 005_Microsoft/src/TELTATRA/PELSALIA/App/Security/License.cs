@@ -2,6 +2,7 @@ namespace TELTATRA.PELSALIA.App.Security
 {
     using System;
     using System.IO;
+    using System.Reflection;
     using System.Xml.Serialization;
 
     /// <summary>
@@ -51,9 +52,10 @@ namespace TELTATRA.PELSALIA.App.Security
         private bool isActivated = false;
 
         /// <summary>
-        /// Name of the licensed program
+        /// Name of the licensed program, the running program's product name unless a licence file
+        /// names another (the setup wizard finds its licence products by it).
         /// </summary>
-        public string ProductName { get; set; } = string.Empty;
+        public string ProductName { get; set; } = Assembly.GetEntryAssembly()?.GetCustomAttribute<AssemblyProductAttribute>()?.Product ?? string.Empty;
 
         /// <summary>
         /// E.g. DEMO, LIGHT, PREMIUM or ULTIMATE
@@ -83,11 +85,15 @@ namespace TELTATRA.PELSALIA.App.Security
         }
 
         /// <summary>
-        /// Replaces the shared licence; null puts a new demo licence in its place.
+        /// Replaces the shared licence; null puts a new demo licence in its place. Once the licence
+        /// directory is set, the licence is kept in its licence file for the next start.
         /// </summary>
         public static void SetLicense(License License)
         {
             instance = License ?? new License();
+            if (licenseDirectory != string.Empty)
+                using (FileStream stream = File.Create(Path.Combine(licenseDirectory, LICENSE_FILENAME)))
+                    new XmlSerializer(typeof(License)).Serialize(stream, instance);
         }
 
         /// <summary>
@@ -99,7 +105,7 @@ namespace TELTATRA.PELSALIA.App.Security
             licenseDirectory = Directory ?? string.Empty;
             string fileName = Path.Combine(licenseDirectory, LICENSE_FILENAME);
             if (File.Exists(fileName))
-                SetLicense(LoadFromXml(fileName));
+                instance = LoadFromXml(fileName);
         }
 
         /// <summary>
