@@ -842,14 +842,15 @@ namespace TELTATRA.PELSALIA.Base.IO
 
         private static void AddChildArticles(ArticleItem ParentArticleItem, User User)
         {
-            // For each link the child is added first and its count is then set on Last(), which
-            // relies on AddArticleItem appending.
+            // For each link the child is added first and its count is then set on it (AddArticleItem
+            // sorts the children, so the last child need not be the one added).
             var articleItemSetDataRows = GetArticleItemSetDataRows(ParentArticleItem.ID);
             if (articleItemSetDataRows != null)
                 foreach (var articleItemSetDataRow in articleItemSetDataRows)
                 {
-                    ParentArticleItem.AddArticleItem(GetArticle(int.Parse(articleItemSetDataRow["SET_CHILD_ARTICLE_ID"].ToString()), User));
-                    ParentArticleItem.ChildArticleItems.Last().CountOfArticles = int.Parse(articleItemSetDataRow["SET_COUNT_OF_CHILD_ARTICLE"].ToString());
+                    var childArticleItem = GetArticle(int.Parse(articleItemSetDataRow["SET_CHILD_ARTICLE_ID"].ToString()), User);
+                    ParentArticleItem.AddArticleItem(childArticleItem);
+                    childArticleItem.CountOfArticles = int.Parse(articleItemSetDataRow["SET_COUNT_OF_CHILD_ARTICLE"].ToString());
                 }
         }
 
@@ -964,13 +965,13 @@ namespace TELTATRA.PELSALIA.Base.IO
             var articleItemSetDataRows = GetArticleItemSetDataRows(ParentArticleItemId);
             if (articleItemSetDataRows != null)
             {
-                foreach (var articleItemSetDataRow in articleItemSetDataRows)
-                {
-                    RemoveArticle(int.Parse(articleItemSetDataRow["SET_CHILD_ARTICLE_ID"].ToString()), User);
+                var childArticleItemIds = articleItemSetDataRows.Select(articleItemSetDataRow => int.Parse(articleItemSetDataRow["SET_CHILD_ARTICLE_ID"].ToString())).ToList();
+                foreach (var articleItemSetDataRow in articleItemSetDataRows.ToList())
                     articleItemSetDataRow["SET_DELETED"] = true.ToString();
-                }
 
                 ExportCsvData(ARTICLE_SET_TABLENAME, User?.Login ?? string.Empty);
+                // The children go after the links are written: without a user each removal reloads the tables.
+                childArticleItemIds.ForEach(childArticleItemId => RemoveArticle(childArticleItemId, User));
             }
         }
 
