@@ -952,8 +952,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             this.IsNetWeightMandatory = quantityRequirement == QuantityType.NetWeight && !this.ArticleItemModel.Packaging.IsEmpty;
             // Net volume is editable for a Volume requirement, or while AreAllUnset reports true.
             this.IsNetVolumeEnabled = (quantityRequirement == QuantityType.NetVolume || this.ArticleItemModel.TransportationProperty.AreAllUnset()) && !this.ArticleItemModel.Packaging.IsEmpty;
-            if (!this.IsNetVolumeEnabled)
-                this.NetExplosiveMassValue = 0;
             this.IsNetVolumeMandatory = quantityRequirement == QuantityType.NetVolume && !this.ArticleItemModel.Packaging.IsEmpty;
             // Gross weight is required for a Weight requirement, or when the quantity state is
             // WeightOrVolume. Net weight, above, is required only for a WeightOrVolume
