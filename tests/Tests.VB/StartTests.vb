@@ -3,6 +3,9 @@ Imports System.Windows.Forms
 Imports SimplyShipping
 Imports TELTATRA.PELSALIA.Base.IO
 
+' The program's modules and SimplyShippingIO are shared by all tests of this assembly.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' SimplyShipping's start-up decisions: the configuration, the login, and Program.Main itself.
 ''' </summary>
@@ -90,6 +93,7 @@ Public Class StartTests
     Public Sub LoginChecksThePasswordStoredInUserCsv()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "dgtests_" & Guid.NewGuid().ToString("N"))
         Dim installFolder As String = SimplyShippingIO.InstallFolderPath
+        Dim persistantData As Boolean = TELTATRA.PELSALIA.Base.ClientDataContext.PersistantData
         Dim messages As Integer = 0
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -118,6 +122,7 @@ Public Class StartTests
         Finally
             timer.Stop()
             SimplyShippingIO.InstallFolderPath = installFolder
+            TELTATRA.PELSALIA.Base.ClientDataContext.PersistantData = persistantData
             Directory.Delete(folder, True)
         End Try
     End Sub
