@@ -140,7 +140,7 @@ Public Class frmAdressList
 	Private Sub SetDataGridViewItems(Optional Filter As String = "")
 		Dim addresses As List(Of AddressListEntry)
 		If String.IsNullOrEmpty(Filter) Then
-			addresses = addressEntryListUser
+			addresses = addressEntryListUser.ToList()
 		Else
 			addresses = addressEntryListUser.FindAll(Function(entry) entry.Filter.Contains(Filter))
 		End If

@@ -111,7 +111,7 @@ Public Class frmArticleList
 	''' <remarks></remarks>
 	Private Sub SetDataGridViewItems(Optional ByVal Filter As String = "")
 		'-> Passende Liste (User)
-		Dim datalist As List(Of ArticleItemListEntry) = If(String.IsNullOrEmpty(Filter), articleEntryListUser, articleEntryListUser.FindAll(Function(entry As ArticleItemListEntry) entry.Filter.Contains(Filter)))
+		Dim datalist As List(Of ArticleItemListEntry) = If(String.IsNullOrEmpty(Filter), articleEntryListUser.ToList(), articleEntryListUser.FindAll(Function(entry As ArticleItemListEntry) entry.Filter.Contains(Filter)))
 
 		'-> BindingSource ausgeben
 		DataGridViewArticleEntryList.DataSource = Nothing

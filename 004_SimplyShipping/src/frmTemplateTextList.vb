@@ -133,8 +133,9 @@ Public Class frmTemplateTextList
         Dim filteredAssemblies As List(Of TemplateTextListEntry)
 
         If String.IsNullOrEmpty(Filter) Then
-            ' With no filter, the grid is bound to the cached list itself, not a copy.
-            filteredAssemblies = Me.templateTextEntryList
+            ' With no filter, the grid is bound to a copy of the cached list: Mono keeps the position of
+            ' a list bound before, which is out of range once a row is removed.
+            filteredAssemblies = Me.templateTextEntryList.ToList()
         Else
             ' The caller lowercases the search text and Contains is case-sensitive, so a match
             ' depends on each entry's Filter holding lowercase text.

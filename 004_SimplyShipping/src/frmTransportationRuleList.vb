@@ -98,9 +98,8 @@ Public Class frmTransportationRuleList
 
         Dim FilteredTransportationRuleListEntries As List(Of TransportationRuleListEntry)
         If String.IsNullOrEmpty(Filter) Then
-            ' This is the field list itself, not a copy, so later changes to the field reach the
-            ' grid on the next rebind.
-            FilteredTransportationRuleListEntries = transportationRuleListEntries
+            ' A copy of the field list (see frmTemplateTextList), taken anew on each rebind.
+            FilteredTransportationRuleListEntries = transportationRuleListEntries.ToList()
         Else
             ' The search text arrives lowercased and Contains is case-sensitive, so only lowercase
             ' text in Filter can match.

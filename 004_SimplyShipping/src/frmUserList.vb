@@ -95,8 +95,8 @@ Public Class frmUserList
     End Sub
 
     Private Sub SetDataGridViewItems(Optional ByVal Filter As String = "")
-        ' An empty filter binds userEntryList itself rather than a copy.
-        Dim userEntryListFilter = If(String.IsNullOrEmpty(Filter), userEntryList, userEntryList.FindAll(Function(ByVal entry As UserListEntry) entry.Filter.Contains(Filter)))
+        ' An empty filter binds a copy of userEntryList (see frmTemplateTextList).
+        Dim userEntryListFilter = If(String.IsNullOrEmpty(Filter), userEntryList.ToList(), userEntryList.FindAll(Function(ByVal entry As UserListEntry) entry.Filter.Contains(Filter)))
         ' Clearing the DataSource first makes the grid rebind even when the same list instance is
         ' assigned again.
         DataGridViewUserEntryList.DataSource = Nothing

@@ -122,11 +122,28 @@ namespace PELSALIA.ControlsLib
 
         private void ValueControl_Validating(object sender, CancelEventArgs e)
         {
-            if (!Enabled || IsClosingValidation())
+            if (!Enabled || IsClosingValidation() || IsDisabledFocusChangeValidation())
                 return;
             failedValidation = HasInvalidInput || (mandatoryField && string.IsNullOrWhiteSpace(ValueControl.Text));
             SetBackColor();
             e.Cancel = failedValidation;
+        }
+
+        /// <summary>
+        /// Mono also validates on a focus change in a form whose AutoValidate is Disable, and keeps
+        /// the focus in a field that fails; .NET does not validate then. That validation is let
+        /// pass too.
+        /// </summary>
+        private bool IsDisabledFocusChangeValidation()
+        {
+            if (FindForm()?.AutoValidate != AutoValidate.Disable)
+                return false;
+            foreach (StackFrame frame in new StackTrace().GetFrames())
+            {
+                if (frame.GetMethod().Name == "set_ActiveControl")
+                    return true;
+            }
+            return false;
         }
 
         /// <summary>

@@ -203,11 +203,28 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
 
         private void TextBoxValue_Validating(object sender, CancelEventArgs e)
         {
-            if (!Enabled || IsClosingValidation())
+            if (!Enabled || IsClosingValidation() || IsDisabledFocusChangeValidation())
                 return;
             missingInput = isMandatoryField && string.IsNullOrWhiteSpace(Value);
             SetBackColor();
             e.Cancel = invalidInput || missingInput;
+        }
+
+        /// <summary>
+        /// Mono also validates on a focus change in a form whose AutoValidate is Disable, and keeps
+        /// the focus in a field that fails; .NET does not validate then. That validation is let
+        /// pass too.
+        /// </summary>
+        private bool IsDisabledFocusChangeValidation()
+        {
+            if (FindForm()?.AutoValidate != AutoValidate.Disable)
+                return false;
+            foreach (StackFrame frame in new StackTrace().GetFrames())
+            {
+                if (frame.GetMethod().Name == "set_ActiveControl")
+                    return true;
+            }
+            return false;
         }
 
         /// <summary>

@@ -110,7 +110,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			// DataSource is set before the SelectedIndex binding so the first Format has a filled
 			// list to index into.
 			comboBoxSegregationGroup.DataSource = this.articleItemViewModel.SegregationGroups;
-			comboBoxSegregationGroup.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "SegregationGroup", false, DataSourceUpdateMode.OnPropertyChanged);
+			comboBoxSegregationGroup.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "SegregationGroup", true, DataSourceUpdateMode.OnPropertyChanged);
 			// DataBindings[1] is the SelectedIndex binding because the Enabled binding was added
 			// first as [0]. Reordering the Add calls would attach Parse and Format to the wrong
 			// binding. The same holds for the unit combo boxes below.
@@ -153,7 +153,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			textIONetWeightValue.DataBindings.Add("Number", this.articleItemViewModel, "NetWeightValue", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetWeightUnit.DataBindings.Add("Enabled", this.articleItemViewModel, "IsNetWeightEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetWeightUnit.DataSource = this.articleItemViewModel.NetWeightUnitSymbols;
-			comboBoxNetWeightUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetWeightUnitSymbol", false, DataSourceUpdateMode.OnPropertyChanged);
+			comboBoxNetWeightUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetWeightUnitSymbol", true, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetWeightUnit.DataBindings[1].Parse += new ConvertEventHandler(Unit.SelectedIndexToMassUnitSymbol);
 			comboBoxNetWeightUnit.DataBindings[1].Format += new ConvertEventHandler(Unit.MassUnitSymbolToSelectedIndex);
 			buttonCalculateNetByDensity.DataBindings.Add("Enabled", this.articleItemViewModel, "IsNetVolumeEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
@@ -162,7 +162,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			textIONetVolumeValue.DataBindings.Add("Number", this.articleItemViewModel, "NetVolumeValue", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetVolumeUnit.DataBindings.Add("Enabled", this.articleItemViewModel, "IsNetVolumeEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetVolumeUnit.DataSource = this.articleItemViewModel.NetVolumeUnitSymbols;
-			comboBoxNetVolumeUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetVolumeUnitSymbol", false, DataSourceUpdateMode.OnPropertyChanged);
+			comboBoxNetVolumeUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetVolumeUnitSymbol", true, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetVolumeUnit.DataBindings[1].Parse += new ConvertEventHandler(Unit.SelectedIndexToVolumeUnitSymbol);
 			comboBoxNetVolumeUnit.DataBindings[1].Format += new ConvertEventHandler(Unit.VolumeUnitSymbolToSelectedIndex);
 			textIOGrossWeightValue.DataBindings.Add("Enabled", this.articleItemViewModel, "IsGrossWeightEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
@@ -170,7 +170,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			textIOGrossWeightValue.DataBindings.Add("Number", this.articleItemViewModel, "GrossWeightValue", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxGrossWeightUnit.DataBindings.Add("Enabled", this.articleItemViewModel, "IsGrossWeightEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxGrossWeightUnit.DataSource = this.articleItemViewModel.GrossWeightUnitSymbols;
-			comboBoxGrossWeightUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "GrossWeightUnitSymbol", false, DataSourceUpdateMode.OnPropertyChanged);
+			comboBoxGrossWeightUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "GrossWeightUnitSymbol", true, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxGrossWeightUnit.DataBindings[1].Parse += new ConvertEventHandler(Unit.SelectedIndexToMassUnitSymbol);
 			comboBoxGrossWeightUnit.DataBindings[1].Format += new ConvertEventHandler(Unit.MassUnitSymbolToSelectedIndex);
 			textIONetExplosiveMassValue.DataBindings.Add("Enabled", this.articleItemViewModel, "IsNetExplosiveMassEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
@@ -178,7 +178,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			textIONetExplosiveMassValue.DataBindings.Add("Number", this.articleItemViewModel, "NetExplosiveMassValue", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetExplosiveMassUnit.DataBindings.Add("Enabled", this.articleItemViewModel, "IsNetExplosiveMassEnabled", false, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetExplosiveMassUnit.DataSource = this.articleItemViewModel.NetExplosiveMassUnitSymbols;
-			comboBoxNetExplosiveMassUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetExplosiveMassUnitSymbol", false, DataSourceUpdateMode.OnPropertyChanged);
+			comboBoxNetExplosiveMassUnit.DataBindings.Add("SelectedIndex", this.articleItemViewModel, "NetExplosiveMassUnitSymbol", true, DataSourceUpdateMode.OnPropertyChanged);
 			comboBoxNetExplosiveMassUnit.DataBindings[1].Parse += new ConvertEventHandler(Unit.SelectedIndexToMassUnitSymbol);
 			comboBoxNetExplosiveMassUnit.DataBindings[1].Format += new ConvertEventHandler(Unit.MassUnitSymbolToSelectedIndex);
 
