@@ -48,7 +48,9 @@ Public Class frmSettings
 
         If Not String.IsNullOrEmpty(customLogoFilename) Then
             If File.Exists(customLogoFilename) Then
-                PictureBoxCustomLogo.Load(customLogoFilename)
+                ' Read through a stream: the file name has Windows separators, which the native image
+                ' loader of Mono (libgdiplus) does not open.
+                PictureBoxCustomLogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(customLogoFilename)))
             Else
                 ' The path of a missing logo file is cleared so that saving stores an empty value.
                 customLogoFilename = String.Empty
@@ -321,7 +323,7 @@ Public Class frmSettings
                 ' keeping the source's extension and overwriting any earlier logo.
                 customLogoFilename = $"{PATH_FILES_IMAGES}\{"custom-logo"}{New FileInfo(openFileDialog.FileName).Extension}"
                 File.Copy(openFileDialog.FileName, customLogoFilename, True)
-                PictureBoxCustomLogo.Load(customLogoFilename)
+                PictureBoxCustomLogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(customLogoFilename)))
             End If
 
             Cursor = DefaultCursor
