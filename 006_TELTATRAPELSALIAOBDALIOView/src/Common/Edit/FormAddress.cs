@@ -103,7 +103,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         {
             // The save itself is done in FormClosing, which reads this result.
             this.DialogResult = DialogResult.OK;
-            this.Close();
         }
 
         /// <summary>

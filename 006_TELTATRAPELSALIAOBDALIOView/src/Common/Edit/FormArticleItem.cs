@@ -263,7 +263,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 			// Setting DialogResult on a modal form also closes it. Saving or discarding happens in
 			// FormClosing.
 			DialogResult = DialogResult.OK;
-			Close();
 		}
 
 		// Save-Event/Value-Checking:
