@@ -261,13 +261,13 @@ Public Class frmMain
 
             ' These three arrays are parallel. Index i of each names the same column in its final,
             ' temporary and lookup form.
-            Dim _columnNamesSourceNew As String() = {"DG_ID_ROAD", "DG_ID_RAIL", "DG_ID_SEA", "DG_ID_AIR"}
+            Dim _columnNamesSourceNew As String() = {"AL_DANGEROUS_GOOD_ROAD_ID", "AL_DANGEROUS_GOOD_RAIL_ID", "AL_DANGEROUS_GOOD_SEA_ID", "AL_DANGEROUS_GOOD_AIR_ID"}
             Dim _columnsNamesSourceTemp As String() = {"DG_UN_NUMBER", "DG_PROPER_SHIPPING_NAME", "DG_CLASSIFICATION_CODE", "DG_PACKING_GROUP"}
             Dim _columnsNamesTarget As String() = {"UnNumber", "ProperShippingNameGerman", "ClassificationCode", "PackingGroup"}
 
             If _FormSetDataImportType.ImportDataType = Common.FormSetDataImportType.ImportDataTypeSelection.Addresses Then
 
-                _dataTable = FileHandler.LoadTableFromCsvFile($"{PATH_FILES_DEFAULT}\ADRESS.CSV", "DataTable")
+                _dataTable = FileHandler.LoadTableFromCsvFile($"{PATH_FILES_USER}\ADRESS.CSV", "DataTable")
                 _dataTable.PrimaryKey = {_dataTable.Columns("ADRESS_ID")}
 
             Else
@@ -295,6 +295,8 @@ Public Class frmMain
                 If _FormSetDataImportType.ImportDataType = Common.FormSetDataImportType.ImportDataTypeSelection.Addresses Then
                     ' Save the DataTable with "Addresses" to CSV
                     FileHandler.SaveTableToCsvFile($"{PATH_FILES_USER}\ADRESS.CSV", _formImportData.TargetDataTable)
+                    ' Reading the users makes SimplyShippingIO load the tables again, so the address book shows the imported rows
+                    SimplyShippingIO.GetUsers()
                 Else
 
                     For index As Integer = 0 To _columnNamesSourceNew.Length - 1
