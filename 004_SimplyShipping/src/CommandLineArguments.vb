@@ -2,7 +2,7 @@ Option Compare Text
 
 Public Class CommandLineArguments
 
-    Private Const REPAIR_MODE_ARGUMENT As String = "repair"
+    Private Const REPAIR_MODE_ARGUMENT As String = "-repair"
     Private Const LIMITS_AND_ABELING_MODE_ARGUMENT As String = "labeling"
 
     Public Shared Function IsRepairModeRequested() As Boolean
