@@ -12,7 +12,6 @@ namespace Microsoft.Office.Interop.Word {
     [Guid("00020968-0000-0000-C000-000000000046")]
     [DefaultMember("Name")]
     [ComImport]
-    [TypeIdentifier()]
     public interface Bookmark {
         /// <summary>
         /// DispId 0 is the default member, so the bookmark's name is its default value.

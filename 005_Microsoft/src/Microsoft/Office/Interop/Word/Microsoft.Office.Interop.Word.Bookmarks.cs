@@ -10,7 +10,6 @@ namespace Microsoft.Office.Interop.Word {
     /// </summary>
     [Guid("00020967-0000-0000-C000-000000000046")]
     [ComImport]
-    [TypeIdentifier()]
     public interface Bookmarks : IEnumerable {
         /// <summary>
         /// Index is passed by reference as a VARIANT and may be a name or a position.

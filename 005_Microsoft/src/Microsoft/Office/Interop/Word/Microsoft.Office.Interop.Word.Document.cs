@@ -5,7 +5,6 @@ namespace Microsoft.Office.Interop.Word {
     /// </summary>
     [Guid("0002096B-0000-0000-C000-000000000046")]
     [ComImport]
-    [TypeIdentifier()]
     public interface Document : _Document {
     }
 }

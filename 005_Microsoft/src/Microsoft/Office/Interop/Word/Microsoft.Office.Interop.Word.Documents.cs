@@ -13,7 +13,6 @@ namespace Microsoft.Office.Interop.Word {
     [Guid("0002096C-0000-0000-C000-000000000046")]
     [DefaultMember("Item")]
     [ComImport]
-    [TypeIdentifier()]
     public interface Documents : IEnumerable {
         /// <summary>
         /// Every argument is a ref object VARIANT; omitted optionals are sent as missing values, so

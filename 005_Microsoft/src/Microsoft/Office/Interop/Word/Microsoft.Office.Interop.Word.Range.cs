@@ -12,7 +12,6 @@ namespace Microsoft.Office.Interop.Word {
     [Guid("0002095E-0000-0000-C000-000000000046")]
     [DefaultMember("Text")]
     [ComImport]
-    [TypeIdentifier()]
     public interface Range {
         [DispId(0)]
         string Text {

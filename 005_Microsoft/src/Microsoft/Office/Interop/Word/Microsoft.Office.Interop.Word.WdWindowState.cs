@@ -6,7 +6,6 @@ namespace Microsoft.Office.Interop.Word {
     /// Values must equal those in the type library, since they are passed to the application
     /// unchanged.
     /// </summary>
-    [TypeIdentifier("00020905-0000-0000-c000-000000000046", "Microsoft.Office.Interop.Word.WdWindowState")]
     [Guid("458C4ACC-B973-3A1A-8E72-F3361D5D9F55")]
     public enum WdWindowState {
         wdWindowStateNormal = 0,

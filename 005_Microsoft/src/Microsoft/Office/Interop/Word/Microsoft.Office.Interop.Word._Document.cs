@@ -11,7 +11,6 @@ namespace Microsoft.Office.Interop.Word {
     [Guid("0002096B-0000-0000-C000-000000000046")]
     [DefaultMember("Name")]
     [ComImport]
-    [TypeIdentifier()]
     public interface _Document {
         [DispId(0)]
         string Name {

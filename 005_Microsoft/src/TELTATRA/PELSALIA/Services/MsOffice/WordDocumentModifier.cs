@@ -93,16 +93,32 @@ namespace TELTATRA.PELSALIA.Services.MsOffice
         }
 
         /// <summary>
-        /// A loaded class that carries the ProgId, or is named like it, comes first; otherwise the
-        /// registered COM class is taken.
+        /// A loaded class that carries the ProgId, or is named like it, comes first, then one in the
+        /// program's assembly named like the ProgId; otherwise the registered COM class is taken.
         /// </summary>
         private static Type GetApplicationType()
         {
-            Type applicationType = AppDomain.CurrentDomain.GetAssemblies()
+            Type applicationType = FindApplicationType();
+            if (applicationType == null)
+            {
+                try
+                {
+                    Assembly.Load(WORD_APPLICATION_PROGID);
+                    applicationType = FindApplicationType();
+                }
+                catch (System.IO.FileNotFoundException)
+                {
+                }
+            }
+            return applicationType ?? Type.GetTypeFromProgID(WORD_APPLICATION_PROGID, true);
+        }
+
+        private static Type FindApplicationType()
+        {
+            return AppDomain.CurrentDomain.GetAssemblies()
                 .SelectMany(assembly => GetLoadableTypes(assembly))
                 .FirstOrDefault(type => typeof(_Application).IsAssignableFrom(type) && !type.IsInterface && !type.IsAbstract &&
                     (type.GetCustomAttribute<ProgIdAttribute>()?.Value == WORD_APPLICATION_PROGID || type.FullName == WORD_APPLICATION_PROGID));
-            return applicationType ?? Type.GetTypeFromProgID(WORD_APPLICATION_PROGID, true);
         }
 
         private static Type[] GetLoadableTypes(Assembly Assembly)
