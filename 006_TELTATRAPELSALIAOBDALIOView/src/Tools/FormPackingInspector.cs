@@ -138,6 +138,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
                     ArticleItem = articleItem,
                     TransportMode = transportMode
                 });
+                // Mono's grid raises no RowsAdded for a row that its bound list adds.
+                SetButtonEnableOrDisable();
             }
         }
 
@@ -689,6 +691,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
             // 
             this.ToolStripMenuItemCreatePackageMarking.Name = "ToolStripMenuItemCreatePackageMarking";
             resources.ApplyResources(this.ToolStripMenuItemCreatePackageMarking, "ToolStripMenuItemCreatePackageMarking");
+            this.ToolStripMenuItemCreatePackageMarking.Click += new System.EventHandler(this.ToolStripMenuItemCreatePackageMarkings_Click);
             // 
             // ToolStripMenuItemCreateShippingPaper
             // 
