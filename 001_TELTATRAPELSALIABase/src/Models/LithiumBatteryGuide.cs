@@ -50,7 +50,58 @@ namespace TELTATRA.PELSALIA.Base.Models
         public uint CountOfBatteries { get; set; } = 1;
         public uint CountOfPackages { get; set; } = 1;
         public BatteryDesign BatteryDesign { get; set; }
-        public BatteryType BatteryType { get; set; }
+        public BatteryType BatteryType
+        {
+            get { return batteryType; }
+            set
+            {
+                batteryType = value;
+                IsLithiumIonBatteryTypeChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+        private BatteryType batteryType;
+
+        /// <summary>
+        /// Lithium-ion, lithium-ion polymer and hybrid batteries are rated in watt-hours; lithium
+        /// metal batteries by their lithium content only.
+        /// </summary>
+        public bool IsLithiumIonBatteryType
+        {
+            get { return BatteryType != BatteryType.LithiumMetal; }
+        }
+        public event EventHandler IsLithiumIonBatteryTypeChanged;
+
+        /// <summary>
+        /// The inputs per cell. A battery holds the sum of its cells; one cell on its own is a cell,
+        /// more make a battery.
+        /// </summary>
+        public uint CountOfCellsPerBattery
+        {
+            get { return countOfCellsPerBattery; }
+            set { countOfCellsPerBattery = value; SetBatteryFromCells(); }
+        }
+        private uint countOfCellsPerBattery = 1;
+
+        public float LithiumAmountPerCell
+        {
+            get { return lithiumAmountPerCell; }
+            set { lithiumAmountPerCell = value; SetBatteryFromCells(); }
+        }
+        private float lithiumAmountPerCell;
+
+        public float ElectricalPowerPerCell
+        {
+            get { return electricalPowerPerCell; }
+            set { electricalPowerPerCell = value; SetBatteryFromCells(); }
+        }
+        private float electricalPowerPerCell;
+
+        private void SetBatteryFromCells()
+        {
+            BatteryDesign = countOfCellsPerBattery > 1 ? BatteryDesign.Battery : BatteryDesign.SingleCell;
+            LithiumContentPerBatteryInGrams = lithiumAmountPerCell * countOfCellsPerBattery;
+            WattHourRatingPerBattery = electricalPowerPerCell * countOfCellsPerBattery;
+        }
         public ShippingMethode ShippingMethode { get; set; }
         public float LithiumContentPerBatteryInGrams { get; set; }
         public float WattHourRatingPerBattery { get; set; }
@@ -74,7 +125,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                     return GetApplicableDangerousGood(Convert.ToString("3171"));
                 else if (Condition == Condition.InCargoTransportUnit) // Assembled with Cargo Transport Unit
                     return GetApplicableDangerousGood(Convert.ToString("3536"));
-                else if (BatteryType == BatteryType.LithiumIon | BatteryType == BatteryType.Hybrid)
+                else if (BatteryType == BatteryType.LithiumMetal | BatteryType == BatteryType.Hybrid)
                     return GetApplicableDangerousGood(Convert.ToString("309"));
                 else // Lithium-Polymer
                     return GetApplicableDangerousGood(Convert.ToString("348"));
@@ -124,7 +175,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                     return true;
                 else if (BatteryType == BatteryType.Hybrid)
                     return LithiumContentPerBatteryInGrams > 2.0f || WattHourRatingPerBattery > 10.0f;
-                else if (BatteryType == BatteryType.LithiumIon)
+                else if (BatteryType == BatteryType.LithiumMetal)
                 {
                     if (BatteryDesign == BatteryDesign.Battery)
                         return LithiumContentPerBatteryInGrams > 2;
@@ -154,7 +205,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                     // most 8 cells, or at most 4 batteries.
                     if (this.IsFullDangerousGood)
                         return ShipmentModeAir.IA;
-                    else if (this.BatteryType == BatteryType.LithiumIon | this.BatteryType == BatteryType.Hybrid)
+                    else if (this.BatteryType == BatteryType.LithiumMetal | this.BatteryType == BatteryType.Hybrid)
                     {
                         if (this.CountOfPackages == 1 &&
                             ((this.LithiumContentPerBatteryInGrams <= LithiumContentInGramsMinimalLimit && this.TotalNetWeight.Number <= 2.5m) ||

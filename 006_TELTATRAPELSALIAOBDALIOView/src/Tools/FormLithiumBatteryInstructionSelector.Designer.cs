@@ -132,6 +132,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
 			this.buttonOk.TextAlign = System.Drawing.ContentAlignment.MiddleLeft;
 			this.buttonOk.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText;
 			this.buttonOk.UseVisualStyleBackColor = true;
+			this.buttonOk.Click += new System.EventHandler(this.buttonOk_Click);
 			// 
 			// buttonCancel
 			// 

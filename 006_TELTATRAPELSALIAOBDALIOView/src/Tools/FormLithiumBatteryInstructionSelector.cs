@@ -3,6 +3,8 @@ using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Models;
 using System;
 using System.Collections.Generic;
+using System.Linq;
+using System.Text;
 using System.Windows.Forms;
 
 namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
@@ -62,6 +64,30 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
 			shippingMethodeMode.Format += (sender, cevent) => { cevent.Value = (int)cevent.Value; };
 			shippingMethodeMode.Parse += (sender, cevent) => { cevent.Value = (ShippingMethode)cevent.Value; };
 			this.comboBoxShippingMethod.DataBindings.Add(shippingMethodeMode);
+		}
+
+		/// <summary>
+		/// Shows the instruction for the inputs before the dialog closes.
+		/// </summary>
+		void buttonOk_Click(object sender, EventArgs e)
+		{
+			var instruction = new StringBuilder(this.model.ApplicableDangerousGood.GetShortDescription()).AppendLine().AppendLine();
+			if (!this.model.TransportIsPermitted)
+				instruction.AppendLine("Beförderung verboten");
+			else if (this.model.IsNotRestricted)
+				instruction.AppendLine("Nicht den Vorschriften unterstellt");
+			else
+			{
+				instruction.AppendLine("Volles Gefahrgut: " + (this.model.IsFullDangerousGood ? "ja" : "nein"));
+				if (this.model.TransportMode == TransportMode.Air)
+					instruction.AppendLine("Abschnitt: " + this.model.ShipmentModeAir);
+				instruction.AppendLine("Höchstmenge je Versandstück: " + this.model.MaxPerPackage);
+				instruction.AppendLine("Ladezustand höchstens: " + this.model.StateOfChargeInPercent + " %");
+				instruction.AppendLine("UN-geprüfte Verpackung: " + (this.model.IsUnPackageRequired ? "ja" : "nein"));
+				instruction.AppendLine("Beförderungsdokument: " + (this.model.IsDocumentationRequired ? "ja" : "nein"));
+				instruction.AppendLine("Kennzeichen: " + string.Join(", ", this.model.GetApplicableLabels().Select(label => label.Layout)));
+			}
+			MessageBox.Show(instruction.ToString(), this.Text);
 		}
 
 		#endregion Private Methods
