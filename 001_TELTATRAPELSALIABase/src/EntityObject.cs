@@ -107,7 +107,8 @@ namespace TELTATRA.PELSALIA.Base
             // links in turn.
             foreach (var propertyInfo in typeof(T).GetProperties())
             {
-                if (typeof (IEntityObject).IsAssignableFrom(propertyInfo.PropertyType))
+                // A setter private to a base class can't be reached here; such a link stays empty.
+                if (typeof (IEntityObject).IsAssignableFrom(propertyInfo.PropertyType) && propertyInfo.CanWrite)
                 {
                     propertyInfo.SetValue(
                         newInstance,

@@ -4,7 +4,8 @@ using System.IO;
 using System.Linq;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.OBDALIO.Data;
+using System.Xml.Linq;
+using TELTATRA.PELSALIA.Base.Common;
 
 namespace TELTATRA.PELSALIA.Base.Models
 {
@@ -39,24 +40,49 @@ namespace TELTATRA.PELSALIA.Base.Models
         }
 
         /// <summary>
-        /// A missing file gives an empty list, which SaveToXML then creates.
+        /// A missing or empty file gives an empty list, which SaveToXML then writes.
         /// </summary>
         public static QuickShip LoadFromXML(string FileName)
         {
-            if (!File.Exists(FileName))
-                return new QuickShip();
-            return XmlHandler.ReadObjectFromXML<QuickShip>(FileName);
+            QuickShip quickShip = new QuickShip();
+            if (!File.Exists(FileName) || new FileInfo(FileName).Length == 0)
+                return quickShip;
+            XElement root = XDocument.Load(FileName).Root;
+            quickShip.ShipperText = (string)root.Element("ShipperText");
+            quickShip.ConsigneeText = (string)root.Element("ConsigneeText");
+            quickShip.QuickShipArticleItems = root.Elements("QuickShipArticleItem").Select(item => new QuickShipArticleItem
+            {
+                Description = (string)item.Element("Description"),
+                DangerousGoodRoadId = (int)item.Element("DangerousGoodRoadId"),
+                TechnicalName = (string)item.Element("TechnicalName"),
+                PackageTypeID = (int)item.Element("PackageTypeID"),
+                NetQuantity = Quantity.FromString((string)item.Element("NetQuantity")),
+                DefaultCountOfPackages = (int)item.Element("DefaultCountOfPackages"),
+                IsEnvironmentallyHazardous = (bool)item.Element("IsEnvironmentallyHazardous")
+            }).ToList();
+            return quickShip;
         }
 
         /// <summary>
-        /// Creates the file's folder if it is missing.
+        /// Creates the file's folder if it is missing. A net quantity is written as number and unit
+        /// symbol ("5 l").
         /// </summary>
         public void SaveToXML(string FileName)
         {
             string directory = Path.GetDirectoryName(FileName);
             if (!string.IsNullOrEmpty(directory))
                 Directory.CreateDirectory(directory);
-            XmlHandler.WriteObjectToXML<QuickShip>(FileName, this);
+            new XElement("QuickShip",
+                new XElement("ShipperText", ShipperText),
+                new XElement("ConsigneeText", ConsigneeText),
+                QuickShipArticleItems.Select(item => new XElement("QuickShipArticleItem",
+                    new XElement("Description", item.Description),
+                    new XElement("DangerousGoodRoadId", item.DangerousGoodRoadId),
+                    new XElement("TechnicalName", item.TechnicalName),
+                    new XElement("PackageTypeID", item.PackageTypeID),
+                    new XElement("NetQuantity", item.NetQuantity.ToString()),
+                    new XElement("DefaultCountOfPackages", item.DefaultCountOfPackages),
+                    new XElement("IsEnvironmentallyHazardous", item.IsEnvironmentallyHazardous)))).Save(FileName);
         }
 
         /// <summary>
