@@ -99,6 +99,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 Configuration<AppConfiguration>.GetInstance().UpdatePath = textIOUpdatePath.Value;
 
                 Settings.Default.Save();
+                // The start mode and update settings live in the application configuration file.
+                Configuration<AppConfiguration>.GetInstance().Save();
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
                 Close();
             }
