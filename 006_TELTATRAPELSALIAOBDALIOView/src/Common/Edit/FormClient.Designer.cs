@@ -67,6 +67,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             resources.ApplyResources(this.buttonOk, "buttonOk");
             this.buttonOk.Image = global::TELTATRA.PELSALIA.OBDALIO.View.Properties.Resources.Tick_18x18;
             this.buttonOk.Name = "buttonOk";
+            this.buttonOk.DialogResult = System.Windows.Forms.DialogResult.OK;
             this.buttonOk.UseVisualStyleBackColor = true;
             // 
             // buttonCancel

@@ -58,8 +58,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             Text += " - " + s;
 
             // Textboxes - no data conversion
-            textIOName.DataBindings.Add("Value", Client, "Name");
-            textIODescription.DataBindings.Add("Value", Client, "Description");
+            textIOName.DataBindings.Add("Value", Client, "Name.CurrentCulture");
+            textIODescription.DataBindings.Add("Value", Client, "Description.CurrentCulture");
 
             // The owner address is not data-bound, so this text is set here and again after each
             // selection.
