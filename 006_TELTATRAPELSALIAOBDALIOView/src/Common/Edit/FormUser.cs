@@ -51,7 +51,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 				Text = Text + " - " + TitleAndName;
 
 			textIOLogin.DataBindings.Add("Value", User, "Login", false, DataSourceUpdateMode.OnPropertyChanged);
-			textIOPassword.Value = Crypto.Decrypt(User.Password);
+			textIOPassword.Value = User.GetPlaintextPassword();
 			checkBoxIsAdmin.DataBindings.Add("Checked", User, "IsAdmin", false, DataSourceUpdateMode.OnPropertyChanged);
 			textIOPerson.Value = User.Person?.TitleAndName ?? string.Empty;
 			textIONewPassword.IsMandatoryField = User.ID == 0;

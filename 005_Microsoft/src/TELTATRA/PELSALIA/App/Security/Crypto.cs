@@ -37,10 +37,12 @@ namespace TELTATRA.PELSALIA.App.Security
 
         /// <summary>
         /// Text that Encrypt did not make throws (FormatException, ArgumentException or
-        /// CryptographicException).
+        /// CryptographicException); no text (a user without a password) gives no text.
         /// </summary>
         public static string Decrypt(string EncryptedText)
         {
+            if (string.IsNullOrEmpty(EncryptedText))
+                return string.Empty;
             byte[] encryptedBytes = Convert.FromBase64String(EncryptedText);
             byte[] iv = new byte[IV_LENGTH];
             Array.Copy(encryptedBytes, iv, IV_LENGTH);
