@@ -64,6 +64,8 @@ namespace TELTATRA.PELSALIA.Base
         public DbSet<PackageType> PackageTypes { get; set; }
         public DbSet<PackageTypeString> PackageTypeStrings { get; set; }
         public DbSet<Regulations.PrecautionaryPhrase> PrecautionaryPhrases { get; set; }
+        public DbSet<HazardSubstance> HazardSubstances { get; set; }
+        public DbSet<HazardSubstanceString> HazardSubstanceStrings { get; set; }
         public DbSet<Regulation> Regulations { get; set; }
         public DbSet<SignalWord> SignalWords { get; set; }
         public DbSet<SegregationGroup> SegregationGroups { get; set; }

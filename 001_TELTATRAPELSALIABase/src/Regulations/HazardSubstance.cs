@@ -99,7 +99,10 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         /// </summary>
         public HazardSubstance()
         {
-            Name = new HazardSubstanceString();
+            // A substance that Entity Framework loads is its proxy class and gets its name from the
+            // store; a placeholder would keep the name from loading.
+            if (GetType() == typeof(HazardSubstance))
+                Name = new HazardSubstanceString();
             casNumber = "";
         }
     }

@@ -52,7 +52,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             // is.
             if (form.SelectedObjectId != 0)
             {
-                HazardSubstanceItem = HazardSubstanceItem.Get(form.SelectedObjectId);
+                // The chosen entry is a substance of the core data: the item takes it as its known
+                // substance, with its name.
+                HazardSubstanceItem.KnownHazardSubstanceId = form.SelectedObjectId;
+                HazardSubstanceItem.Name.CurrentCulture = HazardSubstanceItem.KnownHazardSubstance.Name.CurrentCulture;
                 textIOHazardSubstance.Value = HazardSubstanceItem.Name.CurrentCulture;
             }
             form.Dispose();
