@@ -528,7 +528,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             // Expects at least three entries: width, line style, colour name. Width is multiplied
             // by 2.83, so "0.5" gives a pen width of 1.415. Only the exact text "Dash" produces a
             // dashed line; anything else stays solid.
-            var pen = new XPen(XColor.FromName(Pen[2]),
+            var pen = new XPen(XColor.FromKnownColor((XKnownColor)Enum.Parse(typeof(XKnownColor), Pen[2])),
                 Convert.ToDouble(Pen[0], CultureInfo.InvariantCulture) * 2.83f);
             if (Pen[1].Equals("Dash"))
             {
@@ -566,7 +566,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             // Null or empty gives a transparent brush, so an element without a colour fills with
             // nothing visible.
             if (!string.IsNullOrEmpty(Brush))
-                solidBrush = new XSolidBrush(XColor.FromName(Brush));
+                solidBrush = new XSolidBrush(XColor.FromKnownColor((XKnownColor)Enum.Parse(typeof(XKnownColor), Brush)));
             return solidBrush;
         }
 

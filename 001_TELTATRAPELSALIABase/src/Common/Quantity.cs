@@ -114,7 +114,7 @@ namespace TELTATRA.PELSALIA.Base.Common
             Unit baseUnit = value.Unit;
             if (baseUnit != null)
             {
-                baseUnit = Unit.Get(value.Unit.Type);
+                baseUnit = Unit.Get(value.Unit.Type, 0);
             }
 
             int decade = 0;

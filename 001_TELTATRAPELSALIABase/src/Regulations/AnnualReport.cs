@@ -25,7 +25,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         public static string FilePath { get; set; } = AppDomain.CurrentDomain.BaseDirectory;
 
         private const string FILENAME_EXTENSION = "csv";
-        private const string INTERNAL_RESSOURCE_PATH = "CH.PELSALIA.OBDALIO.Data.Source.DefaultFiles";
+        private const string INTERNAL_RESSOURCE_PATH = "TELTATRA.PELSALIA.OBDALIO.Data.Source.DefaultFiles";
        
         public static void AddShipment(IShippingPaper ShippingPaper)
         {

@@ -175,11 +175,11 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         public System.IO.Stream GetStream()
         {
             // The resource name is the fixed namespace prefix plus PdfFileName, e.g. "a.pdf"
-            // becomes "CH.PELSALIA.Base.Regulations.Files.ADR.InstructionInWriting.a.pdf".
+            // becomes "TELTATRA.PELSALIA.Base.Regulations.Files.ADR.InstructionInWriting.a.pdf".
             // GetManifestResourceStream returns null when no such resource is embedded. The caller
             // owns the stream and must dispose it.
             System.IO.Stream assemblyStream = Assembly.GetExecutingAssembly().
-                                         GetManifestResourceStream("CH.PELSALIA.Base.Regulations.Files.ADR.InstructionInWriting." + this.PdfFileName);
+                                         GetManifestResourceStream("TELTATRA.PELSALIA.Base.Regulations.Files.ADR.InstructionInWriting." + this.PdfFileName);
             return assemblyStream;
         }
 

@@ -5,6 +5,7 @@ namespace TELTATRA.PELSALIA.Services.PDF
     using System.Xml;
     using PdfSharp;
     using PdfSharp.Drawing;
+    using PdfSharp.Fonts;
     using PdfSharp.Pdf;
 
     /// <summary>
@@ -23,6 +24,16 @@ namespace TELTATRA.PELSALIA.Services.PDF
         private const double SHADED_FRAME_STRIPE_DISTANCE = 12.0;
 
         public PdfDocument PdfDocument { get; set; }
+
+        /// <summary>
+        /// Where the system has no fonts for PDFsharp (Linux), its fail-safe resolver serves every
+        /// family. It may be set only once, before the first font is made.
+        /// </summary>
+        static PdfCreator()
+        {
+            if (GlobalFontSettings.FallbackFontResolver == null)
+                GlobalFontSettings.FallbackFontResolver = new PdfSharp.Snippets.Font.FailsafeFontResolver();
+        }
 
         /// <summary>
         /// Starts an empty document carrying the given title, author, subject and keywords.
