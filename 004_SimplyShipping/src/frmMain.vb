@@ -744,7 +744,7 @@ Public Class frmMain
         ' thread cultures are restored right after saving.
         If ShippingPaperViewModel.TransportMode <= TransportMode.Rail And Not ShippingPaperLayout.CustomTwoLetterLanguageCode Is Nothing Then
             _currentCulture = Threading.Thread.CurrentThread.CurrentCulture
-            Dim _cultureInfo As New Globalization.CultureInfo(ShippingPaperLayout.CustomTwoLetterLanguageCode)
+            Dim _cultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture(ShippingPaperLayout.CustomTwoLetterLanguageCode)
             Threading.Thread.CurrentThread.CurrentCulture = _cultureInfo
             Threading.Thread.CurrentThread.CurrentUICulture = _cultureInfo
         End If

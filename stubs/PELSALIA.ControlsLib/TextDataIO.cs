@@ -90,7 +90,10 @@ namespace PELSALIA.ControlsLib
         protected override void ValueControl_TextChanged(object sender, EventArgs e)
         {
             base.ValueControl_TextChanged(sender, e);
-            ValueTextChanged?.Invoke(this, EventArgs.Empty);
+            // Values the designer sets while the form is being built raise no event: the form's
+            // handlers may use controls that don't exist yet.
+            if (IsHandleCreated)
+                ValueTextChanged?.Invoke(this, EventArgs.Empty);
         }
     }
 }

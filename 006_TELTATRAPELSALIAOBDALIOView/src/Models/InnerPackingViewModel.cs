@@ -290,7 +290,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         {
             if (this.ArticleItemModel.TransportationProperty.DangerousGoodRoad == null)
                 return 0M;
-            return this.ArticleItemModel.CountOfArticles * this.ArticleItemModel.GetTotalExemptionQuantityValue(1);
+            // The total quantity behind the value already counts the packages.
+            return this.ArticleItemModel.GetTotalExemptionQuantityValue(1);
         }
 
         private bool IsExemptionLimitExceeded()

@@ -529,7 +529,11 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 if (UseExemptionQuantityRule == value) return;
 
                 if (ShippingPaper is ShippingPaperRoad)
+                {
                     (ShippingPaper as ShippingPaperRoad).UseExemptionQuantityRule = value;
+                    // The full ADR flag and the totals follow the rule.
+                    (ShippingPaper as ShippingPaperRoad).SetQuantities();
+                }
 
                 // The sum depends on this flag, so it is announced as well.
                 NotifyPropertyChanged("ExemptionQuantitySum");
