@@ -1,0 +1,67 @@
+Imports System.IO
+Imports TELTATRA.PELSALIA.Base.Client
+Imports TELTATRA.PELSALIA.Base.IO
+Imports TELTATRA.PELSALIA.Base.Regulations
+Imports SimplyShipping
+
+''' <summary>
+''' The wizard's paper as frmLayout, frmDGItems and frmSpecific keep it: the new paper of modPublic,
+''' its items and its specific data written through SimplyShippingIO into the user's CSV files, and
+''' reopened as File › Open (frmShippingPaperList) does.
+''' </summary>
+Public Class ShippingPaperTests
+    Implements IDisposable
+
+    Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "ShippingPaperTests" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        TELTATRA.PELSALIA.Base.ClientDataContext.PersistantData = False
+        ' The user's folder starts as a copy of the default files, as Program makes it.
+        Directory.CreateDirectory(Path.Combine(root, "users", "Admin"))
+        For Each file As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files", "default"), "*.CSV")
+            IO.File.Copy(file, Path.Combine(root, "users", "Admin", Path.GetFileName(file)))
+        Next
+        SimplyShippingIO.UserFolderPath = root
+        AppUser = SimplyShippingIO.GetUser(1)
+        ' As View.Environment.InitializeCoreData sets it, after SimplyShippingIO has loaded the configuration.
+        TELTATRA.PELSALIA.Services.Config.Configuration(Of TELTATRA.PELSALIA.Services.Config.AppConfiguration).GetInstance().CoreDataConnectionString = "Data Source=" & TELTATRA.PELSALIA.Services.InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() & "Source\OBDALIO_CORE.sdf"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(root, True)
+    End Sub
+
+    <Fact>
+    Public Sub SavedMultimodalPaperIsReopenedWithItsItemsAndData()
+        ShippingPaperViewModel = New TELTATRA.PELSALIA.OBDALIO.View.Models.ShippingPaperViewModel(GetNewShippingPaper(TransportMode.Sea, True))
+        ShippingPaperViewModel.Shipper = "Test AG" & vbCrLf & "8000 Zürich"
+        SimplyShippingIO.SetShippingPaper(ShippingPaperViewModel.ShippingPaper, AppUser, False)
+
+        ' frmDGItems: a single packing of 2 × 5 L acetone
+        Dim item As ArticleItem = ArticleItem.GetNew()
+        item.Packaging.Type.Set(PackageCode.Get("4G").PackageType.NameSingular)
+        item.Packaging.UnCode = "4G"
+        item.SetDangerousGood(DangerousGoods.GetList("1090", TransportMode.Sea)(0))
+        item.CountOfArticles = 2
+        item.HazardSubstance.Quantities.NetVolume.Number = 5
+        Assert.Empty(ShippingPaperViewModel.AddArticleItem(item))
+        SimplyShippingIO.SetShippingPaperItem(ShippingPaperViewModel.ShippingPaper.ID, TransportMode.Sea, item, AppUser, 0, True)
+
+        ' frmSpecific
+        ShippingPaperViewModel.Reference = "Auftrag 4711"
+        ShippingPaperViewModel.PortOfDeparture = "Basel"
+        SimplyShippingIO.SetShippingPaper(ShippingPaperViewModel.ShippingPaper, AppUser, True)
+
+        Dim entry As ShippingPaperListEntry = Assert.Single(SimplyShippingIO.GetShippingPaperListEntries(TransportMode.Sea, AppUser))
+        Dim reopened As ShippingPaperSea = Assert.IsType(Of ShippingPaperSea)(GetShippingPaper(entry.ID))
+        Assert.Equal("Test AG" & vbCrLf & "8000 Zürich", reopened.ShipperText)
+        Assert.Equal("Auftrag 4711", reopened.Reference)
+        Assert.Equal("Basel", reopened.PortOfDeparture)
+        Assert.True(reopened.IncludeRoadShipment)
+        Dim reopenedItem As ArticleItem = Assert.Single(reopened.ArticleItems)
+        Assert.Equal("1090", reopenedItem.TransportationProperty.DangerousGoodSea.UnNumber)
+        Assert.Equal(2, reopenedItem.CountOfArticles)
+        Assert.Equal("10" & ChrW(&HA0) & "L", reopenedItem.GetTotalQuantity(TELTATRA.PELSALIA.Base.Common.QuantityType.NetVolume, TransportMode.Sea).ToString())
+    End Sub
+
+End Class
