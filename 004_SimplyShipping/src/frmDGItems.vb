@@ -275,7 +275,7 @@ Public Class frmDGItems
 
                     ' Creating a new overpack is disabled for items whose parent is already an
                     ' overpack.
-                    toolStripMenuItemCreateOverpack.Enabled = Not TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack
+                    toolStripMenuItemCreateOverpack.Enabled = Not If(TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack, False)
 
                     toolStripMenuItemAddToExistingOverpack.Enabled = False
                     ' Only top-level nodes are scanned, so only top-level overpacks are offered.
@@ -299,7 +299,7 @@ Public Class frmDGItems
                 End If
                 ' Removing from an overpack is offered when the selected item's parent is an
                 ' overpack.
-                toolStripMenuItemRemoveOverpack.Enabled = TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack OrElse TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack
+                toolStripMenuItemRemoveOverpack.Enabled = If(TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack OrElse TryCast(treeViewPackingList.SelectedNode.Tag, ArticleItem).ParentArticleItem?.PackageStates(ShippingPaperViewModel.TransportMode) = PackageState.Overpack, False)
             Else
                 ' Content nodes carry an IDangerousGood or no tag, so no overpack action applies.
                 toolStripMenuItemAddArticleItemToOverpack.Enabled = False
