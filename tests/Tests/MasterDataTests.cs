@@ -147,7 +147,7 @@ namespace Tests
             article.HazardSubstance.AggregationState = AggregationState.liquid;
             article.HazardSubstance.RelativeDensity = 0.75m;
             article.HazardSubstance.LowerFlashpoint = -40m;
-            article.HazardSubstance.Quantities.NetVolumeText = "5 l";
+            article.HazardSubstance.Quantities.NetVolumeText = "5 L";
             SimplyShippingIO.SetArticle(article, null);
 
             ArticleItem set = ArticleItem.GetNew();

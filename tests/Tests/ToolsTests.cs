@@ -158,7 +158,7 @@ namespace Tests
                 Assert.Equal(new[] { "UN 1203 BENZIN oder OTTOKRAFTSTOFF, 3, II, (D/E)" }, shown());
 
                 Find<TextBox>(form, "textBoxFilter").Text = "Lithium";
-                Assert.Equal(new[] { "UN 3480", "UN 3481" }, shown().Select(entry => entry.Substring(0, 7)));
+                Assert.Equal(new[] { "UN 3480", "UN 3481", "UN 3090", "UN 3091" }, shown().Select(entry => entry.Substring(0, 7)));
 
                 Find<TextBox>(form, "textBoxFilter").Text = string.Empty;
                 Assert.Equal(TELTATRA.PELSALIA.Base.CoreDataContext.GetInstance().DangerousGoodsRoad.Count(), shown().Length);

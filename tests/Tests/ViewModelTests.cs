@@ -127,7 +127,7 @@ namespace Tests
 
             limits.TransportationRule = "Luft";
             limits.SetArticleItem(Bottle("1203", 2));
-            Assert.Equal("5 l", limits.MaxNetAmount);
+            Assert.Equal("5 L", limits.MaxNetAmount);
             Assert.Equal("353", limits.PackingInstruction);
             Assert.Equal("ca. 2", limits.MaxCountOfArticlesPerPackage);
             Assert.Equal(new[] { "3", "TSU" }, new[] { limits.Label1, limits.Label2 }.Select(label => label.Layout));
