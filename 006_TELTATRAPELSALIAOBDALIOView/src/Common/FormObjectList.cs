@@ -77,6 +77,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
             base.OnLoad(e);
             dataGridViewObjectList.Columns[ID_COLUMN].Visible = false;
             dataGridViewObjectList.Columns[FILTER_COLUMN].Visible = false;
+            // Mono fills the visible columns anew only when a column's size mode changes.
+            dataGridViewObjectList.Columns[ID_COLUMN].AutoSizeMode = DataGridViewAutoSizeColumnMode.None;
             ApplyFilter();
         }
 
