@@ -44,7 +44,7 @@ namespace PELSALIA.ControlsLib
                     return number;
                 return 0;
             }
-            set { if (value != ValueNumber) ValueText = value.ToString(CultureInfo.CurrentCulture); }
+            set { ValueText = value.ToString(CultureInfo.CurrentCulture); }
         }
 
         public char ValuePasswordChar

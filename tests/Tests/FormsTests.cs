@@ -1,0 +1,154 @@
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using TELTATRA.PELSALIA.Base;
+using TELTATRA.PELSALIA.Base.App;
+using TELTATRA.PELSALIA.Base.Client;
+using TELTATRA.PELSALIA.Base.Models;
+using TELTATRA.PELSALIA.Base.Regulations;
+using TELTATRA.PELSALIA.OBDALIO.Data;
+using TELTATRA.PELSALIA.OBDALIO.GUI;
+using TELTATRA.PELSALIA.OBDALIO.View.Common;
+using TELTATRA.PELSALIA.OBDALIO.View.Common.Edit;
+using TELTATRA.PELSALIA.OBDALIO.View.Common.View;
+using TELTATRA.PELSALIA.OBDALIO.View.Tools;
+using TELTATRA.PELSALIA.OBDALIO.View.Wizards;
+using TELTATRA.PELSALIA.OBDALIOControllerFactory;
+using TELTATRA.PELSALIA.Services;
+using TELTATRA.PELSALIA.Services.Config;
+using Xunit;
+
+namespace Tests
+{
+    /// <summary>
+    /// Every form of the View (006) and GUI (002) assemblies, created as its callers create it, on
+    /// the core database and with the client data kept in memory (as SimplyShipping runs them).
+    /// </summary>
+    [Collection("AppConfiguration")]
+    public class FormsTests
+    {
+        static FormsTests()
+        {
+            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+        }
+
+        /// <summary>
+        /// Forms that open only with the work of other branches, and that work. An entry goes once
+        /// that work is merged.
+        /// </summary>
+        private static readonly Dictionary<string, string> Waiting = new Dictionary<string, string>
+        {
+            { "FormArticleItem", "masterdata: index bindings format through their handlers" },
+            { "FormHazardSubstanceItem", "library: a new item has a name" },
+            { "FormQuickShipArticleItem", "library: GetNew skips read-only links" },
+            { "FormUser", "library: Crypto.Decrypt of no password" },
+            { "FormLithiumBatteryInstructionSelector", "library: the battery guide's members" },
+            { "FormLogin", "manager: the client database" },
+            { "FormPackingInstructionAir", "tools: air packing instructions in the core model" },
+        };
+
+        private static DangerousGoodRoad GasolineRoad()
+        {
+            return CoreDataContext.GetInstance().DangerousGoodsRoad.First(dangerousGood => dangerousGood.UnNumber == "1203");
+        }
+
+        private static ArticleItem Gasoline()
+        {
+            ArticleItem articleItem = ArticleItem.GetNew();
+            articleItem.Packaging.Type.Set(PackageCode.Get("4G").PackageType.NameSingular);
+            articleItem.Packaging.UnCode = "4G";
+            articleItem.SetDangerousGood(GasolineRoad(), "");
+            return articleItem;
+        }
+
+        private static readonly Type FormMailing = typeof(FormLicense).Assembly.GetType("TELTATRA.PELSALIA.OBDALIO.View.Common.Edit.FormMailing");
+
+        /// <summary>The forms whose callers pass arguments, with those arguments.</summary>
+        private static readonly Dictionary<Type, Func<Form>> Constructed = new Dictionary<Type, Func<Form>>
+        {
+            { typeof(FormExecuteActionProgressState), () => new FormExecuteActionProgressState("Import") },
+            { typeof(FormObjectList), () => new FormObjectList(DangerousGoods.GetType(TransportMode.Road), 0, "", "") { ShowOkCancelButtons = false, ShowItemDetailsOnDoubleClick = true } },
+            { typeof(FormWebBrowser), () => new FormWebBrowser("html\\transport\\index.html") },
+            { typeof(FormMultilingualText), () => new FormMultilingualText(Client.GetNew().ContactPerson.WorkingTitle) },
+            { typeof(FormCompositePacking), () => new FormCompositePacking(Gasoline(), TransportMode.Road) },
+            { typeof(FormInnerPacking), () => new FormInnerPacking(Gasoline(), TransportMode.Road) },
+            { typeof(FormArticleItemSet), () => new FormArticleItemSet(ArticleItem.GetNew()) },
+            { typeof(FormArticleItem), () => new FormArticleItem(Gasoline(), false) },
+            { typeof(FormLicense), () => new FormLicense { CustomClient = Client.GetNew() } },
+            { typeof(FormClient), () => new FormClient(0) },
+            { typeof(FormPerson), () => new FormPerson(Client.GetNew().ContactPerson.Copy(), true) },
+            { typeof(FormUser), () => new FormUser(0) },
+            { typeof(FormSimpleArticleItem), () => new FormSimpleArticleItem(Gasoline(), TransportMode.Road) },
+            { typeof(FormSinglePacking), () => new FormSinglePacking(Gasoline(), TransportMode.Road, false) },
+            { typeof(FormQuickShipArticleItem), () => new FormQuickShipArticleItem(new QuickShipArticleItem()) },
+            { typeof(FormHazardSubstanceItem), () => new FormHazardSubstanceItem(new HazardSubstanceItem()) },
+            { typeof(FormArticleItemCount), () => new FormArticleItemCount(Gasoline()) },
+            { typeof(FormAddress), () => new FormAddress(0) },
+            { typeof(FormTransportationRule), () => new FormTransportationRule(new TransportationRule()) },
+            { typeof(FormOverpack), () => new FormOverpack(Gasoline(), TransportMode.Road, ShippingPapers.GetNew(TransportMode.Road)) },
+            { FormMailing, () => (Form)Activator.CreateInstance(FormMailing, new OBDALIO_Import(), "Mailing", "Betreff", "Nachricht", null) },
+            { typeof(FormPackingInstructionAir), () => new FormPackingInstructionAir(EntityObject<PackingInstructionAir>.Get(new Dictionary<string, object> { { "Number", "353" } }).ID) },
+            { typeof(FormDangerousGood), () => new FormDangerousGood(GasolineRoad()) },
+            { typeof(FormLimitsAndLabeling), () => new FormLimitsAndLabeling(Gasoline(), new List<TransportationRule> { new TransportationRule { Name = "Standard" } }) },
+            { typeof(FormGlossaryItem), () => new FormGlossaryItem(GlossaryItem.Get("Versandstück")) },
+            { typeof(FormLabel), () => new FormLabel((DangerousGoodLabel)GasolineRoad().LabelList[0]) },
+            { typeof(ImportData), () => new ImportData(FileHandler.LoadTableFromCsvFile(InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "files\\default\\ADRESS.CSV", "DataTable")) },
+            { typeof(FormShippingPaperWizard), () => new FormShippingPaperWizard(ShippingPapers.GetNew(TransportMode.Road)) },
+            { typeof(FormSetupWizard), () => new FormSetupWizard(SetupMode.Installation, false) { HasSignatoryWorkingTitle = false, IsSalesOrderPossible = false } },
+            { typeof(FormWelcome), () => new FormWelcome("SimplyShipping") },
+        };
+
+        /// <summary>Every form type of View and GUI by name, with the way it is created.</summary>
+        public static Dictionary<string, Func<Form>> Forms()
+        {
+            return new[] { typeof(FormLicense).Assembly, typeof(FormWelcome).Assembly }
+                .SelectMany(assembly => assembly.GetTypes())
+                .Where(type => typeof(Form).IsAssignableFrom(type) && !type.IsAbstract)
+                .ToDictionary(type => type.Name, type => Constructed.TryGetValue(type, out Func<Form> create) ? create
+                    : () => (Form)Activator.CreateInstance(type, BindingFlags.CreateInstance | BindingFlags.Public | BindingFlags.Instance | BindingFlags.OptionalParamBinding, null, type.GetConstructors()[0].GetParameters().Select(parameter => Type.Missing).ToArray(), null));
+        }
+
+        [Fact]
+        public void EveryFormIsCreatedShownAndDisposed()
+        {
+            bool persistantData = ClientDataContext.PersistantData;
+            ClientDataContext.PersistantData = false;
+            List<string> failures = new List<string>();
+            ThreadExceptionEventHandler record = (sender, e) => failures.Add(e.Exception.ToString());
+            Application.ThreadException += record;
+            // A dialog that a form opens while it is shown is answered with Cancel.
+            System.Windows.Forms.Timer cancelDialogs = new System.Windows.Forms.Timer { Interval = 100 };
+            cancelDialogs.Tick += (sender, e) => Application.OpenForms.Cast<Form>().Where(open => open.Modal).ToList().ForEach(dialog => dialog.DialogResult = DialogResult.Cancel);
+            cancelDialogs.Start();
+            try
+            {
+                foreach (KeyValuePair<string, Func<Form>> form in Forms().Where(form => !Waiting.ContainsKey(form.Key)))
+                {
+                    try
+                    {
+                        using (Form created = form.Value())
+                        {
+                            created.Show();
+                            Application.DoEvents();
+                        }
+                    }
+                    catch (Exception exception)
+                    {
+                        failures.Add(form.Key + ": " + exception);
+                    }
+                }
+            }
+            finally
+            {
+                ClientDataContext.PersistantData = persistantData;
+                cancelDialogs.Dispose();
+                Application.ThreadException -= record;
+            }
+            Assert.True(failures.Count == 0, string.Join("\n\n", failures));
+        }
+    }
+}
