@@ -43,11 +43,10 @@ namespace Tests
         private static readonly Dictionary<string, string> Waiting = new Dictionary<string, string>
         {
             { "FormArticleItem", "masterdata: index bindings format through their handlers" },
-            { "FormHazardSubstanceItem", "library: a new item has a name" },
             { "FormQuickShipArticleItem", "library: GetNew skips read-only links" },
             { "FormUser", "library: Crypto.Decrypt of no password" },
             { "FormLithiumBatteryInstructionSelector", "library: the battery guide's members" },
-            { "FormLogin", "manager: the client database" },
+            { "FormLogin", "manager: the client database (then made here as ManagerTests make one)" },
             { "FormPackingInstructionAir", "tools: air packing instructions in the core model" },
         };
 
@@ -85,7 +84,7 @@ namespace Tests
             { typeof(FormSimpleArticleItem), () => new FormSimpleArticleItem(Gasoline(), TransportMode.Road) },
             { typeof(FormSinglePacking), () => new FormSinglePacking(Gasoline(), TransportMode.Road, false) },
             { typeof(FormQuickShipArticleItem), () => new FormQuickShipArticleItem(new QuickShipArticleItem()) },
-            { typeof(FormHazardSubstanceItem), () => new FormHazardSubstanceItem(new HazardSubstanceItem()) },
+            { typeof(FormHazardSubstanceItem), () => new FormHazardSubstanceItem(HazardSubstanceItem.GetNew()) },
             { typeof(FormArticleItemCount), () => new FormArticleItemCount(Gasoline()) },
             { typeof(FormAddress), () => new FormAddress(0) },
             { typeof(FormTransportationRule), () => new FormTransportationRule(new TransportationRule()) },

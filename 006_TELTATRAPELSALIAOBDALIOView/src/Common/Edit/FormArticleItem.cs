@@ -525,7 +525,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
 		private void buttonAddHazardSubstanceItem_Click(object sender, EventArgs e)
 		{
-			HazardSubstanceItem hazardSubstanceItem = new HazardSubstanceItem();
+			HazardSubstanceItem hazardSubstanceItem = HazardSubstanceItem.GetNew();
 			FormHazardSubstanceItem form = new FormHazardSubstanceItem(hazardSubstanceItem);
 			if (form.ShowDialog() == DialogResult.OK)
 			{
