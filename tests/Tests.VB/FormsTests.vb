@@ -38,14 +38,6 @@ Public Class FormsTests
         End With
     End Sub
 
-    ''' <summary>
-    ''' Forms that open only with the work of other branches, and that work. An entry goes once that
-    ''' work is merged.
-    ''' </summary>
-    Private Shared ReadOnly Waiting As New Dictionary(Of String, String) From {
-        {NameOf(frmPrintPreview), "papers: the layouts of the shipping papers"},
-        {NameOf(frmShippingPaperList), "papers: no ValueTextChanged while a form is built"}}
-
     ''' <summary>The main window as Program.Main shows it: every other form opens from it.</summary>
     Private Shared Function MainWindow() As frmMain
         If frmMain.MainForm Is Nothing OrElse frmMain.MainForm.IsDisposed Then
@@ -119,7 +111,7 @@ Public Class FormsTests
         Dim cancelDialogs As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler cancelDialogs.Tick, Sub(sender, e) Application.OpenForms.Cast(Of Form).Where(Function(open) open.Modal).ToList().ForEach(Sub(dialog) dialog.DialogResult = DialogResult.Cancel)
         cancelDialogs.Start()
-        For Each form In Forms().Where(Function(entry) Not Waiting.ContainsKey(entry.Key))
+        For Each form In Forms()
             Try
                 Using created As Form = form.Value.Invoke()
                     created.Show()

@@ -48,7 +48,7 @@ Public Class StartTests
                                        timer.Stop()
                                        AppDomain.CurrentDomain.SetData("title", main.Text)
                                        AppDomain.CurrentDomain.SetData("createEnabled", selection.ButtonCreateShippingPaperAdr.Enabled.ToString())
-                                       AppDomain.CurrentDomain.SetData("seeded", String.Join(",", Directory.GetFiles(PATH_FILES_USER).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name)))
+                                       AppDomain.CurrentDomain.SetData("seeded", String.Join(",", Directory.GetFiles(PATH_FILES_USER, "*.CSV").Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name)))
                                        main.Close()
                                    End If
                                End Sub

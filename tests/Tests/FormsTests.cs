@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.IO;
 using System.Linq;
 using System.Reflection;
 using System.Threading;
@@ -36,20 +37,6 @@ namespace Tests
             Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
         }
 
-        /// <summary>
-        /// Forms that open only with the work of other branches, and that work. An entry goes once
-        /// that work is merged.
-        /// </summary>
-        private static readonly Dictionary<string, string> Waiting = new Dictionary<string, string>
-        {
-            { "FormArticleItem", "masterdata: index bindings format through their handlers" },
-            { "FormQuickShipArticleItem", "library: GetNew skips read-only links" },
-            { "FormUser", "library: Crypto.Decrypt of no password" },
-            { "FormLithiumBatteryInstructionSelector", "library: the battery guide's members" },
-            { "FormLogin", "manager: the client database (then made here as ManagerTests make one)" },
-            { "FormPackingInstructionAir", "tools: air packing instructions in the core model" },
-        };
-
         private static DangerousGoodRoad GasolineRoad()
         {
             return CoreDataContext.GetInstance().DangerousGoodsRoad.First(dangerousGood => dangerousGood.UnNumber == "1203");
@@ -64,12 +51,20 @@ namespace Tests
             return articleItem;
         }
 
+        /// <summary>The users of FormLogin are in the client database, as the manager program keeps it.</summary>
+        private static void ClientDatabase()
+        {
+            Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString = "Data Source=" + Path.Combine(Path.GetTempPath(), "dgforms_" + Guid.NewGuid().ToString("N") + ".sdf");
+            ClientDataContext.Refresh();
+        }
+
         private static readonly Type FormMailing = typeof(FormLicense).Assembly.GetType("TELTATRA.PELSALIA.OBDALIO.View.Common.Edit.FormMailing");
 
         /// <summary>The forms whose callers pass arguments, with those arguments.</summary>
         private static readonly Dictionary<Type, Func<Form>> Constructed = new Dictionary<Type, Func<Form>>
         {
             { typeof(FormExecuteActionProgressState), () => new FormExecuteActionProgressState("Import") },
+            { typeof(FormLogin), () => { ClientDatabase(); return new FormLogin(); } },
             { typeof(FormObjectList), () => new FormObjectList(DangerousGoods.GetType(TransportMode.Road), 0, "", "") { ShowOkCancelButtons = false, ShowItemDetailsOnDoubleClick = true } },
             { typeof(FormWebBrowser), () => new FormWebBrowser("html\\transport\\index.html") },
             { typeof(FormMultilingualText), () => new FormMultilingualText(Client.GetNew().ContactPerson.WorkingTitle) },
@@ -116,6 +111,8 @@ namespace Tests
         {
             bool persistantData = ClientDataContext.PersistantData;
             ClientDataContext.PersistantData = false;
+            // No client is chosen, as when SimplyShipping runs the forms (a manager start chooses one).
+            TELTATRA.PELSALIA.OBDALIO.View.Properties.Settings.Default.CurrentClientId = 0;
             List<string> failures = new List<string>();
             ThreadExceptionEventHandler record = (sender, e) => failures.Add(e.Exception.ToString());
             Application.ThreadException += record;
@@ -125,7 +122,7 @@ namespace Tests
             cancelDialogs.Start();
             try
             {
-                foreach (KeyValuePair<string, Func<Form>> form in Forms().Where(form => !Waiting.ContainsKey(form.Key)))
+                foreach (KeyValuePair<string, Func<Form>> form in Forms())
                 {
                     try
                     {

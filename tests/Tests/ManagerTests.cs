@@ -52,6 +52,7 @@ namespace Tests
         {
             // The start keeps its configuration and client database under local application data.
             System.Environment.SetEnvironmentVariable("XDG_DATA_HOME", folder);
+            TELTATRA.PELSALIA.OBDALIO.View.Environment.APPLICATION_DEFAULT_DATA_DIRECTORY = folder;
 
             using (FormDangerousGoodsManager form = Program.Start())
             {
