@@ -168,8 +168,8 @@ Public Class frmDGItems
                     If createSelection = FormSetPackageType.CreatePackageSelection.CreateCompositePacking Then
                         packingDialogResult = (New FormCompositePacking(ArticleItem, ShippingPaperViewModel.TransportMode) With {.CustomArticleSelectionForm = New frmArticleList(0)}).ShowDialog
                     ElseIf createSelection = FormSetPackageType.CreatePackageSelection.CreateOuterPacking Then
-                        ' Outer packings start with limited quantity switched off.
-                        ArticleItem.SetUseQuantityRule(QuantityRule.Limited, False)
+                        ' Limited quantity packings start with excepted quantity switched off.
+                        ArticleItem.SetUseQuantityRule(QuantityRule.Excepted, False)
 
                         packingDialogResult = (New FormCompositePacking(ArticleItem, ShippingPaperViewModel.TransportMode) With {.CustomArticleSelectionForm = New frmArticleList(0)}).ShowDialog
                     ElseIf createSelection = FormSetPackageType.CreatePackageSelection.CreateSinglePacking Then

@@ -3,6 +3,8 @@ Imports TELTATRA.PELSALIA.Base.Client
 Imports TELTATRA.PELSALIA.Base.IO
 Imports TELTATRA.PELSALIA.Base.Regulations
 Imports SimplyShipping
+Imports TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
+Imports TELTATRA.PELSALIA.OBDALIO.View.Common
 
 ''' <summary>
 ''' The wizard's paper as frmLayout, frmDGItems and frmSpecific keep it: the new paper of modPublic,
@@ -62,6 +64,49 @@ Public Class ShippingPaperTests
         Assert.Equal("1090", reopenedItem.TransportationProperty.DangerousGoodSea.UnNumber)
         Assert.Equal(2, reopenedItem.CountOfArticles)
         Assert.Equal("10" & ChrW(&HA0) & "L", reopenedItem.GetTotalQuantity(TELTATRA.PELSALIA.Base.Common.QuantityType.NetVolume, TransportMode.Sea).ToString())
+    End Sub
+
+    ''' <summary>
+    ''' frmDGItems › Add › "Begrenzte Mengen (LQ)": the composite packing dialog confirms benzine in
+    ''' an inner packaging of 1 L (the limited quantity of UN 1203) and refuses 2 L.
+    ''' </summary>
+    <Fact>
+    Public Sub LimitedQuantityPackingIsConfirmedWithinItsLimitOnly()
+        ShippingPaperViewModel = New TELTATRA.PELSALIA.OBDALIO.View.Models.ShippingPaperViewModel(GetNewShippingPaper(TransportMode.Road, False))
+        Dim Settings As SimplyShipping.My.MySettings = SimplyShipping.My.Settings
+        Dim Saved As Object() = {Settings.ShowAddPackingListItemSelection, Settings.AddPackingListItemSelectionDefault}
+        Settings.ShowAddPackingListItemSelection = False
+        Settings.AddPackingListItemSelectionDefault = FormSetPackageType.CreatePackageSelection.NewLimitedQuantityPacking
+        Dim Bottle As ArticleItem = ArticleItem.GetNew()
+        Bottle.SetDangerousGood(DangerousGoods.GetList("1203", TransportMode.Road)(0))
+        Bottle.HazardSubstance.Quantities.NetVolume.Number = 1
+        Dim OkEnabled As New List(Of Boolean)
+        Using Timer As New Timer With {.Interval = 100}
+            AddHandler Timer.Tick, Sub()
+                                       Dim Packing As FormCompositePacking = Application.OpenForms.OfType(Of FormCompositePacking)().FirstOrDefault()
+                                       ' The dialog opens the dangerous goods list for its first inner packaging: the bottle is added instead.
+                                       If Application.OpenForms.OfType(Of FormObjectList)().Any() Then
+                                           Application.OpenForms.OfType(Of FormObjectList)().First().Close()
+                                       ElseIf Packing IsNot Nothing AndAlso OkEnabled.Count = 0 Then
+                                           Dim Model As Object = GetType(FormCompositePacking).GetField("compositePackingViewModel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Packing)
+                                           Dim Ok As Button = GetType(FormCompositePacking).GetField("buttonOk", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Packing)
+                                           Model.AddChildArticleItem(Bottle)
+                                           OkEnabled.Add(Ok.Enabled)
+                                           Bottle.HazardSubstance.Quantities.NetVolume.Number = 2
+                                           OkEnabled.Add(Ok.Enabled)
+                                           Packing.Close()
+                                       End If
+                                   End Sub
+            Timer.Start()
+            Try
+                GetType(frmDGItems).GetMethod("ButtonNewPackingListItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New frmDGItems(), {Nothing, EventArgs.Empty})
+            Finally
+                Settings.ShowAddPackingListItemSelection = CBool(Saved(0))
+                Settings.AddPackingListItemSelectionDefault = CInt(Saved(1))
+            End Try
+        End Using
+        Assert.Equal({True, False}, OkEnabled)
+        Assert.Empty(ShippingPaperViewModel.ShippingPaper.ArticleItems)
     End Sub
 
 End Class

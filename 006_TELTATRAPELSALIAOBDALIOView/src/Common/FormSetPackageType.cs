@@ -18,12 +18,13 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
             NewLimitedQuantityPacking,
             NewSinglePacking,
             NewCompositePacking,
-            // Names the SimplyShipping program uses. It opens the composite packing dialog for
-            // the last three, with limited quantity off (excepted quantity packing), with both
-            // rules on (limited quantity packing), or with both rules off (full composite packing).
+            // Names the SimplyShipping program uses, in the order of its branches. It opens the
+            // composite packing dialog with both rules on (excepted quantity packing), with
+            // excepted quantity off (limited quantity packing), or with both rules off (full
+            // composite packing), the flags CompositePackingViewModel reads.
             CreatePackageFromArticleData = FromArticleData,
-            CreateOuterPacking = NewExceptedQuantityPacking,
-            CreateCompositePacking = NewLimitedQuantityPacking,
+            CreateCompositePacking = NewExceptedQuantityPacking,
+            CreateOuterPacking = NewLimitedQuantityPacking,
             CreateSinglePacking = NewSinglePacking,
             CreateOverpack = NewCompositePacking
         }
