@@ -8,7 +8,7 @@ Imports TELTATRA.PELSALIA.Base.IO
 Public Class MasterDataTests
     Implements IDisposable
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "masterdata_vb_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly folder As String = Start.NewFolder()
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(folder, "files", "default"))

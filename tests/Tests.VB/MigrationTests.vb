@@ -1,6 +1,5 @@
 Imports System.IO
 Imports TELTATRA.PELSALIA.OBDALIO.Data
-Imports TELTATRA.PELSALIA.Services
 
 ''' <summary>
 ''' SimplyShipping.exe -repair: Update.Migrate rewrites the CSV tables of the default folder and of each user folder.
@@ -8,10 +7,10 @@ Imports TELTATRA.PELSALIA.Services
 Public Class MigrationTests
     Implements IDisposable
 
-    Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "sstests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Root As String = Start.NewFolder()
 
     Public Sub New()
-        TELTATRA.PELSALIA.Services.Config.Configuration(Of TELTATRA.PELSALIA.Services.Config.AppConfiguration).GetInstance().CoreDataConnectionString = "Data Source=" & InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() & "Source\OBDALIO_CORE.sdf"
+        Start.CoreData()
         Directory.CreateDirectory(Path.Combine(Root, "default"))
         For Each DefaultFile As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files", "default"))
             File.Copy(DefaultFile, Path.Combine(Root, "default", Path.GetFileName(DefaultFile)))

@@ -14,7 +14,7 @@ Imports TELTATRA.PELSALIA.OBDALIO.View.Common
 Public Class ShippingPaperTests
     Implements IDisposable
 
-    Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "ShippingPaperTests" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly root As String = Start.NewFolder()
 
     Public Sub New()
         TELTATRA.PELSALIA.Base.ClientDataContext.PersistantData = False
@@ -26,7 +26,7 @@ Public Class ShippingPaperTests
         SimplyShippingIO.UserFolderPath = root
         AppUser = SimplyShippingIO.GetUser(1)
         ' As View.Environment.InitializeCoreData sets it, after SimplyShippingIO has loaded the configuration.
-        TELTATRA.PELSALIA.Services.Config.Configuration(Of TELTATRA.PELSALIA.Services.Config.AppConfiguration).GetInstance().CoreDataConnectionString = "Data Source=" & TELTATRA.PELSALIA.Services.InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() & "Source\OBDALIO_CORE.sdf"
+        Start.CoreData()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

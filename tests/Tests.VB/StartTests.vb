@@ -91,7 +91,7 @@ Public Class StartTests
     ''' </summary>
     <Fact>
     Public Sub LoginChecksThePasswordStoredInUserCsv()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "dgtests_" & Guid.NewGuid().ToString("N"))
+        Dim folder As String = Start.NewFolder()
         Dim installFolder As String = SimplyShippingIO.InstallFolderPath
         Dim persistantData As Boolean = TELTATRA.PELSALIA.Base.ClientDataContext.PersistantData
         Dim messages As Integer = 0

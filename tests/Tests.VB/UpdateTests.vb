@@ -11,7 +11,7 @@ Imports TELTATRA.PELSALIA.Services.Config
 Public Class UpdateTests
     Implements IDisposable
 
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "dgtests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Folder As String = Start.NewFolder()
     Private ReadOnly VersionFolder As String
     Private ReadOnly ServerUrl As String = $"http://127.0.0.1:{GetFreePort()}/"
     Private ReadOnly Listener As New HttpListener()
