@@ -4,8 +4,6 @@ using System.Linq;
 using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -20,8 +18,7 @@ namespace Tests
     {
         public CoreDataTests()
         {
-            // As View/Environment.cs InitializeCoreData sets it, with the Windows separator.
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         private static string[] Layouts(IDangerousGood DangerousGood)

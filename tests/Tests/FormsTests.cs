@@ -34,7 +34,7 @@ namespace Tests
     {
         static FormsTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         private static DangerousGoodRoad GasolineRoad()

@@ -11,7 +11,6 @@ using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.Base.Templates;
 using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using TELTATRA.PELSALIA.Services.HTML;
 using TELTATRA.PELSALIA.Services.Web;
 using Xunit;
@@ -210,7 +209,7 @@ namespace Tests
     {
         public LabelRequestTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         [Fact]

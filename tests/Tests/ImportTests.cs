@@ -12,8 +12,6 @@ using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.IO;
 using TELTATRA.PELSALIA.OBDALIO.Data;
 using TELTATRA.PELSALIA.OBDALIO.View.Tools;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -31,7 +29,7 @@ namespace Tests
 
         public ImportTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
             ClientDataContext.PersistantData = false;
             Directory.CreateDirectory(Path.Combine(folder, "files", "default"));
             SimplyShippingIO.InstallFolderPath = folder;

@@ -5,7 +5,6 @@ using TELTATRA.PELSALIA.Base.Models;
 using TELTATRA.PELSALIA.Base.Templates;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
 using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -19,7 +18,7 @@ namespace Tests
     {
         public LibraryFormsTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         /// <summary>

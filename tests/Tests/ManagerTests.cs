@@ -5,7 +5,6 @@ using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.GUI;
-using TELTATRA.PELSALIA.Services;
 using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 using static TELTATRA.PELSALIA.OBDALIO.View.Environment;
@@ -30,7 +29,7 @@ namespace Tests
         public void ArticleSavedThroughClientDataContextIsReadBack()
         {
             Directory.CreateDirectory(folder);
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
             Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString = "Data Source=" + folder + "\\articles.sdf";
             ClientDataContext.Refresh();
 

@@ -6,8 +6,6 @@ using TELTATRA.PELSALIA.Base.App;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.IO;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -36,7 +34,7 @@ namespace Tests
                 File.Copy(file, Path.Combine(defaultFolder, Path.GetFileName(file)));
                 File.Copy(file, Path.Combine(userFolder, Path.GetFileName(file)));
             }
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
             ClientDataContext.PersistantData = false;
             SimplyShippingIO.InstallFolderPath = folder;
             SimplyShippingIO.UserFolderPath = folder;

@@ -5,8 +5,6 @@ using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 using State = TELTATRA.PELSALIA.Base.Regulations.ExemptionQuantityCalculator.ExemptionQuantityState;
 
@@ -21,7 +19,7 @@ namespace Tests
     {
         public RegulationRuleTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         /// <summary>

@@ -7,8 +7,6 @@ using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using UglyToad.PdfPig;
 using Xunit;
 
@@ -26,7 +24,7 @@ namespace Tests
 
         public ShippingPaperTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
             ClientDataContext.PersistantData = false;
             Directory.CreateDirectory(folder);
         }

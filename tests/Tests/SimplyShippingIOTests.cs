@@ -6,8 +6,6 @@ using TELTATRA.PELSALIA.Base.App;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.IO;
 using TELTATRA.PELSALIA.Base.Regulations;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -23,7 +21,7 @@ namespace Tests
 
         public SimplyShippingIOTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
             ClientDataContext.PersistantData = false;
             SimplyShippingIO.InstallFolderPath = folder;
             SimplyShippingIO.UserFolderPath = folder;

@@ -13,7 +13,6 @@ using TELTATRA.PELSALIA.OBDALIO.View.Common;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
 using TELTATRA.PELSALIA.OBDALIO.View.Tools;
 using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using TELTATRA.PELSALIA.Services.HTML;
 using Xunit;
 using ExemptionQuantityState = TELTATRA.PELSALIA.Base.Regulations.ExemptionQuantityCalculator.ExemptionQuantityState;
@@ -29,7 +28,7 @@ namespace Tests
     {
         public ToolsTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         private static T Find<T>(Form Form, string Name) where T : Control

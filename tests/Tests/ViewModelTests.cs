@@ -8,8 +8,6 @@ using TELTATRA.PELSALIA.Base.Common;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.View.Controls;
 using TELTATRA.PELSALIA.OBDALIO.View.Models;
-using TELTATRA.PELSALIA.Services;
-using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 
 namespace Tests
@@ -22,7 +20,7 @@ namespace Tests
     {
         public ViewModelTests()
         {
-            Configuration<AppConfiguration>.GetInstance().CoreDataConnectionString = "Data Source=" + InstallationInfo.GetCurrentDomainBaseDirectoryWithEndingBackslash() + "Source\\OBDALIO_CORE.sdf";
+            Start.CoreData();
         }
 
         private static ArticleItem Bottle(string UnNumber, decimal Litres)
