@@ -34,9 +34,7 @@ namespace TELTATRA.PELSALIA.Services.HTML
         /// </summary>
         public static void SaveHtmlDocumentAsPdf(HtmlDocument HtmlDocument, string Filename)
         {
-            // PDFsharp finds no fonts of its own off Windows; the fallback may be set only once.
-            if (PdfSharp.Fonts.GlobalFontSettings.FontResolver == null && PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver == null)
-                PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver = new PdfSharp.Snippets.Font.FailsafeFontResolver();
+            PDF.PdfCreator.SetFallbackFontResolver();
             var writer = new PdfWriter();
             writer.Write(HtmlDocument.DocumentNode.SelectSingleNode("//body") ?? HtmlDocument.DocumentNode);
             writer.Document.Save(Filename);

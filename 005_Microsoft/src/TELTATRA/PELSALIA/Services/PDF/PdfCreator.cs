@@ -25,11 +25,16 @@ namespace TELTATRA.PELSALIA.Services.PDF
 
         public PdfDocument PdfDocument { get; set; }
 
+        static PdfCreator()
+        {
+            SetFallbackFontResolver();
+        }
+
         /// <summary>
         /// Where the system has no fonts for PDFsharp (Linux), its fail-safe resolver serves every
         /// family. It may be set only once, before the first font is made.
         /// </summary>
-        static PdfCreator()
+        internal static void SetFallbackFontResolver()
         {
             if (GlobalFontSettings.FallbackFontResolver == null)
                 GlobalFontSettings.FallbackFontResolver = new PdfSharp.Snippets.Font.FailsafeFontResolver();
