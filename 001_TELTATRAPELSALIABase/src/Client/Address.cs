@@ -123,7 +123,10 @@ namespace TELTATRA.PELSALIA.Base.Client
             return JoinParts(System.Environment.NewLine, Lines);
         }
 
-        private static string JoinParts(string Separator, params string[] Parts)
+        /// <summary>
+        /// The non-empty parts, trimmed, joined by the separator (also for Person).
+        /// </summary>
+        internal static string JoinParts(string Separator, params string[] Parts)
         {
             return String.Join(Separator, Parts.Where(part => !String.IsNullOrWhiteSpace(part)).Select(part => part.Trim()));
         }

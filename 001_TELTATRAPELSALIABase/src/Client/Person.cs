@@ -1,6 +1,5 @@
 using System;
 using System.ComponentModel.DataAnnotations.Schema;
-using System.Linq;
 using TELTATRA.PELSALIA.Base.Common;
 
 namespace TELTATRA.PELSALIA.Base.Client
@@ -130,22 +129,17 @@ namespace TELTATRA.PELSALIA.Base.Client
         [NotMapped]
         public string TitleAndName
         {
-            get { return JoinParts(" ", Title, Forename, Name); }
+            get { return Address.JoinParts(" ", Title, Forename, Name); }
         }
 
         [NotMapped]
         public string FullPersonData
         {
-            get { return JoinParts(System.Environment.NewLine, TitleAndName, PhoneNumber, MobileNumber, FaxNumber, EmailAddress); }
+            get { return Address.JoinParts(System.Environment.NewLine, TitleAndName, PhoneNumber, MobileNumber, FaxNumber, EmailAddress); }
         }
 
         #endregion
         #region Methods
-
-        private static string JoinParts(string Separator, params string[] Parts)
-        {
-            return String.Join(Separator, Parts.Where(part => !String.IsNullOrWhiteSpace(part)).Select(part => part.Trim()));
-        }
 
         private void NotifyNameChanged(string PropertyName)
         {
