@@ -14,9 +14,7 @@ namespace PdfiumViewer
     public enum PdfPrintMode
     {
         /// <summary>The page fills the whole paper; what lies under the printer's margins is cut.</summary>
-        CutMargin,
-        /// <summary>The page is shrunk to fit inside the margins.</summary>
-        ShrinkToMargin
+        CutMargin
     }
 
     public interface IPdfDocument : IDisposable
@@ -105,7 +103,7 @@ namespace PdfiumViewer
 
         public PrintDocument CreatePrintDocument(PdfPrintMode printMode)
         {
-            return new PdfPrintDocument(this, printMode);
+            return new PdfPrintDocument(this);
         }
 
         public void Dispose()
@@ -121,19 +119,17 @@ namespace PdfiumViewer
 
     /// <summary>
     /// Prints the pages of a document (all, or the range chosen in the print dialog), each page
-    /// rendered for the printer's resolution and fitted to the paper as it is set.
+    /// rendered for the printer's resolution and fitted to the whole paper (PdfPrintMode.CutMargin).
     /// </summary>
     internal class PdfPrintDocument : PrintDocument
     {
         private readonly IPdfDocument document;
-        private readonly PdfPrintMode printMode;
         private int currentPage;
         private int lastPage;
 
-        public PdfPrintDocument(IPdfDocument document, PdfPrintMode printMode)
+        public PdfPrintDocument(IPdfDocument document)
         {
             this.document = document;
-            this.printMode = printMode;
         }
 
         protected override void OnBeginPrint(PrintEventArgs e)
@@ -159,9 +155,7 @@ namespace PdfiumViewer
 
             // Bounds are in 1/100 inch; the page is fitted into them keeping its proportions.
             SizeF pageSize = document.PageSizes[currentPage];
-            RectangleF area = printMode == PdfPrintMode.ShrinkToMargin
-                ? e.MarginBounds
-                : new RectangleF(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, e.PageBounds.Width, e.PageBounds.Height);
+            RectangleF area = new RectangleF(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY, e.PageBounds.Width, e.PageBounds.Height);
             float scale = Math.Min(area.Width / pageSize.Width, area.Height / pageSize.Height);
             RectangleF target = new RectangleF(area.X, area.Y, pageSize.Width * scale, pageSize.Height * scale);
 

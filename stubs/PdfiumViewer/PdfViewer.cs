@@ -7,11 +7,10 @@ namespace PdfiumViewer
     using System.Drawing;
     using System.Windows.Forms;
 
+    /// <summary>The page width fills the visible area.</summary>
     public enum PdfViewerZoomMode
     {
-        FitHeight,
-        FitWidth,
-        FitBest
+        FitWidth
     }
 
     public class PdfViewer : UserControl
@@ -30,17 +29,13 @@ namespace PdfiumViewer
             set { Renderer.Document = value; }
         }
 
-        public PdfViewerZoomMode ZoomMode
-        {
-            get { return Renderer.ZoomMode; }
-            set { Renderer.ZoomMode = value; }
-        }
+        public PdfViewerZoomMode ZoomMode { get; set; } = PdfViewerZoomMode.FitWidth;
 
         public PdfPrintMode DefaultPrintMode { get; set; } = PdfPrintMode.CutMargin;
     }
 
     /// <summary>
-    /// Shows the pages scaled by ZoomMode to the visible area, rendering each page when it comes
+    /// Shows the pages scaled to the width of the visible area, rendering each page when it comes
     /// into view and again when the scale changes.
     /// </summary>
     public class PdfRenderer : ScrollableControl
@@ -48,7 +43,6 @@ namespace PdfiumViewer
         private const int Gap = 8;
 
         private IPdfDocument document;
-        private PdfViewerZoomMode zoomMode = PdfViewerZoomMode.FitWidth;
         private readonly Dictionary<int, Image> pageImages = new Dictionary<int, Image>();
         private List<Rectangle> pageBounds = new List<Rectangle>();
 
@@ -66,19 +60,13 @@ namespace PdfiumViewer
             set { document = value; AutoScrollPosition = Point.Empty; Relayout(); }
         }
 
-        public PdfViewerZoomMode ZoomMode
-        {
-            get { return zoomMode; }
-            set { zoomMode = value; Relayout(); }
-        }
-
         private void Relayout()
         {
             ClearPageImages();
             Size total;
             pageBounds = LayoutPages(ClientSize.Width, out total);
             // Pages taller than the area bring the vertical scroll bar, which takes its width.
-            if ((total.Height > ClientSize.Height) && (zoomMode != PdfViewerZoomMode.FitHeight))
+            if (total.Height > ClientSize.Height)
                 pageBounds = LayoutPages(ClientSize.Width - SystemInformation.VerticalScrollBarWidth, out total);
             AutoScrollMinSize = total;
             Invalidate();
@@ -93,11 +81,7 @@ namespace PdfiumViewer
             {
                 foreach (SizeF size in document.PageSizes)
                 {
-                    float scaleWidth = (areaWidth - 2 * Gap) / size.Width;
-                    float scaleHeight = (ClientSize.Height - 2 * Gap) / size.Height;
-                    float scale = zoomMode == PdfViewerZoomMode.FitWidth ? scaleWidth
-                        : zoomMode == PdfViewerZoomMode.FitHeight ? scaleHeight
-                        : Math.Min(scaleWidth, scaleHeight);
+                    float scale = (areaWidth - 2 * Gap) / size.Width;
                     Size pageSize = new Size(Math.Max(1, (int)(size.Width * scale)), Math.Max(1, (int)(size.Height * scale)));
                     bounds.Add(new Rectangle(Math.Max(Gap, (areaWidth - pageSize.Width) / 2), y, pageSize.Width, pageSize.Height));
                     y += pageSize.Height + Gap;
