@@ -3,7 +3,7 @@ namespace TELTATRA.PELSALIA.App.Security
     using System;
     using System.IO;
     using System.Reflection;
-    using System.Xml.Serialization;
+    using TELTATRA.PELSALIA.OBDALIO.Data;
 
     /// <summary>
     /// The program's licence, one instance shared through GetInstance. A paid licence type is in
@@ -92,8 +92,7 @@ namespace TELTATRA.PELSALIA.App.Security
         {
             instance = License ?? new License();
             if (licenseDirectory != string.Empty)
-                using (FileStream stream = File.Create(Path.Combine(licenseDirectory, LICENSE_FILENAME)))
-                    new XmlSerializer(typeof(License)).Serialize(stream, instance);
+                XmlHandler.WriteObjectToXML(Path.Combine(licenseDirectory, LICENSE_FILENAME), instance);
         }
 
         /// <summary>
@@ -114,10 +113,7 @@ namespace TELTATRA.PELSALIA.App.Security
         /// </summary>
         public static License LoadFromXml(string FileName)
         {
-            using (FileStream stream = File.OpenRead(FileName))
-            {
-                return (License)new XmlSerializer(typeof(License)).Deserialize(stream);
-            }
+            return XmlHandler.ReadObjectFromXML<License>(FileName);
         }
 
         public License GetCopy()
