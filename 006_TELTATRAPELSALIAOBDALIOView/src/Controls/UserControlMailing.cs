@@ -38,7 +38,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
             this.Tour = Tour;
         }
 
-        public string[] Receivers
+        private string[] Receivers
         {
             get { return textBoxReceivers.Text.Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries).Select(receiver => receiver.Trim()).Where(receiver => receiver.Length > 0).ToArray(); }
         }
