@@ -6,7 +6,6 @@ namespace Microsoft.WindowsAPICodePack.Dialogs
 
     public enum CommonFileDialogResult
     {
-        None = 0,
         Ok = 1,
         Cancel = 2
     }

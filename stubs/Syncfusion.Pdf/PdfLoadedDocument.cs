@@ -34,11 +34,6 @@ namespace Syncfusion.Pdf.Parsing
             get { return pages.Count; }
         }
 
-        public PdfPageBase this[int Index]
-        {
-            get { return pages[Index]; }
-        }
-
         public IEnumerator<PdfPageBase> GetEnumerator()
         {
             return pages.GetEnumerator();
