@@ -619,7 +619,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click(object sender, EventArgs e)
         {
             DialogResult = DialogResult.OK;
-            Close();
         }
 
         private void FormCompositePacking_FormClosing(object sender, FormClosingEventArgs e)

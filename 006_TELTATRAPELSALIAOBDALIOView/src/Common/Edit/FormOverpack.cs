@@ -77,7 +77,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click( object sender, EventArgs e )
         {
             this.DialogResult = DialogResult.OK;
-            this.Close();
         }
 
         private void FormOverpack_FormClosing( object sender, FormClosingEventArgs e )

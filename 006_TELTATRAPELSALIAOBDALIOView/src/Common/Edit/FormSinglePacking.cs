@@ -550,7 +550,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click(object sender, EventArgs e)
         {
             this.DialogResult = DialogResult.OK;
-            this.Close();
         }
 
         /// <summary>
