@@ -25,7 +25,8 @@ namespace TELTATRA.PELSALIA.Services.PDF
             }
             else
             {
-                startInfo = new ProcessStartInfo("lp", "-d \"" + PrinterName + "\" \"" + FileName + "\"")
+                // lp reads the path itself, so the program's Windows separators become '/'.
+                startInfo = new ProcessStartInfo("lp", "-d \"" + PrinterName + "\" \"" + FileName.Replace('\\', '/') + "\"")
                 {
                     UseShellExecute = false,
                     CreateNoWindow = true
