@@ -89,13 +89,15 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
             }
         }
 
-        private class ChangedEvent : EventDescriptor
+        /// <summary>
+        /// A "[Property]Changed" EventHandler event of one property of a component type.
+        /// </summary>
+        private abstract class PropertyEvent : EventDescriptor
         {
-            private static readonly ConditionalWeakTable<object, List<Tuple<string, Delegate, PropertyChangedEventHandler>>> handlers = new ConditionalWeakTable<object, List<Tuple<string, Delegate, PropertyChangedEventHandler>>>();
             private readonly Type componentType;
-            private readonly string propertyName;
+            protected readonly string propertyName;
 
-            public ChangedEvent(Type ComponentType, string PropertyName) : base(PropertyName + "Changed", null)
+            protected PropertyEvent(Type ComponentType, string PropertyName) : base(PropertyName + "Changed", null)
             {
                 componentType = ComponentType;
                 propertyName = PropertyName;
@@ -106,6 +108,15 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
             public override Type EventType => typeof(EventHandler);
 
             public override bool IsMulticast => true;
+        }
+
+        private class ChangedEvent : PropertyEvent
+        {
+            private static readonly ConditionalWeakTable<object, List<Tuple<string, Delegate, PropertyChangedEventHandler>>> handlers = new ConditionalWeakTable<object, List<Tuple<string, Delegate, PropertyChangedEventHandler>>>();
+
+            public ChangedEvent(Type ComponentType, string PropertyName) : base(ComponentType, PropertyName)
+            {
+            }
 
             public override void AddEventHandler(object Component, Delegate Value)
             {
@@ -169,7 +180,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
         /// "[Property]Changed" of a plain object, raised by WritingProperty. A write made while the
         /// object's handlers run (a refreshed control writing back) raises nothing again.
         /// </summary>
-        private class WrittenEvent : EventDescriptor
+        private class WrittenEvent : PropertyEvent
         {
             private class Listeners
             {
@@ -178,20 +189,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Controls
             }
 
             private static readonly ConditionalWeakTable<object, Listeners> listeners = new ConditionalWeakTable<object, Listeners>();
-            private readonly Type componentType;
-            private readonly string propertyName;
 
-            public WrittenEvent(Type ComponentType, string PropertyName) : base(PropertyName + "Changed", null)
+            public WrittenEvent(Type ComponentType, string PropertyName) : base(ComponentType, PropertyName)
             {
-                componentType = ComponentType;
-                propertyName = PropertyName;
             }
-
-            public override Type ComponentType => componentType;
-
-            public override Type EventType => typeof(EventHandler);
-
-            public override bool IsMulticast => true;
 
             public override void AddEventHandler(object Component, Delegate Value)
             {
