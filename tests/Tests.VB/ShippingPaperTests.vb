@@ -109,4 +109,23 @@ Public Class ShippingPaperTests
         Assert.Empty(ShippingPaperViewModel.ShippingPaper.ArticleItems)
     End Sub
 
+    ''' <summary>
+    ''' frmSpecific: a road paper is made in German (paper language 0, saved as its two-letter code),
+    ''' a sea paper in English (paper language 1).
+    ''' </summary>
+    <Fact>
+    Public Sub PaperLanguageIsGermanByRoadAndEnglishBySea()
+        Dim Languages As New List(Of String)
+        For Each Mode As TransportMode In {TransportMode.Road, TransportMode.Sea}
+            ShippingPaperViewModel = New TELTATRA.PELSALIA.OBDALIO.View.Models.ShippingPaperViewModel(GetNewShippingPaper(Mode, False))
+            Using Form As New frmSpecific()
+                Form.Show()
+                Form.SaveDataToDatabase()
+                Languages.Add(Form.ComboDataIOShippingPaperLanguage.ValueText)
+            End Using
+        Next
+        Assert.Equal({"DE|Deutsch", "EN|English"}, Languages)
+        Assert.Equal("de", TELTATRA.PELSALIA.Base.Client.ShippingPaperLayout.CustomTwoLetterLanguageCode)
+    End Sub
+
 End Class
