@@ -146,5 +146,33 @@ namespace Tests
             }
             Assert.True(failures.Count == 0, string.Join("\n\n", failures));
         }
+
+        [Fact]
+        public void SetupSummaryShowsEveryLineOfTheAddress()
+        {
+            // SimplyShipping's Main turns compatible text rendering off before the wizard is made.
+            Application.SetCompatibleTextRenderingDefault(false);
+            try
+            {
+                using (FormSetupWizard wizard = new FormSetupWizard(SetupMode.Installation, false, "", Client.GetNew()))
+                {
+                    wizard.Show();
+                    Address address = wizard.Client.OwnerAdress;
+                    address.CompanyName = "Muster AG";
+                    address.CompanyAddon = "Versand";
+                    address.AddressLine1 = "Hauptstrasse 1";
+                    address.AddressLine2 = "Gebäude B";
+                    address.Place = "Zürich";
+                    Label summary = (Label)wizard.Controls.Find("labelAddressData", true)[0];
+                    summary.Parent.PerformLayout();
+                    Assert.Equal(5, summary.Text.Split('\n').Length);
+                    Assert.InRange(TextRenderer.MeasureText(summary.Text, summary.Font).Height, 0, summary.ClientSize.Height);
+                }
+            }
+            finally
+            {
+                Application.SetCompatibleTextRenderingDefault(true);
+            }
+        }
     }
 }

@@ -1581,6 +1581,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             this.labelContactData.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
             this.labelContactData.Name = "labelContactData";
             this.tableLayoutPanelSetupStatusControls.SetRowSpan(this.labelContactData, 3);
+            this.labelContactData.UseCompatibleTextRendering = true;
             // 
             // labelTitleContactData
             // 
@@ -1595,6 +1596,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             this.labelLicenseSettings.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
             this.labelLicenseSettings.Name = "labelLicenseSettings";
             this.tableLayoutPanelSetupStatusControls.SetRowSpan(this.labelLicenseSettings, 3);
+            this.labelLicenseSettings.UseCompatibleTextRendering = true;
             // 
             // labelTitleLicenseSettings
             // 
@@ -1614,6 +1616,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             this.labelAddressData.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
             this.labelAddressData.Name = "labelAddressData";
             this.tableLayoutPanelSetupStatusControls.SetRowSpan(this.labelAddressData, 5);
+            this.labelAddressData.UseCompatibleTextRendering = true;
             // 
             // labelTitleSetupStatus
             // 
