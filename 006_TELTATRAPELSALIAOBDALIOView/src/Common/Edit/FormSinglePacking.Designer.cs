@@ -149,7 +149,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             this.tableLayoutPanelFields.Controls.Add(this.comboBoxSegregationGroup, 1, 8);
             this.tableLayoutPanelFields.Controls.Add(this.labelSegregationGroup, 0, 8);
             this.tableLayoutPanelFields.Controls.Add(this.checkBoxUseAlternativePackagingType, 1, 13);
-            this.tableLayoutPanelFields.Controls.Add(this.checkBoxHasNoFlashpoint, 3, 7);
+            this.tableLayoutPanelFields.Controls.Add(this.checkBoxHasNoFlashpoint, 4, 7);
             this.tableLayoutPanelFields.Controls.Add(this.checkBoxLithiumBatteryShipmentModeIB, 1, 21);
             this.tableLayoutPanelFields.Controls.Add(this.pictureBoxExemptionQuantityState, 5, 18);
             this.tableLayoutPanelFields.Controls.Add(this.labelLithiumbatteryShippingMode, 0, 21);
