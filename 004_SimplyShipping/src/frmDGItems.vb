@@ -516,7 +516,7 @@ Public Class frmDGItems
 
             ' Only the first line of the shipping expression is shown on the package node.
             If ItemNode.Text.Contains(Environment.NewLine) Then
-                ItemNode.Text = ItemNode.Text.Substring(0, ItemNode.Text.IndexOf(Environment.NewLine))
+                ItemNode.Text = ItemNode.Text.Substring(0, ItemNode.Text.IndexOf(Environment.NewLine)).TrimEnd()
             End If
 
             If Not String.IsNullOrEmpty(ArticleItem.ArticleNumber) Then
@@ -552,9 +552,9 @@ Public Class frmDGItems
                 End If
 
                 If ChildNodeContent.Text.Contains(Environment.NewLine) Then
-                    ' Here the first line is dropped and the text from the first line break on is
+                    ' Here the first line is dropped and the text after its line break is
                     ' kept. That is the opposite of the cut on package nodes.
-                    ChildNodeContent.Text = ChildNodeContent.Text.Remove(0, ChildNodeContent.Text.IndexOf(Environment.NewLine))
+                    ChildNodeContent.Text = ChildNodeContent.Text.Remove(0, ChildNodeContent.Text.IndexOf(Environment.NewLine)).TrimStart()
                 End If
 
                 ' Only dangerous-good content gets a tag. Other content nodes keep no tag, so no

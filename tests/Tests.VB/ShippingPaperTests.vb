@@ -109,4 +109,21 @@ Public Class ShippingPaperTests
         Assert.Empty(ShippingPaperViewModel.ShippingPaper.ArticleItems)
     End Sub
 
+    ''' <summary>frmDGItems' tree shows each packing and its goods on one line: Mono's tree draws no second line.</summary>
+    <Fact>
+    Public Sub PackingTreeShowsEachEntryOnOneLine()
+        ShippingPaperViewModel = New TELTATRA.PELSALIA.OBDALIO.View.Models.ShippingPaperViewModel(GetNewShippingPaper(TransportMode.Sea, False))
+        Dim Bottle As ArticleItem = ArticleItem.GetNew()
+        Bottle.SetDangerousGood(DangerousGoods.GetList("1203", TransportMode.Sea)(0))
+        Bottle.HazardSubstance.Quantities.NetVolume.Number = 0.5D
+        Bottle.HazardSubstance.Quantities.GrossWeight.Number = 1
+        Dim Box As ArticleItem = ArticleItem.GetNew()
+        Box.AddArticleItem(Bottle)
+        ' The box's node as SetPackingList fills it.
+        Dim BoxNode As New System.Windows.Forms.TreeNode
+        GetType(frmDGItems).GetMethod("AddPackingListChildItems", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New frmDGItems(), {BoxNode, Box})
+        Dim BottleNode As System.Windows.Forms.TreeNode = BoxNode.Nodes(0)
+        Assert.Empty({BottleNode.Text, BottleNode.Nodes(0).Text}.Where(Function(Text) Text.Contains(vbCr) OrElse Text.Contains(vbLf)))
+    End Sub
+
 End Class

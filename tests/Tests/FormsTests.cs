@@ -174,5 +174,34 @@ namespace Tests
                 Application.SetCompatibleTextRenderingDefault(true);
             }
         }
+
+        [Fact]
+        public void SeaPackingShowsNoFlashpointBesideItsUnit()
+        {
+            ArticleItem acetone = ArticleItem.GetNew();
+            acetone.SetDangerousGood(DangerousGoods.GetList("1090", TransportMode.Sea).First());
+            using (FormSinglePacking form = new FormSinglePacking(acetone, TransportMode.Sea, false))
+            {
+                form.Show();
+                Control noFlashpoint = form.Controls.Find("checkBoxHasNoFlashpoint", true)[0], unit = form.Controls.Find("labelFlashpointUnit", true)[0];
+                Assert.True(noFlashpoint.Left > unit.Left && noFlashpoint.Top < unit.Bottom && unit.Top < noFlashpoint.Bottom, noFlashpoint.Bounds + " " + unit.Bounds);
+            }
+        }
+
+        [Fact]
+        public void CompositePackingTreeShowsEachEntryOnOneLine()
+        {
+            ArticleItem bottle = ArticleItem.GetNew();
+            bottle.SetDangerousGood(DangerousGoods.GetList("1203", TransportMode.Sea).First());
+            bottle.HazardSubstance.Quantities.NetVolume.Number = 0.5m;
+            bottle.HazardSubstance.Quantities.GrossWeight.Number = 1;
+            ArticleItem box = ArticleItem.GetNew();
+            box.AddArticleItem(bottle);
+            using (FormCompositePacking form = new FormCompositePacking(box, TransportMode.Sea))
+            {
+                TreeNode bottleNode = ((TreeView)form.Controls.Find("treeViewInnerPackingList", true)[0]).Nodes[0];
+                Assert.Empty(new[] { bottleNode.Text, bottleNode.Nodes[0].Text }.Where(text => text.Contains("\n")));
+            }
+        }
     }
 }

@@ -495,7 +495,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         {
             ItemNode.Tag = ArticleItem;
             ItemNode.Text = ArticleItem.GetArticlePackagingShippingExpression(
-                  compositePackingViewModel.TransportMode, false, 1);
+                  compositePackingViewModel.TransportMode, false, 1).Replace("\r\n", ", ");
             ItemNode.NodeFont = new System.Drawing.Font(treeViewInnerPackingList.Font, System.Drawing.FontStyle.Bold);
         }
 
@@ -503,7 +503,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         {
             TreeNode treeNode = new TreeNode();
             ParentNode.Nodes.Add(treeNode);
-            treeNode.Text = ArticleItem.GetDefaultDangerousGoodExpression(compositePackingViewModel.TransportMode);
+            treeNode.Text = ArticleItem.GetDefaultDangerousGoodExpression(compositePackingViewModel.TransportMode).Replace("\r\n", ", ");
             // The dangerous goods array is indexed by the transport mode's enum value.
             treeNode.Tag = ArticleItem.TransportationProperty
                 .DangerousGoods[(int)compositePackingViewModel.TransportMode];
