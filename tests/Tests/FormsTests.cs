@@ -146,5 +146,62 @@ namespace Tests
             }
             Assert.True(failures.Count == 0, string.Join("\n\n", failures));
         }
+
+        [Fact]
+        public void SetupSummaryShowsEveryLineOfTheAddress()
+        {
+            // SimplyShipping's Main turns compatible text rendering off before the wizard is made.
+            Application.SetCompatibleTextRenderingDefault(false);
+            try
+            {
+                using (FormSetupWizard wizard = new FormSetupWizard(SetupMode.Installation, false, "", Client.GetNew()))
+                {
+                    wizard.Show();
+                    Address address = wizard.Client.OwnerAdress;
+                    address.CompanyName = "Muster AG";
+                    address.CompanyAddon = "Versand";
+                    address.AddressLine1 = "Hauptstrasse 1";
+                    address.AddressLine2 = "Gebäude B";
+                    address.Place = "Zürich";
+                    Label summary = (Label)wizard.Controls.Find("labelAddressData", true)[0];
+                    summary.Parent.PerformLayout();
+                    Assert.Equal(5, summary.Text.Split('\n').Length);
+                    Assert.InRange(TextRenderer.MeasureText(summary.Text, summary.Font).Height, 0, summary.ClientSize.Height);
+                }
+            }
+            finally
+            {
+                Application.SetCompatibleTextRenderingDefault(true);
+            }
+        }
+
+        [Fact]
+        public void SeaPackingShowsNoFlashpointBesideItsUnit()
+        {
+            ArticleItem acetone = ArticleItem.GetNew();
+            acetone.SetDangerousGood(DangerousGoods.GetList("1090", TransportMode.Sea).First());
+            using (FormSinglePacking form = new FormSinglePacking(acetone, TransportMode.Sea, false))
+            {
+                form.Show();
+                Control noFlashpoint = form.Controls.Find("checkBoxHasNoFlashpoint", true)[0], unit = form.Controls.Find("labelFlashpointUnit", true)[0];
+                Assert.True(noFlashpoint.Left > unit.Left && noFlashpoint.Top < unit.Bottom && unit.Top < noFlashpoint.Bottom, noFlashpoint.Bounds + " " + unit.Bounds);
+            }
+        }
+
+        [Fact]
+        public void CompositePackingTreeShowsEachEntryOnOneLine()
+        {
+            ArticleItem bottle = ArticleItem.GetNew();
+            bottle.SetDangerousGood(DangerousGoods.GetList("1203", TransportMode.Sea).First());
+            bottle.HazardSubstance.Quantities.NetVolume.Number = 0.5m;
+            bottle.HazardSubstance.Quantities.GrossWeight.Number = 1;
+            ArticleItem box = ArticleItem.GetNew();
+            box.AddArticleItem(bottle);
+            using (FormCompositePacking form = new FormCompositePacking(box, TransportMode.Sea))
+            {
+                TreeNode bottleNode = ((TreeView)form.Controls.Find("treeViewInnerPackingList", true)[0]).Nodes[0];
+                Assert.Empty(new[] { bottleNode.Text, bottleNode.Nodes[0].Text }.Where(text => text.Contains("\n")));
+            }
+        }
     }
 }
