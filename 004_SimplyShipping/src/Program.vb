@@ -17,7 +17,7 @@ Module Program
         CultureInfo.DefaultThreadCurrentCulture = Thread.CurrentThread.CurrentCulture
         ' The thread default is captured from the system culture before the main thread switches
         ' to the GUI language, so threads started later keep the system culture.
-        Dim CurrentCultureInfo As New CultureInfo(GuiLanguages(My.Settings.GuiLanguage))
+        Dim CurrentCultureInfo As CultureInfo = CultureInfo.CreateSpecificCulture(GuiLanguages(My.Settings.GuiLanguage))
         Thread.CurrentThread.CurrentCulture = CurrentCultureInfo
         Thread.CurrentThread.CurrentUICulture = CurrentCultureInfo
 

@@ -302,7 +302,7 @@ Public Class frmSettings
         ' culture is only changed when the language differs.
         If ComboBoxGuiLanguage.SelectedIndex <> My.Settings.GuiLanguage Then
             My.Settings.GuiLanguage = ComboBoxGuiLanguage.SelectedIndex
-            Dim cultureInfo = New Globalization.CultureInfo(GuiLanguages(ComboBoxGuiLanguage.SelectedIndex))
+            Dim cultureInfo = Globalization.CultureInfo.CreateSpecificCulture(GuiLanguages(ComboBoxGuiLanguage.SelectedIndex))
             Threading.Thread.CurrentThread.CurrentCulture = cultureInfo
             Threading.Thread.CurrentThread.CurrentUICulture = cultureInfo
         End If

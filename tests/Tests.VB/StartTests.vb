@@ -58,6 +58,51 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
+    ''' A sea paper as the first paper of a run, under the culture of the GUI language that Program.Main sets:
+    ''' frmMain writes its PDF (on the way to the print preview). Program.Main runs in a domain of its own, as above.
+    ''' </summary>
+    <Fact>
+    Public Sub FirstPaperOfARunIsASeaPaperWrittenAsPdf()
+        Dim domain As AppDomain = AppDomain.CreateDomain("SimplyShipping", Nothing, New AppDomainSetup With {
+            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/",
+            .ConfigurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile})
+        Try
+            domain.DoCallBack(AddressOf RunProgramToSeaPdf)
+
+            Assert.Equal("True 0", domain.GetData("pdf"))
+        Finally
+            AppDomain.Unload(domain)
+        End Try
+    End Sub
+
+    Private Shared Sub RunProgramToSeaPdf()
+        Dim messages As Integer = 0
+        ' The error message of a PDF that could not be written is counted and closed.
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each message As Form In Application.OpenForms.Cast(Of Form).Where(Function(openForm) openForm.GetType().Name.EndsWith("MessageBoxForm")).ToList()
+                                        messages += 1
+                                        message.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   If New Diagnostics.StackTrace().GetFrames().Any(Function(frame) frame.GetMethod().Name = "frmMain_Shown") Then Return
+                                   Dim main As frmMain = Application.OpenForms.OfType(Of frmMain).FirstOrDefault()
+                                   If main IsNot Nothing AndAlso main.Visible Then
+                                       timer.Stop()
+                                       SetupShippingPaper(TELTATRA.PELSALIA.Base.Client.TransportMode.Sea)
+                                       GetType(frmMain).GetMethod("CreateShippingPaper", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+                                       AppDomain.CurrentDomain.SetData("pdf", File.Exists(ShippingPaperFileName) & " " & messages)
+                                       main.Close()
+                                   End If
+                               End Sub
+        timer.Start()
+        Program.Main()
+    End Sub
+
+    ''' <summary>
     ''' Program reads FirstStartup through Initializer; the update reads the previous installation's values
     ''' from the configuration backup beside the program's configuration.
     ''' </summary>
