@@ -1,7 +1,9 @@
 using System;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;
+using System.Threading;
 using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Common;
@@ -108,6 +110,37 @@ namespace Tests
             Assert.Contains("Beförderung ohne Freistellung nach ADR 1.1.3.6", text);
         }
 
+        /// <summary>
+        /// A paper of the German edition, which frmMain prints under CultureInfo.CreateSpecificCulture("de"):
+        /// the 1.1.3.6 rows of categories 2 and 3 stand above the total of points.
+        /// </summary>
+        [Fact]
+        public void GermanEditionDrawsEveryCategoryRowAboveTheTotalOfPoints()
+        {
+            ShippingPaperRoad paper = (ShippingPaperRoad)ShippingPapers.GetNew(TransportMode.Road);
+            paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1090", 2, 20));
+            ArticleItem paint = GetSinglePacking(TransportMode.Road, "1263", 1, 10);
+            paint.SetDangerousGood(DangerousGoods.GetList("1263", TransportMode.Road).Last());
+            paper.AddArticleItem(paint);
+            CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = CultureInfo.CreateSpecificCulture("de");
+            try
+            {
+                SaveAsPdf(paper);
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = culture;
+            }
+
+            using (PdfDocument pdf = PdfDocument.Open(Path.Combine(folder, "ShippingPaper.pdf")))
+            {
+                // The words from top to bottom, each line from left to right
+                var words = pdf.GetPage(1).GetWords().Where(word => word.Letters[0].PointSize <= 50).OrderBy(word => -Math.Round(word.BoundingBox.Bottom)).ThenBy(word => word.BoundingBox.Left);
+                Assert.Contains("2 0 kg 40 L 120 3 0 kg 10 L 10 Summe der Punkte / Total of points (1000) 130", string.Join(" ", words.Select(word => word.Text)));
+            }
+        }
+
         [Theory]
         [InlineData(TransportMode.Rail, false, "UN 1090 ACETON, 3, II 3 10 L", "UN 1791 HYPOCHLORITLÖSUNG, 8, II 8 1 L")]
         [InlineData(TransportMode.Sea, false, "2 Boxes (4G) x 5 L UN 1090, ACETONE, 3, II Total net volume: 10 L EmS-Code: F-E, S-D", "UN 1791, HYPOCHLORITE SOLUTION, 8, II")]
@@ -165,5 +198,6 @@ namespace Tests
                 .Select(row => string.Join(";", row["REPORT_ID"], row["REPORT_DGLST_DGLIST_UN_NUMBER"], row["REPORT_QUANTITY_NUMBER"], row["REPORT_QUANTITY_UNIT_SYMBOL"], row["REPORT_PACKAGECODE"]));
             Assert.Equal(new[] { "1;1090;40;L;4G", "2;1203;30;L;4G", "3;1090;40;L;4G", "4;1203;30;L;4G" }, rows);
         }
+
     }
 }

@@ -1348,7 +1348,7 @@ namespace TELTATRA.PELSALIA.Base.Client {
                             //Update column y position if needed.
                             foreach (XmlNode cell in newExemptionQuantityColumn.ChildNodes) {
                                 XPoint cellPoint = ShippingPaperLayout.GetPosition(cell);
-                                cell.Attributes["position"].Value = string.Format("{0};{1}", cellPoint.X, cellPoint.Y + (numberOfExemptionQuantites * exemptionQuantityColumnHeight));
+                                cell.Attributes["position"].Value = string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0};{1}", cellPoint.X, cellPoint.Y + (numberOfExemptionQuantites * exemptionQuantityColumnHeight));
                             }
 
                         }                        
@@ -1367,13 +1367,13 @@ namespace TELTATRA.PELSALIA.Base.Client {
                 //Update the nodes position from exemptionQuantiy.xml
                 foreach (XmlNode node in exemtionQuantiyDocFootNode.ChildNodes) {
                     XPoint nodePoint = ShippingPaperLayout.GetPosition(node);
-                    node.Attributes["position"].Value = string.Format("{0};{1}", nodePoint.X, nodePoint.Y + (numberOfExemptionQuantites * exemptionQuantityColumnHeight));
+                    node.Attributes["position"].Value = string.Format(System.Globalization.CultureInfo.InvariantCulture, "{0};{1}", nodePoint.X, nodePoint.Y + (numberOfExemptionQuantites * exemptionQuantityColumnHeight));
                 }
 
                 this.xmlLayout.DocumentElement.SelectSingleNode("page/content/items/foot").InnerXml += exemtionQuantiyDocFootNode.InnerXml;
 
                 //Set the size of the table depenting on the number of calculated values.
-                this.xmlLayout.DocumentElement.SelectSingleNode("page/content/items/foot").Attributes["size"].Value = string.Format(";{0}", firstPageListHeight + (numberOfExemptionQuantites * exemptionQuantityColumnHeight) + exemtionQuantiyDocFootNodeHeight);
+                this.xmlLayout.DocumentElement.SelectSingleNode("page/content/items/foot").Attributes["size"].Value = string.Format(System.Globalization.CultureInfo.InvariantCulture, ";{0}", firstPageListHeight + (numberOfExemptionQuantites * exemptionQuantityColumnHeight) + exemtionQuantiyDocFootNodeHeight);
                 
             }
 
