@@ -141,6 +141,22 @@ namespace Tests
             }
         }
 
+        /// <summary>
+        /// frmLayout › Kopieren › Ja: the copy of a road paper prints the original's totals.
+        /// </summary>
+        [Fact]
+        public void CopiedRoadPaperHasTheOriginalsTotals()
+        {
+            ShippingPaperRoad paper = (ShippingPaperRoad)ShippingPapers.GetNew(TransportMode.Road);
+            paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1090", 2, 20));
+            paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1203", 3, 10));
+
+            string text = Assert.Single(SaveAsPdf(paper.Copy()));
+
+            Assert.Contains("2 0 kg 70 L 210", text);
+            Assert.Contains("Summe der Punkte / Total of points (1000) 210", text);
+        }
+
         [Theory]
         [InlineData(TransportMode.Rail, false, "UN 1090 ACETON, 3, II 3 10 L", "UN 1791 HYPOCHLORITLÖSUNG, 8, II 8 1 L")]
         [InlineData(TransportMode.Sea, false, "2 Boxes (4G) x 5 L UN 1090, ACETONE, 3, II Total net volume: 10 L EmS-Code: F-E, S-D", "UN 1791, HYPOCHLORITE SOLUTION, 8, II")]

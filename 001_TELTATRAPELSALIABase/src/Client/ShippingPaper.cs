@@ -566,6 +566,9 @@ namespace TELTATRA.PELSALIA.Base.Client {
         /// </summary>
         public IShippingPaper Copy() {
             IShippingPaper copy = FlatCopy();
+            // FlatCopy takes the stored totals along; they start again from the still empty item list,
+            // since every item added below adds its share.
+            copy.OnAfterArticleItemsChanged();
 
             //Add the article items
             foreach (var articleItem in ArticleItems)
