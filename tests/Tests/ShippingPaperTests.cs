@@ -215,5 +215,25 @@ namespace Tests
             Assert.Equal(new[] { "1;1090;40;L;4G", "2;1203;30;L;4G", "3;1090;40;L;4G", "4;1203;30;L;4G" }, rows);
         }
 
+        /// <summary>
+        /// A composite packing of 2 boxes of 6 × 1 L paint is booked as the paper shows it: 12 L.
+        /// </summary>
+        [Fact]
+        public void CompositePackingIsBookedWithAllItsInnerPackings()
+        {
+            ArticleItem boxes = ArticleItem.GetNew();
+            boxes.Packaging.UnCode = "4G";
+            boxes.CountOfArticles = 2;
+            boxes.AddArticleItem(GetSinglePacking(TransportMode.Road, "1263", 6, 1));
+            ShippingPaperRoad paper = (ShippingPaperRoad)ShippingPapers.GetNew(TransportMode.Road);
+            paper.AddArticleItem(boxes);
+            AnnualReport.FilePath = folder;
+
+            AnnualReport.AddShipment(paper);
+
+            Assert.Contains("2 12 L Begrenzte Menge (LQ)", Assert.Single(SaveAsPdf(paper)));
+            System.Data.DataRow row = Assert.Single(AnnualReport.LoadFromFile().Rows.Cast<System.Data.DataRow>());
+            Assert.Equal("1263;12;L;4G", string.Join(";", row["REPORT_DGLST_DGLIST_UN_NUMBER"], row["REPORT_QUANTITY_NUMBER"], row["REPORT_QUANTITY_UNIT_SYMBOL"], row["REPORT_PACKAGECODE"]));
+        }
     }
 }

@@ -55,14 +55,15 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             FileHandler.SaveTableToCsvFile(GetFilename(), annualReport);
         }
 
-        private static void AddDataRow(DataTable AnnualReportShipments, string ShippingDate, TransportMode TransportMode, ArticleItem ArticleItem)
+        private static void AddDataRow(DataTable AnnualReportShipments, string ShippingDate, TransportMode TransportMode, ArticleItem ArticleItem, int Multiplier = 1)
         {
             // Single and mixed packing (states up to MixedPacking) produce one row for this item.
             // Other states recurse into the child items, so only those levels are reported.
             if (ArticleItem.PackageStates[(int)TransportMode] <= PackageState.SinglePacking)
             {
                 DataRow dataRow = AnnualReportShipments.NewRow();
-                Quantity quantity = ArticleItem.GetApplicableTotalDangerousGoodQuantity(TransportMode);
+                // As the paper prints it: times the count of each packaging around the item.
+                Quantity quantity = Multiplier * ArticleItem.GetApplicableTotalDangerousGoodQuantity(TransportMode);
                 // The ID is the running row count plus one. For example, a file holding 12 rows
                 // gives 13. This holds only while rows are never removed.
                 dataRow["REPORT_ID"] = AnnualReportShipments.Rows.Count + 1;             
@@ -98,7 +99,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             {
                 foreach(ArticleItem childArticleItem in ArticleItem.ChildArticleItems)
                 {
-                    AddDataRow(AnnualReportShipments, ShippingDate, TransportMode, childArticleItem);
+                    AddDataRow(AnnualReportShipments, ShippingDate, TransportMode, childArticleItem, Multiplier * ArticleItem.CountOfArticles);
                 }
             }
         }
