@@ -74,6 +74,22 @@ namespace Tests
             Assert.Equal("LACK1.2023.0005", paper.ArticleItems[1].ArticleNumber);
         }
 
+        /// <summary>
+        /// A file that the schema refuses, imported after a good one, gives no paper: Import.vb shows
+        /// its failure message instead of reopening the previous import.
+        /// </summary>
+        [Fact]
+        public void RefusedXmlAfterAGoodOneGivesNoPaper()
+        {
+            string good = Path.Combine(folder, "gut.xml"), refused = Path.Combine(folder, "falsch.xml");
+            File.WriteAllText(good, "<?xml version=\"1.0\"?><obdalio-export><client><shippingpaper><shippingpaperlayout-transportway>Sea</shippingpaperlayout-transportway>" +
+                "<shipper><companyname>Muster Chemie AG</companyname></shipper><consignee><companyname>Farben Huber GmbH</companyname></consignee></shippingpaper></client></obdalio-export>");
+            File.WriteAllText(refused, "<?xml version=\"1.0\"?><obdalio-export><client><shippingpaper><lieferant>Muster Chemie AG</lieferant></shippingpaper></client></obdalio-export>");
+
+            Assert.IsType<ShippingPaperSea>(ShippingPaperIO.Import(good));
+            Assert.Null(ShippingPaperIO.Import(refused));
+        }
+
         [Fact]
         public void PdfOrderIsReadThroughTheStandInIntoArticlesFromTheirPatterns()
         {

@@ -209,6 +209,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             // The first load only checks the root namespace. Office data is loaded again with the
             // second argument set to true.
             xmlDocument = FileHandler.GetExternalXmlDocument(XmlDocumentPath, false);
+            shippingPaper = null;
 
             // Office data is recognised by an xmlns:od attribute on the root containing the
             // officedata urn. Without the attribute the default schema import runs.
@@ -221,8 +222,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             {
                 ImportDefault(XmlDocumentPath);
             }
-            // This is the static field. If ImportDefault rejected the file, it still holds what
-            // the previous import left, or null before any import.
+            // This is the static field. If ImportDefault rejected the file, it is null.
             return shippingPaper;
 
         }
