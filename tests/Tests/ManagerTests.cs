@@ -1,10 +1,13 @@
 using System;
 using System.IO;
 using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
 using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.GUI;
+using TELTATRA.PELSALIA.OBDALIO.View.Common.Edit;
 using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 using static TELTATRA.PELSALIA.OBDALIO.View.Environment;
@@ -18,11 +21,42 @@ namespace Tests
     [Collection("AppConfiguration")]
     public class ManagerTests : IDisposable
     {
-        private static readonly string folder = Path.Combine(Path.GetTempPath(), "dgmanager_" + Guid.NewGuid().ToString("N"));
+        private readonly string folder = Path.Combine(Path.GetTempPath(), "dgmanager_" + Guid.NewGuid().ToString("N"));
 
         public void Dispose()
         {
+            // The next test starts as a new program does: without a client database context.
+            typeof(ClientDataContext).GetField("instance", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, null);
             if (Directory.Exists(folder)) Directory.Delete(folder, true);
+        }
+
+        /// <summary>The manager's main window on a client database of its own, with a client made and chosen as its first start does.</summary>
+        private FormDangerousGoodsManager StartManager()
+        {
+            Directory.CreateDirectory(folder);
+            Start.CoreData();
+            Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString = "Data Source=" + folder + "\\client.sdf";
+            ClientDataContext.PersistantData = true;
+            ClientDataContext.Refresh();
+            Client client = Client.GetNew();
+            client.Save();
+            TELTATRA.PELSALIA.OBDALIO.View.Properties.Settings.Default.CurrentClientId = client.ID;
+            return new FormDangerousGoodsManager();
+        }
+
+        /// <summary>The private field Name of Owner (a control or the manager's shared article).</summary>
+        private static T Field<T>(object Owner, string Name)
+        {
+            return (T)Owner.GetType().GetField(Name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(Owner);
+        }
+
+        /// <summary>The manager's menu item Name clicked and OK of the editor it shows (modeless) clicked.</summary>
+        private static T ConfirmEditor<T>(FormDangerousGoodsManager Manager, string Name) where T : Form
+        {
+            Field<ToolStripMenuItem>(Manager, Name).PerformClick();
+            T editor = Application.OpenForms.OfType<T>().Single();
+            Field<Button>(editor, "buttonOk").PerformClick();
+            return editor;
         }
 
         [Fact]
@@ -62,6 +96,21 @@ namespace Tests
                 // The configured "SimplyShipping" is no startup mode of the manager: no wizard.
                 Assert.Equal(ProgramStartupMode.SimplyShipping, FormDangerousGoodsManager.ProgramStartupMode);
                 Assert.Empty(form.MdiChildren);
+            }
+        }
+
+        [Fact]
+        public void OkOfAnEditorTheManagerShowsModelessSavesAndClosesIt()
+        {
+            using (FormDangerousGoodsManager manager = StartManager())
+            {
+                ArticleItem article = Field<ArticleItem>(manager, "articleItem");
+                article.ArticleNumber = "A-100";
+                article.Name.SetAll("Benzinkanister");
+                article.HazardSubstance.Quantities.NetWeightText = "5 kg";
+                Assert.True(ConfirmEditor<FormArticleItem>(manager, "AddArticleItemToolStripMenuItem").IsDisposed);
+                ClientDataContext.Refresh();
+                Assert.Equal("A-100", ArticleItem.Get(article.ID).ArticleNumber);
             }
         }
     }

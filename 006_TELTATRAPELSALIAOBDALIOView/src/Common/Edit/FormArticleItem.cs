@@ -260,9 +260,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 		// OK
 		private void ButtonOk_Click(object sender, EventArgs e)
 		{
-			// Setting DialogResult on a modal form also closes it. Saving or discarding happens in
-			// FormClosing.
+			// Setting DialogResult on a modal form also closes it; a modeless one (the manager's) is
+			// closed here. Saving or discarding happens in FormClosing.
 			DialogResult = DialogResult.OK;
+			if (!Modal) Close();
 		}
 
 		// Save-Event/Value-Checking:

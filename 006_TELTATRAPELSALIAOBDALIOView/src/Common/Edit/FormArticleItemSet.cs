@@ -173,6 +173,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click(object sender, EventArgs e)
         {
             DialogResult = DialogResult.OK;
+            if (!Modal) Close();
         }
 
         private void buttonCancel_Click(object sender, EventArgs e)

@@ -50,6 +50,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click(object sender, EventArgs e)
         {
             this.DialogResult = DialogResult.OK;
+            if (!this.Modal) this.Close();
         }
 
         private void FormTransportationRule_FormClosing(object sender, FormClosingEventArgs e)
