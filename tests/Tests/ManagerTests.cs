@@ -113,5 +113,18 @@ namespace Tests
                 Assert.Equal("A-100", ArticleItem.Get(article.ID).ArticleNumber);
             }
         }
+
+        [Fact]
+        public void ASetMadeInTheManagerBelongsToTheCurrentClient()
+        {
+            using (FormDangerousGoodsManager manager = StartManager())
+            {
+                ArticleItem set = Field<ArticleItem>(manager, "articleItemSet");
+                set.ArticleNumber = "SET-1";
+                set.Name.SetAll("Set");
+                ConfirmEditor<FormArticleItemSet>(manager, "AddArticleItemSetToolStripMenuItem");
+                Assert.Contains("SET-1", ArticleItem.GetViewableEntries().Select(entry => entry.ArticleNumber));
+            }
+        }
     }
 }

@@ -26,6 +26,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         public FormArticleItemSet(ArticleItem ArticleItem)
         {
             InitializeComponent();
+            // As in FormArticleItem, a set without a client gets the current client.
+            if (ArticleItem.ClientId == null) ArticleItem.ClientId = Properties.Settings.Default.CurrentClientId;
             articleItemSetViewModel = new ArticleItemSetViewModel(ArticleItem);
             basicWindowText = Text;
             SetDataBinding();
