@@ -8,6 +8,7 @@ using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
 using TELTATRA.PELSALIA.OBDALIO.GUI;
 using TELTATRA.PELSALIA.OBDALIO.View.Common.Edit;
+using TELTATRA.PELSALIA.OBDALIO.View.Wizards;
 using TELTATRA.PELSALIA.Services.Config;
 using Xunit;
 using static TELTATRA.PELSALIA.OBDALIO.View.Environment;
@@ -124,6 +125,24 @@ namespace Tests
                 set.Name.SetAll("Set");
                 ConfirmEditor<FormArticleItemSet>(manager, "AddArticleItemSetToolStripMenuItem");
                 Assert.Contains("SET-1", ArticleItem.GetViewableEntries().Select(entry => entry.ArticleNumber));
+            }
+        }
+
+        /// <summary>The manager's shipping paper wizard on a road paper: an article added with its count (FormArticleItemCount) is listed.</summary>
+        [Fact]
+        public void TheWizardListsTheGoodsAdded()
+        {
+            using (StartManager())
+            using (FormShippingPaperWizard wizard = new FormShippingPaperWizard(ShippingPapers.GetNew(TransportMode.Road)))
+            using (Timer confirm = new Timer { Interval = 50 })
+            {
+                confirm.Tick += (sender, e) => Application.OpenForms.OfType<FormArticleItemCount>().ToList().ForEach(dialog => dialog.DialogResult = DialogResult.OK);
+                confirm.Start();
+                ArticleItem article = ArticleItem.GetNew();
+                article.ArticleNumber = "A-100";
+                wizard.GetType().GetMethod("AddArticleItem", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(wizard, new object[] { article });
+                Assert.Equal(1, Field<ListBox>(wizard, "listBoxPackingList").Items.Count);
+                Assert.True(Field<Button>(wizard, "buttonEditPackingListItem").Enabled);
             }
         }
     }

@@ -1436,6 +1436,7 @@ namespace TELTATRA.PELSALIA.Base.Client {
                     ArticleItem.SetParentShippingPaper(this as IShippingPaper);
 
                 OnAfterArticleItemAdded(ArticleItem);
+                NotifyPropertyChanged("ArticleItems");
             }
 
             return result;
