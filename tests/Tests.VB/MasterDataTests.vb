@@ -102,4 +102,31 @@ Public Class MasterDataTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Edit › Articles: a set whose article is picked through the nested article list (as frmArticleList
+    ''' opens FormArticleItemSet), saved and removed as frmArticleList does it.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletingASetLeavesTheArticlesPickedIntoIt()
+        Start.CoreData()
+        SimplyShipping.AppUser = SimplyShippingIO.GetUser(1)
+        Dim Article As TELTATRA.PELSALIA.Base.Client.ArticleItem = TELTATRA.PELSALIA.Base.Client.ArticleItem.GetNew()
+        Article.ArticleNumber = "A-1"
+        SimplyShippingIO.SetArticle(Article, Nothing)
+        Dim NewSet As TELTATRA.PELSALIA.Base.Client.ArticleItem = TELTATRA.PELSALIA.Base.Client.ArticleItem.GetNew()
+        NewSet.ArticleNumber = "SET-1"
+        Dim List As New SimplyShipping.frmArticleList
+        Using Form As New TELTATRA.PELSALIA.OBDALIO.View.Common.Edit.FormArticleItemSet(NewSet) With {.CustomArticleSelectionForm = List}, Timer As New Timer With {.Interval = 50}
+            AddHandler Timer.Tick, Sub() If List.Visible Then List.ButtonApplyArticle.PerformClick()
+            Timer.Start()
+            Form.GetType().GetMethod("buttonAddChildArticleItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {Nothing, EventArgs.Empty})
+        End Using
+        SimplyShippingIO.SetArticle(NewSet, Nothing)
+        Dim Numbers As Func(Of String()) = Function() SimplyShippingIO.GetArticleListEntries(Nothing).Select(Function(Entry) Entry.ArticleNumber).ToArray()
+        Assert.Equal({"A-1", "SET-1"}, Numbers())
+
+        SimplyShippingIO.RemoveArticle(NewSet.ID, Nothing)
+        Assert.Equal({"A-1"}, Numbers())
+    End Sub
+
 End Class

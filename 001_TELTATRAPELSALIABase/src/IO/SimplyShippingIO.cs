@@ -583,6 +583,8 @@ namespace TELTATRA.PELSALIA.Base.IO
 
             return (from articleItemDataRow in simplyShippingDataSet.Tables[ARTICLE_TABLENAME].AsEnumerable()
                     where !bool.Parse(!string.IsNullOrEmpty(articleItemDataRow["AL_DELETED"].ToString()) ? articleItemDataRow["AL_DELETED"].ToString() : "false")
+                    // A set's children are its own copies, not articles of the list.
+                    where !simplyShippingDataSet.Tables[ARTICLE_SET_TABLENAME].AsEnumerable().Any(articleItemSetDataRow => articleItemSetDataRow["SET_CHILD_ARTICLE_ID"].ToString() == articleItemDataRow["AL_ID"].ToString())
                     select new ArticleItemListEntry()
                     {
                         ID = int.Parse(articleItemDataRow["AL_ID"].ToString()),
@@ -858,6 +860,8 @@ namespace TELTATRA.PELSALIA.Base.IO
         {
             if (ArticleItem != null)
             {
+                // New children (copies) get their rows first, so that the set links them by their IDs.
+                ArticleItem.ChildArticleItems.Where(childArticleItem => childArticleItem.ID == 0).ToList().ForEach(childArticleItem => SetArticle(childArticleItem, User));
                 CheckAndImportCsvDataIfRequired(User);
 
                 DataRow articleItemDataRow;

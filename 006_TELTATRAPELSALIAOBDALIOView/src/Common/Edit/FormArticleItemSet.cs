@@ -101,8 +101,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
         /// <summary>
         /// The child is a copy of the chosen article, so editing it in the set leaves the stored
-        /// article unchanged. In the CSV files a set links its children by their IDs, so there the
-        /// child is the article read anew, with its ID.
+        /// article unchanged. In the CSV files the set owns the copy: it is stored with the set, and
+        /// removed with it.
         /// </summary>
         private void buttonAddChildArticleItem_Click(object sender, EventArgs e)
         {
@@ -122,7 +122,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
             if (articleId > 0)
             {
-                var childArticleItem = ClientDataContext.PersistantData ? ArticleItem.Get(articleId).Copy() : SimplyShippingIO.GetArticle(articleId, null, false);
+                var childArticleItem = ClientDataContext.PersistantData ? ArticleItem.Get(articleId).Copy() : SimplyShippingIO.GetArticle(articleId, null, false).Copy();
                 articleItemSetViewModel.AddChildArticleItem(childArticleItem);
             }
         }
