@@ -26,6 +26,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         public FormArticleItemSet(ArticleItem ArticleItem)
         {
             InitializeComponent();
+            // As in FormArticleItem, a set without a client gets the current client.
+            if (ArticleItem.ClientId == null) ArticleItem.ClientId = Properties.Settings.Default.CurrentClientId;
             articleItemSetViewModel = new ArticleItemSetViewModel(ArticleItem);
             basicWindowText = Text;
             SetDataBinding();
@@ -99,8 +101,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
         /// <summary>
         /// The child is a copy of the chosen article, so editing it in the set leaves the stored
-        /// article unchanged. In the CSV files a set links its children by their IDs, so there the
-        /// child is the article read anew, with its ID.
+        /// article unchanged. In the CSV files the set owns the copy: it is stored with the set, and
+        /// removed with it.
         /// </summary>
         private void buttonAddChildArticleItem_Click(object sender, EventArgs e)
         {
@@ -120,7 +122,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
             if (articleId > 0)
             {
-                var childArticleItem = ClientDataContext.PersistantData ? ArticleItem.Get(articleId).Copy() : SimplyShippingIO.GetArticle(articleId, null, false);
+                var childArticleItem = ClientDataContext.PersistantData ? ArticleItem.Get(articleId).Copy() : SimplyShippingIO.GetArticle(articleId, null, false).Copy();
                 articleItemSetViewModel.AddChildArticleItem(childArticleItem);
             }
         }
@@ -173,6 +175,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
         private void buttonOk_Click(object sender, EventArgs e)
         {
             DialogResult = DialogResult.OK;
+            if (!Modal) Close();
         }
 
         private void buttonCancel_Click(object sender, EventArgs e)
