@@ -92,9 +92,7 @@ Public Class FormsTests
     ''' </summary>
     <Fact>
     Public Sub EveryFormIsCreatedShownAndDisposed()
-        Dim domain As AppDomain = AppDomain.CreateDomain("Forms", Nothing, New AppDomainSetup With {
-            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/",
-            .ConfigurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile})
+        Dim domain As AppDomain = ProgramDomain("Forms")
         Try
             domain.DoCallBack(AddressOf OpenEveryForm)
             Assert.True(CStr(domain.GetData("failures")) = "", CStr(domain.GetData("failures")))

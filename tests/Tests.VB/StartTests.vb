@@ -20,9 +20,7 @@ Public Class StartTests
     Public Sub SecondStartWithPaidLicenceFileShowsTheMainWindowWithTheDemoLimits()
         Dim licenseFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "License.xml")
         File.WriteAllText(licenseFile, "<License><ProductName>SimplyShipping</ProductName><LicenseType>ULTIMATE</LicenseType><ActivationKey>0000-1111-2222-3333</ActivationKey></License>")
-        Dim domain As AppDomain = AppDomain.CreateDomain("SimplyShipping", Nothing, New AppDomainSetup With {
-            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/",
-            .ConfigurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile})
+        Dim domain As AppDomain = ProgramDomain("SimplyShipping")
         Try
             domain.DoCallBack(AddressOf RunProgram)
 
@@ -63,9 +61,7 @@ Public Class StartTests
     ''' </summary>
     <Fact>
     Public Sub FirstPaperOfARunIsASeaPaperWrittenAsPdf()
-        Dim domain As AppDomain = AppDomain.CreateDomain("SimplyShipping", Nothing, New AppDomainSetup With {
-            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/",
-            .ConfigurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile})
+        Dim domain As AppDomain = ProgramDomain("SimplyShipping")
         Try
             domain.DoCallBack(AddressOf RunProgramToSeaPdf)
 
