@@ -142,10 +142,11 @@ namespace Tests
         }
 
         /// <summary>
-        /// frmLayout › Kopieren › Ja: the copy of a road paper prints the original's totals.
+        /// frmLayout › Kopieren › Ja: the copy of a road paper prints the original's totals;
+        /// › Nein: the flat copy prints the totals of the goods added to it alone.
         /// </summary>
         [Fact]
-        public void CopiedRoadPaperHasTheOriginalsTotals()
+        public void CopiedRoadPaperHasTheTotalsOfItsOwnItems()
         {
             ShippingPaperRoad paper = (ShippingPaperRoad)ShippingPapers.GetNew(TransportMode.Road);
             paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1090", 2, 20));
@@ -155,6 +156,13 @@ namespace Tests
 
             Assert.Contains("2 0 kg 70 L 210", text);
             Assert.Contains("Summe der Punkte / Total of points (1000) 210", text);
+
+            IShippingPaper flatCopy = paper.FlatCopy();
+            flatCopy.AddArticleItem(GetSinglePacking(TransportMode.Road, "1090", 1, 5));
+
+            text = Assert.Single(SaveAsPdf(flatCopy));
+            Assert.Contains("2 0 kg 5 L 15", text);
+            Assert.Matches(@"Summe der Punkte / Total of points \(1000\) 15\b", text);
         }
 
         [Theory]

@@ -566,9 +566,6 @@ namespace TELTATRA.PELSALIA.Base.Client {
         /// </summary>
         public IShippingPaper Copy() {
             IShippingPaper copy = FlatCopy();
-            // FlatCopy takes the stored totals along; they start again from the still empty item list,
-            // since every item added below adds its share.
-            copy.OnAfterArticleItemsChanged();
 
             //Add the article items
             foreach (var articleItem in ArticleItems)
@@ -585,6 +582,8 @@ namespace TELTATRA.PELSALIA.Base.Client {
             var copy = base.Copy() as ShippingPaper<T>;
             copy.ClientId = this.ClientId;
             copy.UserId = this.UserId;
+            // base.Copy takes the stored totals along; they start again from the still empty item list.
+            copy.OnAfterArticleItemsChanged();
             return copy as IShippingPaper;
         }
 
