@@ -33,7 +33,8 @@ Module Program
             {GetType(frmDGItems).Name, frmDGItems.Text},
             {GetType(frmSpecific).Name, frmSpecific.Text},
             {GetType(frmCreatePdf).Name, frmCreatePdf.Text},
-            {GetType(frmPrintPreview).Name, frmPrintPreview.Text}}
+            {GetType(frmPrintPreview).Name, frmPrintPreview.Text},
+            {GetType(frmSettings).Name, frmSettings.Text}}
 
         'The variable HasUpdatePerformed refers only the update of the application as physical update or reinstall,
         'and not on the Update method of the configured data tables in the database. Because these continues after the restart.

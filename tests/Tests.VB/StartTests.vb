@@ -56,8 +56,9 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' A sea paper as the first paper of a run, under the culture of the GUI language that Program.Main sets:
-    ''' frmMain writes its PDF (on the way to the print preview). Program.Main runs in a domain of its own, as above.
+    ''' A sea paper as the first paper of a run, made from the settings page, under the culture of the GUI language
+    ''' that Program.Main sets: frmMain opens its layout page and writes its PDF (on the way to the print preview).
+    ''' Program.Main runs in a domain of its own, as above.
     ''' </summary>
     <Fact>
     Public Sub FirstPaperOfARunIsASeaPaperWrittenAsPdf()
@@ -66,6 +67,7 @@ Public Class StartTests
             domain.DoCallBack(AddressOf RunProgramToSeaPdf)
 
             Assert.Equal("True 0", domain.GetData("pdf"))
+            Assert.Equal("frmLayout: Back to Einstellungen", domain.GetData("back"))
         Finally
             AppDomain.Unload(domain)
         End Try
@@ -88,9 +90,16 @@ Public Class StartTests
                                    Dim main As frmMain = Application.OpenForms.OfType(Of frmMain).FirstOrDefault()
                                    If main IsNot Nothing AndAlso main.Visible Then
                                        timer.Stop()
-                                       SetupShippingPaper(TELTATRA.PELSALIA.Base.Client.TransportMode.Sea)
-                                       GetType(frmMain).GetMethod("CreateShippingPaper", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
-                                       AppDomain.CurrentDomain.SetData("pdf", File.Exists(ShippingPaperFileName) & " " & messages)
+                                       Try
+                                           ' From the settings page, as Datei › Neu opens a paper there.
+                                           main.ToolStripMenuItemEditSettings.PerformClick()
+                                           SetupShippingPaper(TELTATRA.PELSALIA.Base.Client.TransportMode.Sea)
+                                           AppDomain.CurrentDomain.SetData("back", main.ActiveMdiChild.Name & ": " & main.cmdBack.Text)
+                                           GetType(frmMain).GetMethod("CreateShippingPaper", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+                                           AppDomain.CurrentDomain.SetData("pdf", File.Exists(ShippingPaperFileName) & " " & messages)
+                                       Catch exception As Exception
+                                           AppDomain.CurrentDomain.SetData("pdf", exception.ToString())
+                                       End Try
                                        main.Close()
                                    End If
                                End Sub
