@@ -175,6 +175,26 @@ namespace Tests
             }
         }
 
+        /// <summary>
+        /// The contact page's mobile number, typed and left as the user leaves a field, goes into the client's
+        /// contact person and the summary.
+        /// </summary>
+        [Fact]
+        public void SetupWizardKeepsTheMobileNumberTyped()
+        {
+            using (FormSetupWizard wizard = new FormSetupWizard(SetupMode.Installation, false, "", Client.GetNew()))
+            {
+                wizard.Show();
+                ((TabControl)wizard.Controls.Find("wizardPages", true)[0]).SelectedTab = (TabPage)wizard.Controls.Find("tabPageContactPerson", true)[0];
+                Control mobile = wizard.Controls.Find("textIOMobileNumber", true)[0];
+                mobile.Focus();
+                mobile.Text = "079 123 45 67";
+                wizard.Controls.Find("textIOFaxNumber", true)[0].Focus();
+                Assert.Equal("079 123 45 67", wizard.Client.ContactPerson.MobileNumber);
+                Assert.Contains("079 123 45 67", wizard.Controls.Find("labelContactData", true)[0].Text);
+            }
+        }
+
         [Fact]
         public void SeaPackingShowsNoFlashpointBesideItsUnit()
         {

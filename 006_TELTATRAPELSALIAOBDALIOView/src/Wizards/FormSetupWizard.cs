@@ -270,6 +270,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Wizards
             textIOEmailAddress.DataBindings.Add("Value", Client.ContactPerson, nameof(Base.Client.IPerson.EmailAddress));
             textIOPhoneNumber.DataBindings.Clear();
             textIOPhoneNumber.DataBindings.Add("Value", Client.ContactPerson, nameof(Base.Client.IPerson.PhoneNumber));
+            textIOMobileNumber.DataBindings.Clear();
+            textIOMobileNumber.DataBindings.Add("Value", Client.ContactPerson, nameof(Base.Client.Person.MobileNumber));
             textIOFaxNumber.DataBindings.Clear();
             textIOFaxNumber.DataBindings.Add("Value", Client.ContactPerson, nameof(Base.Client.IPerson.FaxNumber));
 
