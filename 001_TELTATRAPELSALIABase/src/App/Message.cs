@@ -86,10 +86,9 @@ namespace TELTATRA.PELSALIA.Base.App
         {
             Message message = Message.Get(Reference);
             // Placeholders such as {0} are filled from Arguments, e.g. "File {0} missing" with
-            // "a.pdf" becomes "File a.pdf missing". The result replaces CurrentCulture on the
+            // "a.pdf" becomes "File a.pdf missing". The result is shown without changing the
             // loaded text.
-            message.Text.CurrentCulture = String.Format(message.Text.CurrentCulture, Arguments);
-            message.Show();
+            MessageBox.Show(String.Format(message.Text.CurrentCulture, Arguments), message.Caption.CurrentCulture, MessageBoxButtons.OK, (MessageBoxIcon)message.Icon);
         }
 
         public static void ShowError(string Text)
