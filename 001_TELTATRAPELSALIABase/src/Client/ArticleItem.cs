@@ -665,7 +665,7 @@ namespace TELTATRA.PELSALIA.Base.Client
             var articleItemCopy = base.Copy();
 
             articleItemCopy.UseQuantityRule = UseQuantityRule;
-            articleItemCopy.packageStates = packageStates;
+            articleItemCopy.packageStates = new List<PackageState>(packageStates);
 
             foreach (var childArticleItem in ChildArticleItems)
                 articleItemCopy.AddArticleItem(childArticleItem.Copy());
