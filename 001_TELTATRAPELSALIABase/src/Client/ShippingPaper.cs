@@ -866,6 +866,7 @@ namespace TELTATRA.PELSALIA.Base.Client {
 
                             //Write the item data.
                             if (contentItemData.Count > 0) {
+                                int firstItemIndexOnPage = ShippingPaperItemIndex;
                                 while (ShippingPaperItemIndex < contentItemData.Count) {
                                     Margin itemMargin = ShippingPaperLayout.GetMargin(contentItemData[ShippingPaperItemIndex]);
 
@@ -890,9 +891,9 @@ namespace TELTATRA.PELSALIA.Base.Client {
 
                                         // Returning true starts a new page at this same index,
                                         // since the index only advances after a row is drawn. When
-                                        // row 0 does not fit, false is returned and no further
-                                        // page is made.
-                                        if (ShippingPaperItemIndex > 0)
+                                        // the first row on a page does not fit, false is returned
+                                        // and no further page is made.
+                                        if (ShippingPaperItemIndex > firstItemIndexOnPage)
                                             return true;
                                         else
                                             return false;
