@@ -346,8 +346,8 @@ namespace TELTATRA.PELSALIA.Base.Client
          */
         public static List<ShippingPaperListEntry> GetViewableEntries(string Filter = "")
         {
-            // Loads every air paper and filters in memory. Filter is lower-cased and then matched
-            // with case-sensitive Contains against the text concatenated as built. An empty Filter
+            // Loads every air paper and filters in memory. Filter and the concatenated text are
+            // both lower-cased before matching with Contains. An empty Filter
             // matches all entries, and a null Filter throws.
             return EntityObject<ShippingPaperAir>
                 .GetList()
@@ -361,7 +361,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                     Reference = shippingPaper.Reference,
                 })
                 .ToList()
-                .Where((shippingPaper) => shippingPaper.Filter.Contains(Filter.ToLower())).ToList();
+                .Where((shippingPaper) => shippingPaper.Filter.ToLower().Contains(Filter.ToLower())).ToList();
         }
     }
 }
