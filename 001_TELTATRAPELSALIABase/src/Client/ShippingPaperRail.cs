@@ -133,14 +133,14 @@ namespace TELTATRA.PELSALIA.Base.Client
          */
         public static List<ShippingPaperListEntry> GetViewableEntries(string Filter = "")
         {
-            // Same matching as the air list. Filter is lower-cased, and case-sensitive Contains
+            // Same matching as the air list. Filter and the entry text are lower-cased, and Contains
             // runs in memory over all rail papers.
             return EntityObject<ShippingPaperRail>
               .GetList()
               .Select((shippingPaper) => new ShippingPaperListEntry()
               {
                   ID = shippingPaper.ID,
-                  Filter = $"{shippingPaper.Name}{shippingPaper.Description}{shippingPaper.ShippingDate}{shippingPaper.Reference}",
+                  Filter = $"{shippingPaper.Name}{shippingPaper.Description}{shippingPaper.ShippingDate}{shippingPaper.Reference}".ToLower(),
                   Name = shippingPaper.Name.CurrentCulture,
                   Description = shippingPaper.Description.CurrentCulture,
                   ShippingDate = shippingPaper.ShippingDate,
