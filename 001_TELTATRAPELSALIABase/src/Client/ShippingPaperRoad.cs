@@ -385,11 +385,12 @@ namespace TELTATRA.PELSALIA.Base.Client
 		}
 
 		/// <summary>
-		/// SetMostRestrictiveTunnelRestrictionCode only raises the index, so rescanning the
-		/// remaining items cannot lower it below its current value.
+		/// SetMostRestrictiveTunnelRestrictionCode only raises the index, so it is reset before
+		/// the remaining items are rescanned.
 		/// </summary>
 		public override void OnAfterArticleItemRemoved()
 		{
+			MostRestrictiveTunnelRestrictionCodeIndex = 0;
 			foreach (ArticleItem articleItem in ArticleItems)
 				SetMostRestrictiveTunnelRestrictionCode(articleItem);
 		}
@@ -736,7 +737,7 @@ namespace TELTATRA.PELSALIA.Base.Client
 					ShippingDate = shippingPaper.ShippingDate,
 					Reference = shippingPaper.Reference
 				}).ToList()
-				.Where((ShippingPaperListEntry shippingPaper) => shippingPaper.Filter.Contains(Filter.ToLower())).ToList();
+				.Where((ShippingPaperListEntry shippingPaper) => shippingPaper.Filter.ToLower().Contains(Filter.ToLower())).ToList();
 		}
 		#endregion methods
 	}
