@@ -273,6 +273,7 @@ namespace TELTATRA.PELSALIA.Base.Client
                 // Codes are split on ';' and trimmed, so "a; b" looks up "a" and "b". Codes that
                 // Get does not resolve are left out of AdditionalLabelList. A null or empty value
                 // stores the string but resolves nothing.
+                AdditionalLabelList?.Clear();
                 if (!string.IsNullOrEmpty(value))
                 {
                     foreach (string labelCode in _mAdditionalLabels.Split(';'))
