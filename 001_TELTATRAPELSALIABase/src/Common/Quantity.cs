@@ -49,7 +49,7 @@ namespace TELTATRA.PELSALIA.Base.Common
             if (!string.IsNullOrEmpty(Expression))
             {
                 string[] valueAndUnit = Expression.Split(ValueUnitSeparator);
-                if (decimal.TryParse(valueAndUnit[0], NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, out decimal value))
+                if (valueAndUnit.Length > 1 && decimal.TryParse(valueAndUnit[0], NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, out decimal value))
                 {
                     result = new Quantity
                     {
