@@ -23,7 +23,7 @@ namespace TELTATRA.PELSALIA.Base.Common
             var tus = new List<string>();
             var timePeriods = GetList();
 
-            var cultureSpecificProperty = GetCultureSpecificProperty(null);
+            var cultureSpecificProperty = GetCultureSpecificProperty(Culture);
 
             foreach (var timePeriodUnitString in timePeriods)
             {
