@@ -120,7 +120,9 @@ namespace TELTATRA.PELSALIA.Base
 
         public void Refresh()
         {
-            instance?.Dispose();
+            var current = instance;
+            instance = null;
+            (current as IObjectContextAdapter)?.ObjectContext.Dispose();
 
             GC.Collect();
             GC.WaitForPendingFinalizers();
