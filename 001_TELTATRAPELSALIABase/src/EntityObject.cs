@@ -289,7 +289,7 @@ namespace TELTATRA.PELSALIA.Base
                         // updating the source.
                         propertyInfo.SetValue(copy, 0, null);
                     }
-                    else if (propertyInfo.GetSetMethod() != null && propertyInfo.GetValue(this, null) != null && !(propertyInfo.PropertyType is IList))
+                    else if (propertyInfo.GetSetMethod() != null && propertyInfo.GetValue(this, null) != null && !typeof(IList).IsAssignableFrom(propertyInfo.PropertyType))
                     {
                         propertyInfo.SetValue(copy, propertyInfo.GetValue(this, null), null);
                     }
