@@ -75,11 +75,15 @@ namespace TELTATRA.PELSALIA.Base.IO
 
                         if (articleItem != null)
                         {
-                            int quantity;
+                            int quantity = 0;
                             // The i-th "gb." or "stk." quantity is paired by position with the
-                            // i-th article match. Group 2 holds 1–4 digits, and a failed parse or
-                            // 0 becomes 1.
-                            int.TryParse(new Regex("(gb.|stk.)([0-9]{1,4})([^.])").Matches(pdfContent)[i].Groups[2].Value, out quantity);
+                            // i-th article match. Group 2 holds 1–4 digits, and a failed parse,
+                            // a missing quantity or 0 becomes 1.
+                            MatchCollection quantityMatches = new Regex("(gb.|stk.)([0-9]{1,4})([^.])").Matches(pdfContent);
+                            if (i < quantityMatches.Count)
+                            {
+                                int.TryParse(quantityMatches[i].Groups[2].Value, out quantity);
+                            }
                             quantity = quantity > 0 ? quantity : 1;
                             Quantity netQuantityPerArticle = articleItem.GetApplicableDangerousGoodQuantityPerArticle(TransportMode.Road);
 
@@ -187,7 +191,7 @@ namespace TELTATRA.PELSALIA.Base.IO
             }
 
             string result = pdfContent.ToString().Replace(Environment.NewLine, string.Empty).ToLowerInvariant();
-            List<string> distinctWhitespaceCombinations = new Regex(@"\s+").Matches(result).Cast<Match>().Select(match => match.Value).Distinct().ToList();
+            List<string> distinctWhitespaceCombinations = new Regex(@"\s+").Matches(result).Cast<Match>().Select(match => match.Value).Distinct().OrderByDescending(combination => combination.Length).ToList();
 
             foreach (string distinctCombination in distinctWhitespaceCombinations)
             {
@@ -427,7 +431,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                     {
                         int sumArticleItem = quantityPerArticle > 0 ? quantityPerArticle : (int)Math.Round(totalNetQuantity / totalGrossWeight);
                         Quantity netWeight = article.GetTotalQuantity(QuantityType.NetWeight, TransportMode);
-                        int maxQuantityPerOverpack = (int)Math.Floor(maxGrossWeightPerCompositePackage / netWeight.Number);
+                        int maxQuantityPerOverpack = netWeight.Number > 0 ? Math.Max(1, (int)Math.Floor(maxGrossWeightPerCompositePackage / netWeight.Number)) : Math.Max(1, sumArticleItem);
                         int currentQuantity = sumArticleItem > maxQuantityPerOverpack ? maxQuantityPerOverpack : sumArticleItem;
 
                         foreach (ArticleItem childArticleItem in article.ChildArticleItems)
@@ -443,7 +447,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                         // packages of 7, and a separate item of 17 % 7 = 3 below.
                         article.CountOfArticles = sumArticleItem <= maxQuantityPerOverpack ? 1 : sumArticleItem / maxQuantityPerOverpack;
 
-                        if ((double)sumArticleItem / maxQuantityPerOverpack > 1)
+                        if ((double)sumArticleItem / maxQuantityPerOverpack > 1 && sumArticleItem % maxQuantityPerOverpack > 0)
                         {
                             ArticleItem missingArticleItem = article.Copy();
                             foreach (ArticleItem childArticleItem in missingArticleItem.ChildArticleItems)
