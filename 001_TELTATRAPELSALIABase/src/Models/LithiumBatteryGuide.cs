@@ -290,7 +290,7 @@ namespace TELTATRA.PELSALIA.Base.Models
                         {
                             if (ShipmentModeAir == ShipmentModeAir.IB)
                                 return (ApplicableDangerousGood as DangerousGoodAir).GetNetQuantityPerPackageCargoAircraftOnly(true).ToString();
-                            else if (ShippingMethode != ShippingMethode.Separately && ShipmentModeAir == ShipmentModeAir.None)
+                            else if (ShippingMethode != ShippingMethode.Separately && ShipmentModeAir == ShipmentModeAir.II)
                                 return "5 kg";
                             else if (IsVerySmallBattery())
                                 return "2.5 kg";
@@ -312,7 +312,7 @@ namespace TELTATRA.PELSALIA.Base.Models
             {
                 // The 30 % charge limit applies only to loose batteries by air. Every other case
                 // allows full charge.
-                if (this.TransportMode == Client.TransportMode.Air && this.Condition == Condition.None)
+                if (this.TransportMode == Client.TransportMode.Air && this.Condition == Condition.None && this.ShippingMethode == ShippingMethode.Separately)
                     return 30.0f;
                 else
                     return 100.0f;
