@@ -119,7 +119,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         {
             //filter data from csv with from and to Date
             IEnumerable<DataRow> summaryList = LoadFromFile().AsEnumerable()
-                .Where(row => row.Field<DateTime>("REPORT_DATE") >= FromDate && row.Field<DateTime>("REPORT_DATE") >= ToDate);
+                .Where(row => row.Field<DateTime>("REPORT_DATE") >= FromDate && row.Field<DateTime>("REPORT_DATE") <= ToDate);
 
 
             //group data by UnNumber
