@@ -643,11 +643,12 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         
         public string GetAdditionalDescription()
         {
-            // Here the custom code is used whenever it is not null, even when it is empty.
+            // Here the custom code is used whenever it is not empty.
             System.Reflection.PropertyInfo property =
                 typeof(T).GetProperty("AdditionalDescription" +
-                new CultureInfo(ShippingPaperLayout.CustomTwoLetterLanguageCode ??
-                Configuration<AppConfiguration>.GetInstance().TwoLetterLanguageCode).EnglishName);
+                new CultureInfo(String.IsNullOrEmpty(ShippingPaperLayout.CustomTwoLetterLanguageCode) ?
+                Configuration<AppConfiguration>.GetInstance().TwoLetterLanguageCode :
+                ShippingPaperLayout.CustomTwoLetterLanguageCode).EnglishName);
 
             if (!string.IsNullOrEmpty((property != null) ? property.GetValue(this, null)?.ToString() : null))
             {
