@@ -79,7 +79,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         {
             // A layout that starts with "1" counts as class 1. This decides whether a
             // compatibility group is read.
-            get { return layout.StartsWith("1"); }
+            get { return layout != null && layout.StartsWith("1"); }
         }
 
         /// <summary>
@@ -125,7 +125,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         /// </summary>
         private string GetImageResourceName()
         {
-            string resourceName = layout.Replace(RESOURCE_NAME_INVALID_CHAR, RESOURCE_NAME_PLACEHOLDER_FOR_INVALID_CHAR);
+            string resourceName = (layout ?? string.Empty).Replace(RESOURCE_NAME_INVALID_CHAR, RESOURCE_NAME_PLACEHOLDER_FOR_INVALID_CHAR);
             if (Char.IsLetter(CompatibilityGroup))
             {
                 resourceName = resourceName.Insert(resourceName.Length - 1, RESOURCE_NAME_PLACEHOLDER_FOR_INVALID_CHAR.ToString());
@@ -139,7 +139,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         /// </summary>
         private string GetImageFilename()
         {
-            string imageFilename = layout.Replace(RESOURCE_NAME_INVALID_CHAR, FILENAME_PLACEHOLDER_FOR_INVALID_CHAR);
+            string imageFilename = (layout ?? string.Empty).Replace(RESOURCE_NAME_INVALID_CHAR, FILENAME_PLACEHOLDER_FOR_INVALID_CHAR);
             if (Char.IsLetter(CompatibilityGroup))
             {
                 imageFilename = imageFilename.Insert(imageFilename.Length - 1, FILENAME_PLACEHOLDER_FOR_INVALID_CHAR.ToString());
