@@ -174,7 +174,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 
                 // Each word becomes a lookahead group "(?=.*(word))*". For example, "lithium ion
                 // batteries" yields three groups, each searched anywhere in the source name.
-                Regex regex = new Regex(string.Join(string.Empty, pattern.Split(' ').Select(item1 => "(?=.*(" + item1 + "))*").ToArray()));
+                Regex regex = new Regex(string.Join(string.Empty, pattern.Split(' ').Select(item1 => "(?=.*(" + Regex.Escape(item1) + "))*").ToArray()));
                 // Counts the groups that captured a non-empty value. Group 0 of a zero-width match
                 // is empty, so it never counts.
                 int matchCount = regex.Match(SourceDangerousGood.ProperShippingNameEnglish.ToLowerInvariant()).Groups.OfType<System.Text.RegularExpressions.Group>().Count(item3 => !string.IsNullOrEmpty(item3.Value));
