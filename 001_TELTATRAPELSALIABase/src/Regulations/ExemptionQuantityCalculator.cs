@@ -396,7 +396,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         /// </summary>
         private void SetQuantityValue()
         {
-            if (this.SelectedItemIndex != -1 && State == ExemptionQuantityState.DifferentExemptionQuantity)
+            if (this.SelectedItemIndex != -1 && state == ExemptionQuantityState.DifferentExemptionQuantity)
             {
                 // The sum is written with the invariant culture because the colour check reads it
                 // back that way. "0.###" rounds to three decimals, so 1000.0004 shows as "1000"
