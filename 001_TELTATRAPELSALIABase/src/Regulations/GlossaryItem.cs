@@ -117,9 +117,10 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             int innerGlossaryItemPos = result.IndexOf(INNER_GLOSSARYITEM_START_CHAR);
             while (innerGlossaryItemPos >= 0)
             {
-                int innerGlossaryID = Convert.ToInt16(result.Substring(innerGlossaryItemPos+1, result.IndexOf(INNER_GLOSSARYITEM_END_CHAR) - innerGlossaryItemPos - 1));
+                string innerGlossaryRef = result.Substring(innerGlossaryItemPos+1, result.IndexOf(INNER_GLOSSARYITEM_END_CHAR) - innerGlossaryItemPos - 1);
+                int innerGlossaryID = Convert.ToInt16(innerGlossaryRef);
                 GlossaryItem innerGlossaryItem = Get(innerGlossaryID);
-                result = result.Replace(String.Format("{0}{1}{2}", INNER_GLOSSARYITEM_START_CHAR, innerGlossaryID.ToString(), INNER_GLOSSARYITEM_END_CHAR), innerGlossaryItem.Term ?? "");
+                result = result.Replace(String.Format("{0}{1}{2}", INNER_GLOSSARYITEM_START_CHAR, innerGlossaryRef, INNER_GLOSSARYITEM_END_CHAR), innerGlossaryItem.Term ?? "");
                 innerGlossaryItemPos = result.IndexOf(INNER_GLOSSARYITEM_START_CHAR);
             }
             return result;
