@@ -35,6 +35,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
             // and the result is true. The &= keeps going after a failure, so every pair is still
             // checked.
             bool isOk = true;
+            this.ConflictMessages = new List<string>();
 
             for (int i = 0; i < ArticleItemsToCheck.Count - 1; i++)
                 for (int j = i + 1; j < ArticleItemsToCheck.Count; j++)
@@ -49,6 +50,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         {
             // Checks the new item against each item in the set. An empty set gives true.
             bool isOk = true;
+            this.ConflictMessages = new List<string>();
 
             foreach (ArticleItem myArticleItemToCheck in ArticleItemsToCheck)
                 isOk &= this.Check(NewArticleItem, myArticleItemToCheck);
@@ -122,6 +124,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 // The outer and inner loops stop as soon as Result turns false, so only the
                 // messages up to the first failing label pair are collected.
                 DangerousGoodLabel labelA = labelsItemA[i];
+                int indexA = i;
                 // loop ueber item label b
                 for (int j = 0; labelsItemB.Count > 0 && (j < labelsItemB.Count) && HasLabelClass(labelA)
                                 && Result; j++)
@@ -132,7 +135,7 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                     if (HasLabelClass(labelB))
                     {
                         // Ranges zum sub label für Explosiv
-                        string kolonneLabelA = CheckSublabelExplosive(labelsItemA);
+                        string kolonneLabelA = indexA == 0 ? CheckSublabelExplosive(labelsItemA) : "";
                         // A combined 4.1 or 5.2 label followed by label "1" is used as a chart
                         // column. "5.2; 1" becomes "52_1", which gives "LTCHART_TOLABEL_52_1".
                         if (!kolonneLabelA.Equals(""))
@@ -141,11 +144,11 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                                             kolonneLabelA.Replace(".", "").Replace("; ", "_");
                             // Moves the outer index on, because the combined reference already
                             // includes the "1" label of item A.
-                            i++;
+                            i = indexA + 1;
                         }
                         // For item B the combined reference is used unchanged as the row key, for
                         // example "5.2; 1", with no dots removed.
-                        string zeileLabelB = CheckSublabelExplosive(labelsItemB);
+                        string zeileLabelB = j == 0 ? CheckSublabelExplosive(labelsItemB) : "";
                         if (!zeileLabelB.Equals(""))
                         {
                             j++;
@@ -489,10 +492,9 @@ namespace TELTATRA.PELSALIA.Base.Regulations
                 }
             }
 
-            // The list is replaced, not added to, and only when this pair produced messages. A
-            // pair without messages leaves the earlier list in place.
+            // The messages of this pair are added to the list of the current check.
             if (messages.Count > 0)
-                this.ConflictMessages = messages;
+                this.ConflictMessages.AddRange(messages);
 
             return Result;
 
