@@ -338,6 +338,11 @@ namespace TELTATRA.PELSALIA.Base.Regulations
         {
             // Name is dereferenced for every string compared. A match in any one of the three
             // languages is enough, and the first matching string is used.
+            if (Name == null)
+            {
+                return PackageType.GetNew();
+            }
+
             int? stringId = PackageTypeString.Entities.AsQueryable().Where(item => item.English == Name.English || item.French == Name.French || item.German == Name.German).FirstOrDefault()?.ID;
             return PackageType.Entities.FirstOrDefault(delegate(PackageType item)
             {
