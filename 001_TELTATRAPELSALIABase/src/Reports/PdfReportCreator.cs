@@ -301,7 +301,10 @@ namespace TELTATRA.PELSALIA.Base.Reports
             PageSize ps = PageSize.A4;
             XmlNode XmlPage = this.XmlTemplate.DocumentElement.SelectSingleNode(XML_PAGE);
 
-            Enum.TryParse(GetAttributeValue(XmlPage, XML_ATTRIBUTE_SIZE), out ps);
+            if (!Enum.TryParse(GetAttributeValue(XmlPage, XML_ATTRIBUTE_SIZE), out ps))
+            {
+                ps = PageSize.A4;
+            }
 
             return ps;
         }
