@@ -38,12 +38,12 @@ namespace TELTATRA.PELSALIA.OBDALIO.GUI
             get { return distributor; }
             set
             {
-                // Bindings are refreshed only when a different distributor is assigned.
+                // The title is refreshed only when a different distributor is assigned.
                 if (value != distributor)
                 {
                     distributor = value;
 
-                    SetDataBindings();
+                    SetWindowTitle();
                 }
             }
         }
