@@ -4,6 +4,7 @@ using System.Data;
 using System.IO;
 using System.Reflection;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Xml;
 using System.Xml.Schema;
 using System.Xml.Serialization;
@@ -64,8 +65,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.Data
                     Tablename = FileName.ToUpper().Replace(DATAFILE_TYPE_EXTERNAL, "");
 
 
-                // Table name is not empty
-                if (Tablename.Contains("."))
+                // FileName names an internal resource
+                if (Assembly.GetExecutingAssembly().GetManifestResourceInfo(FileName) != null)
                 {
                     // Keeps the part after the last dot, e.g. "CH.X.SOURCE.LOADCASES" gives
                     // "LOADCASES".
@@ -257,7 +258,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.Data
                 // loaded.
                 if (xmlString.Contains("&"))
                 {
-                    xmlString = xmlString.Replace("&", "&amp;");
+                    xmlString = Regex.Replace(xmlString, "&(?!(?:amp|lt|gt|quot|apos|#[0-9]+|#x[0-9a-fA-F]+);)", "&amp;");
                     File.WriteAllText(FileName, xmlString, Encoding.GetEncoding(IsUtf8 ? "UTF-8" : "windows-1252"));
                 }
                 xmlDocument.LoadXml(xmlString);
@@ -307,6 +308,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.Data
                 catch (Exception exception)
                 {
                     string message = exception.Message;
+                    isValid = false;
+                    validationErrorMessageList.Add(message);
                 }
                 reader.Close();
             }
