@@ -93,12 +93,12 @@ namespace TELTATRA.PELSALIA.Services.HTML
                 }
                 else if (structData.IsPropertyArray())
                 {
-                    // Array properties are cast to string[]; element i goes to the id "Name_i",
-                    // e.g. Lines[2] fills "Lines_2". A null array throws here.
-                    string[] listOfItems = (string[])property.GetValue(Object,null);
-                    for (int i = 0; i < listOfItems.Length; i++)
+                    // Array elements are written as text; element i goes to the id "Name_i",
+                    // e.g. Lines[2] fills "Lines_2". A null array writes nothing.
+                    System.Array listOfItems = property.GetValue(Object,null) as System.Array;
+                    for (int i = 0; listOfItems != null && i < listOfItems.Length; i++)
                     {
-                        AddToInnerHtml(string.Format("{0}_{1}",property.Name,i),listOfItems[i]);
+                        AddToInnerHtml(string.Format("{0}_{1}",property.Name,i),System.Convert.ToString(listOfItems.GetValue(i)));
                     }
                 }
             }
