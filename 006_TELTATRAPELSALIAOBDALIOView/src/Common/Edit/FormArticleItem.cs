@@ -388,16 +388,20 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
 		private void dataGridViewHazardPhraseList_CellDoubleClick(object sender, DataGridViewCellEventArgs e)
 		{
-			EditHazardPhrase();
+			if (dataGridViewHazardPhraseList.SelectedRows.Count > 0)
+				EditHazardPhrase();
 		}
 
 		private void EditHazardPhrase()
 		{
-			FormObjectList form = new FormObjectList(typeof(HazardPhrase), dataGridViewHazardPhraseList.SelectedRows[0].Index);
+			int hazardPhraseId = (int)dataGridViewHazardPhraseList.SelectedRows[0].Cells[0].Value;
+			FormObjectList form = new FormObjectList(typeof(HazardPhrase), hazardPhraseId);
 			form.ShowDialog();
 
-			if (form.SelectedObjectId != 0)
+			if (form.SelectedObjectId != 0 && form.SelectedObjectId != hazardPhraseId)
 			{
+				articleItemViewModel.ArticleItemModel.HazardSubstance.HazardPhrases.Remove(HazardPhrase.Get(hazardPhraseId));
+				articleItemViewModel.ArticleItemModel.HazardSubstance.HazardPhrases.Add(HazardPhrase.Get(form.SelectedObjectId));
 				SetDataGridViewHazardPhraseList();
 			}
 			form.Dispose();
@@ -468,16 +472,20 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
 		private void dataGridViewPrecautionaryPhraseList_CellDoubleClick(object sender, DataGridViewCellEventArgs e)
 		{
-			EditPrecautionaryPhrase();
+			if (dataGridViewPrecautionaryPhraseList.SelectedRows.Count > 0)
+				EditPrecautionaryPhrase();
 		}
 
 		private void EditPrecautionaryPhrase()
 		{
-			FormObjectList form = new FormObjectList(typeof(PrecautionaryPhrase), dataGridViewPrecautionaryPhraseList.SelectedRows[0].Index);
+			int precautionaryPhraseId = (int)dataGridViewPrecautionaryPhraseList.SelectedRows[0].Cells[0].Value;
+			FormObjectList form = new FormObjectList(typeof(PrecautionaryPhrase), precautionaryPhraseId);
 			form.ShowDialog();
 
-			if (form.SelectedObjectId != 0)
+			if (form.SelectedObjectId != 0 && form.SelectedObjectId != precautionaryPhraseId)
 			{
+				articleItemViewModel.ArticleItemModel.HazardSubstance.PrecautionaryPhrases.Remove(PrecautionaryPhrase.Get(precautionaryPhraseId));
+				articleItemViewModel.ArticleItemModel.HazardSubstance.PrecautionaryPhrases.Add(PrecautionaryPhrase.Get(form.SelectedObjectId));
 				SetDataGridViewPrecautionaryPhraseList();
 			}
 			form.Dispose();
@@ -608,7 +616,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 				{
 					articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms.Add(new TELTATRA.PELSALIA.Base.Client.GhsPictogram { BasicGhsPictogram = TELTATRA.PELSALIA.Base.Regulations.GhsPictogram.Get("Layout", comboBox.Text) });
 				}
-				pictureBox.Image = articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms[pictogramNumber].BasicGhsPictogram.Image;
+				pictureBox.Image = articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms[Math.Min(pictogramNumber, articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms.Count - 1)].BasicGhsPictogram.Image;
 			}
 			else
 			{
