@@ -66,7 +66,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 if( this.ValidateChildren() )
                 {
                     articleViewModel.Save();
-                    this.Dispose();
                 }
                 else
                 {
