@@ -555,6 +555,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             // The sum is stored together with the symbol of Unit.GetWeight(0), replacing the unit
             // the user chose.
             compositePackingViewModel.GrossWeightUnitSymbol = Unit.GetWeight(0).Symbol;
+            comboBoxGrossWeightUnit.SelectedItem = compositePackingViewModel.GrossWeightUnitSymbol;
             compositePackingViewModel.GrossWeightValue = grossWeight;
         }
 
@@ -623,11 +624,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
         private void FormCompositePacking_FormClosing(object sender, FormClosingEventArgs e)
         {
-            // The custom selection form is disposed on every close, whether OK or Cancel.
-            if (CustomArticleSelectionForm != null)
-            {
-                CustomArticleSelectionForm.Dispose();
-            }
             if (this.DialogResult == System.Windows.Forms.DialogResult.OK)
             {
                 // When validation fails, closing is cancelled and the dialog stays open with its
@@ -655,6 +651,11 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 compositePackingViewModel.Dispose();
                 // Cancelling reloads the article, discarding in-memory edits made in this dialog.
                 compositePackingViewModel.ArticleItem.Reload();
+            }
+            // The custom selection form is disposed on every close that is not cancelled, whether OK or Cancel.
+            if (!e.Cancel && CustomArticleSelectionForm != null)
+            {
+                CustomArticleSelectionForm.Dispose();
             }
         }
 
