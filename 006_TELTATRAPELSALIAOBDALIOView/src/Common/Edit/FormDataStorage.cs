@@ -25,7 +25,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             var builder = new System.Data.SqlClient.SqlConnectionStringBuilder(Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString);
             textIOClientDatabaseServerName.Value = builder.DataSource;
             textIOClientDatabaseName.Value = builder.InitialCatalog;
-            if (!String.IsNullOrEmpty(Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString))
+            if (String.IsNullOrEmpty(Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString))
                 checkBoxIntegratedSecurity.Checked = true;
             else
                 checkBoxIntegratedSecurity.Checked = builder.IntegratedSecurity;
@@ -70,7 +70,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                     // new value while the dialog stays open.
                     Configuration<AppConfiguration>.GetInstance().DataPath = textIODataPath.Value;
                     var connectionStringBuilder = new System.Data.SqlClient.SqlConnectionStringBuilder();
-                    if (radioButtonUseSqlServerCompact.Checked)
+                    if (radioButtonUseCustomSqlServer.Checked)
                     {
                         connectionStringBuilder.DataSource = textIOClientDatabaseServerName.Value;
                         connectionStringBuilder.InitialCatalog = textIOClientDatabaseName.Value;
@@ -85,7 +85,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                         }
                     }
 
-                    Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString = "Data Source=" + connectionStringBuilder.ConnectionString + " providerName=System.Data.SqlClient";
+                    Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString = connectionStringBuilder.ConnectionString;
                     // Creation is attempted only after the server answers; either failure blocks
                     // closing.
                     if(DataContextHandler.SqlServerIsUpAndRunning(connectionStringBuilder.ConnectionString))
