@@ -223,7 +223,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
         private void ChangeDangerousGood(Int32 DangerousGoodId)
         {
-            // 0 means none; the model's id is kept, and only the technical name field is disabled.
+            // 0 means none; the model's id is kept, and the technical name field is disabled only
+            // when no good is set.
             if (DangerousGoodId != 0)
             {
                 this.model.DangerousGoodRoadId = DangerousGoodId;
@@ -251,7 +252,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                     comboBoxNetQuantityUnit.DataBindings.Add("SelectedItem", model.NetQuantity.Unit, "Symbol", false, DataSourceUpdateMode.OnPropertyChanged);
                 }
             }
-            else
+            else if (this.model.DangerousGoodRoadId == 0)
             {
                 textIOTechnicalName.Enabled = false;
                 textIOTechnicalName.IsMandatoryField = false;
@@ -269,6 +270,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
             this.model.PackageTypeID = this.restoreModel.PackageTypeID;
             this.model.NetQuantity = this.restoreModel.NetQuantity;
             this.model.CountOfPackages = this.restoreModel.CountOfPackages;
+            this.model.DefaultCountOfPackages = this.restoreModel.DefaultCountOfPackages;
+            this.model.IsEnvironmentallyHazardous = this.restoreModel.IsEnvironmentallyHazardous;
         }
 
         #region Windows Desinger generte Code
