@@ -16,7 +16,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
         {
             if(Url != null && Url!="")
             {
-                if (!Url.StartsWith(WEBCONTENTE_PREFIX))
+                if (!Url.StartsWith(WEBCONTENTE_PREFIX) && !Url.StartsWith("https://"))
                 {
                     Url = AppDomain.CurrentDomain.BaseDirectory + Url;
                 }
