@@ -159,8 +159,9 @@ namespace TELTATRA.PELSALIA.OBDALIO.View
                     value = AppDomain.CurrentDomain.BaseDirectory;
                 }
 
-                ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).AppSettings.Settings.Add("DataPath", value);
-                ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).Save();
+                var exeConfig = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None);
+                exeConfig.AppSettings.Settings.Add("DataPath", value);
+                exeConfig.Save();
                 return value;
             }
         }
