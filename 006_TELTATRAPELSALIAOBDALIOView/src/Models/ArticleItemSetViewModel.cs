@@ -100,6 +100,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
           return;
 
         ArticleItemModel.Packaging.UseAlternativeType = !value;
+        SetPackagingUnCodes();
         // HasClosureUnCode depends on this value, so both names are raised.
         NotifyPropertyChanged("HasClosureUnCode");
         NotifyPropertyChanged("HasApprovedClosure");
