@@ -129,6 +129,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             {
                 if (UseAlternativePackagingType == value) return;
                 ArticleItem.Packaging.UseAlternativeType = value;
+                SetOuterPackagingUnCodes();
                 NotifyPropertyChanged("UseAlternativePackagingType");
             }
         }
