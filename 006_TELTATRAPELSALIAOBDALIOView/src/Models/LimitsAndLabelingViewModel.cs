@@ -268,7 +268,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         transportArticleItem.Packaging.UnCode = "4G";
         transportArticleItem.Packaging.Type.SetAll("Kiste");
 
-        transportArticleItem.AddArticleItem(ArticleItem);
+        transportArticleItem.AddArticleItem(articleItemModel);
         articleItemModel = transportArticleItem;
       }
     }
