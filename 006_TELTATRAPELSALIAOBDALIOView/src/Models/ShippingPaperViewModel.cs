@@ -591,6 +591,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
 
                 ShippingPaper.Locked = value;
                 NotifyPropertyChanged("Locked");
+                NotifyPropertyChanged("Editeable");
             }
         }
 
@@ -645,6 +646,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             bool transportModeChanged = this.ShippingPaper == null ||
                       this.ShippingPaper.GetTransportMode() != ShippingPaper.GetTransportMode();
 
+            isShippingDateUnknown = ShippingPaper.ShippingDate == DateTime.MinValue.ToShortDateString();
+
             this.ShippingPaper = ShippingPaper;
 
             SetDataBinding(transportModeChanged);
@@ -655,6 +658,9 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             ShippingPaper.PropertyChanged += OnShippingPaperPropertyChanged;
 
             NotifyPropertyChanged("IsSeaOrAirfreight");
+            NotifyPropertyChanged("HasCustomShippingDate");
+            NotifyPropertyChanged("IsShippingDateUnknown");
+            NotifyPropertyChanged("ShippingDate");
         }
 
         /// <summary>
@@ -733,6 +739,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
             // Writes the field, not the property, so the layout-change handling in the setter does
             // not run while a paper is being loaded.
             shippingPaperLayoutIndex = layoutIndex;
+            NotifyPropertyChanged("ShippingPaperLayoutIndex");
             HasSeveralShippingPapers = shippingPaperLayoutList.Count > 1;
         }
 
@@ -750,12 +757,14 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 list.AddRange(Airport.GetNames());
             }
 
-            // The lists are refilled in place, so their references stay the same and no
-            // PortsOfDeparture or PortsOfDestination change is raised.
+            // The lists are refilled in place, so their references stay the same; the
+            // PortsOfDeparture and PortsOfDestination changes are raised afterwards.
             PortsOfDeparture.Clear();
             PortsOfDeparture.AddRange(list);
             PortsOfDestination.Clear();
             PortsOfDestination.AddRange(list);
+            NotifyPropertyChanged("PortsOfDeparture");
+            NotifyPropertyChanged("PortsOfDestination");
         }
 
         /// <summary>
