@@ -302,7 +302,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools
                 // layout name become underscores and dots in the short date become dashes, so a
                 // layout "Tank Paper" gives "Tank_Paper_<date>_3.pdf". The date comes from the
                 // picker even when the shipping date is marked unknown.
-                string _OutputFile = _AnnualSubPath + @"\" + _CurrentShippingPaper.Layout.Name.CurrentCulture.Replace(" ", "_") + "_" + dateTimePickerShippingDate.Value.ToShortDateString().Replace(".", "-")  + "_{0}.pdf";
+                string _OutputFile = _AnnualSubPath + @"\" + _CurrentShippingPaper.Layout.Name.CurrentCulture.Replace(" ", "_") + "_" + dateTimePickerShippingDate.Value.ToShortDateString().Replace(".", "-").Replace("/", "-")  + "_{0}.pdf";
                 if (File.Exists(string.Format(_OutputFile, shippingPaperFileIndex)))
                 {
                     // Advance to the first index with no existing file, so earlier papers of the
