@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.Common;
+using System.Linq;
 using System.Windows.Forms;
 
 using TELTATRA.PELSALIA.OBDALIO.Data;
@@ -164,6 +165,9 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools {
 		}
 
 		private bool Merge() {
+			if (SourceDataTable == null) {
+				return false;
+			}
 			DataTable mergeDataTable = SourceDataTable.Copy();
 			foreach (KeyValuePair<string, string> item in ColumnMapping) {
 				if (!string.IsNullOrEmpty( item.Value )) {
@@ -182,11 +186,23 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Tools {
 						}
 					}
 					else {
-						// Renames the chosen file column to the target column's name, because
-						// Merge matches columns by name. File columns left unrenamed are dropped
-						// by MissingSchemaAction.Ignore.
-						mergeDataTable.Columns[ item.Value ].ColumnName = item.Key;
+						// Copies the chosen file column into a column named like the target column,
+						// because Merge matches columns by name. File columns with other names are
+						// dropped by MissingSchemaAction.Ignore.
+						DataColumn sourceColumn = SourceDataTable.Columns[ item.Value ];
+						if (!mergeDataTable.Columns.Contains( item.Key )) {
+							mergeDataTable.Columns.Add( item.Key, sourceColumn.DataType );
+						}
+						for (int r = 0; r < mergeDataTable.Rows.Count; r++) {
+							mergeDataTable.Rows[ r ][ item.Key ] = SourceDataTable.Rows[ r ][ sourceColumn ];
+						}
 					}
+				}
+			}
+			foreach (string value in ColumnMapping.Values) {
+				if (!string.IsNullOrEmpty( value ) && !value.StartsWith( "[" ) && mergeDataTable.Columns.Contains( value )
+					&& !ColumnMapping.Keys.Any( key => key.Equals( value, StringComparison.InvariantCultureIgnoreCase ) )) {
+					mergeDataTable.Columns.Remove( value );
 				}
 			}
 			int count = TargetDataTable.Rows.Count;
