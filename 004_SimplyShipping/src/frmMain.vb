@@ -744,7 +744,7 @@ Public Class frmMain
         Dim _currentCulture As Globalization.CultureInfo = Nothing
         ' Only modes ordered at or below Rail are printed in the layout's custom language. The
         ' thread cultures are restored right after saving.
-        If ShippingPaperViewModel.TransportMode <= TransportMode.Rail And Not ShippingPaperLayout.CustomTwoLetterLanguageCode Is Nothing Then
+        If ShippingPaperViewModel.TransportMode <= TransportMode.Rail And Not String.IsNullOrEmpty(ShippingPaperLayout.CustomTwoLetterLanguageCode) Then
             _currentCulture = Threading.Thread.CurrentThread.CurrentCulture
             Dim _cultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.CreateSpecificCulture(ShippingPaperLayout.CustomTwoLetterLanguageCode)
             Threading.Thread.CurrentThread.CurrentCulture = _cultureInfo
