@@ -638,7 +638,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                     compositePackingViewModel.InnerPackingListChanged -= OnInnerPackingListChanged;
                     comboBoxGrossWeightUnit.SelectedValueChanged -= comboBoxGrossWeightUnit_SelectedValueChanged;
                     compositePackingViewModel.Dispose();
-                    Dispose();
                 }
                 else
                 {

@@ -86,7 +86,6 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                 if( this.ValidateChildren() )
                 {
                     overpackViewModel.SaveChanges();
-                    this.Dispose();
                 }
                 else
                 {
