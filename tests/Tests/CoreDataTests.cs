@@ -82,6 +82,11 @@ namespace Tests
             LoadTogether forbidden = new LoadTogether { TransportMode = TransportMode.Road, ArticleItemsToCheck = { gasoline, GetArticleItem("0336") } };
             Assert.False(forbidden.Check());
             Assert.Contains("0336", Assert.Single(forbidden.ConflictMessages));
+
+            // A second check reports every pair in conflict: the fireworks with gasoline and with acetone.
+            forbidden.ArticleItemsToCheck.Add(GetArticleItem("1090"));
+            Assert.False(forbidden.Check());
+            Assert.Equal(2, forbidden.ConflictMessages.Count);
         }
 
         [Fact]

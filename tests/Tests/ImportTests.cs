@@ -138,6 +138,13 @@ namespace Tests
             answer.Tick += (sender, e) => Application.OpenForms.Cast<Form>().Where(open => open.Modal).ToList().ForEach(dialog => dialog.DialogResult = DialogResult.OK);
             answer.Start();
 
+            // Import pressed before a file is chosen adds nothing.
+            using (ImportData early = new ImportData(target))
+            {
+                early.Show();
+                early.Controls.Find("ButtonImportData", true).OfType<Button>().Single().PerformClick();
+            }
+            Assert.Equal(1, target.Rows.Count);
             using (ImportData import = new ImportData(target) { SourceDataTable = source })
             {
                 import.ColumnMapping = new Dictionary<string, string> { { "ADRESS_NAME_1", "Firma" }, { "ADRESS_ZIP", "PLZ" }, { "ADRESS_PLACE", "Ort" }, { "ADRESS_COUNTRY", "Land" }, { "ADRESS_DELETED", "[False]" } };

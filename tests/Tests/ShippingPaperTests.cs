@@ -73,7 +73,8 @@ namespace Tests
         {
             ShippingPaperRoad paper = (ShippingPaperRoad)ShippingPapers.GetNew(TransportMode.Road);
             paper.UseExemptionQuantityRule = true;
-            paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1090", 2, 20));
+            ArticleItem acetone = GetSinglePacking(TransportMode.Road, "1090", 2, 20);
+            paper.AddArticleItem(acetone);
             paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1203", 3, 10));
             paper.Reference = "Auftrag 4711";
 
@@ -88,6 +89,12 @@ namespace Tests
             Assert.Contains("Tunnelbeschränkungscode: (D/E)", text);
             Assert.DoesNotContain("Beförderung ohne Freistellung nach ADR 1.1.3.6", text);
             Assert.Contains("Referenz / Reference: Auftrag 4711", text);
+
+            // frmDGItems deletes goods: the code is that of the goods left, hypochlorite solution's (E).
+            paper.AddArticleItem(GetSinglePacking(TransportMode.Road, "1791", 2, 20));
+            paper.RemoveArticleItem(acetone);
+            paper.RemoveArticleItem(paper.ArticleItems.First(item => item.TransportationProperty.DangerousGoodRoad.UnNumber == "1203"));
+            Assert.Contains("Tunnelbeschränkungscode: (E)", Assert.Single(SaveAsPdf(paper)));
         }
 
         [Fact]
