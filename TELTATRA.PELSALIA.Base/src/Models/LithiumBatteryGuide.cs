@@ -122,13 +122,13 @@ namespace TELTATRA.PELSALIA.Base.Models
                 // for loose or equipment shipments, e.g. "309" becomes "3090" when shipped
                 // separately.
                 if (Condition == Condition.InVehicle) // Assembled with Vehicle
-                    return GetApplicableDangerousGood(Convert.ToString("3171"));
+                    return GetApplicableDangerousGood("3171");
                 else if (Condition == Condition.InCargoTransportUnit) // Assembled with Cargo Transport Unit
-                    return GetApplicableDangerousGood(Convert.ToString("3536"));
+                    return GetApplicableDangerousGood("3536");
                 else if (BatteryType == BatteryType.LithiumMetal | BatteryType == BatteryType.Hybrid)
-                    return GetApplicableDangerousGood(Convert.ToString("309"));
+                    return GetApplicableDangerousGood("309");
                 else // Lithium-Polymer
-                    return GetApplicableDangerousGood(Convert.ToString("348"));
+                    return GetApplicableDangerousGood("348");
             }
         }
 
@@ -174,13 +174,13 @@ namespace TELTATRA.PELSALIA.Base.Models
                 else if ((Condition == Condition.InVehicle && TransportMode == Client.TransportMode.Air) || (Condition == Condition.InCargoTransportUnit)) // Assembled with vehicle is shipped by air or Assembled with Cargo Transport Unit
                     return true;
                 else if (BatteryType == BatteryType.Hybrid)
-                    return LithiumContentPerBatteryInGrams > 2.0f || WattHourRatingPerBattery > 10.0f;
+                    return LithiumContentPerBatteryInGrams > LithiumContentInGramsLimitHybrid || WattHourRatingPerBattery > WattHourRatingLimitHybrid;
                 else if (BatteryType == BatteryType.LithiumMetal)
                 {
                     if (BatteryDesign == BatteryDesign.Battery)
-                        return LithiumContentPerBatteryInGrams > 2;
+                        return LithiumContentPerBatteryInGrams > LithiumContentInGramsLimitBattery;
                     else
-                        return LithiumContentPerBatteryInGrams > 1;
+                        return LithiumContentPerBatteryInGrams > LithiumContentInGramsLimitCell;
                 }
                 else // BatteryType.LithiumPolymer
                 {
@@ -209,8 +209,8 @@ namespace TELTATRA.PELSALIA.Base.Models
                     {
                         if (this.CountOfPackages == 1 &&
                             ((this.LithiumContentPerBatteryInGrams <= LithiumContentInGramsMinimalLimit && this.TotalNetWeight.Number <= 2.5m) ||
-                             (this.BatteryDesign != BatteryDesign.Battery && this.LithiumContentPerBatteryInGrams <= 1 && this.CountOfBatteries <= 8) ||
-                             (this.BatteryDesign == BatteryDesign.Battery && this.LithiumContentPerBatteryInGrams <= 2 && this.CountOfBatteries <= 4)))
+                             (this.BatteryDesign != BatteryDesign.Battery && this.LithiumContentPerBatteryInGrams <= LithiumContentInGramsLimitCell && this.CountOfBatteries <= 8) ||
+                             (this.BatteryDesign == BatteryDesign.Battery && this.LithiumContentPerBatteryInGrams <= LithiumContentInGramsLimitBattery && this.CountOfBatteries <= 4)))
                             return ShipmentModeAir.II;
                         else
                             return ShipmentModeAir.IB;
