@@ -3,6 +3,7 @@ using System.IO;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
+using System.Xml.Linq;
 using TELTATRA.PELSALIA.Base;
 using TELTATRA.PELSALIA.Base.Client;
 using TELTATRA.PELSALIA.Base.Regulations;
@@ -87,10 +88,16 @@ namespace Tests
             // The start keeps its configuration and client database under local application data.
             System.Environment.SetEnvironmentVariable("XDG_DATA_HOME", folder);
             TELTATRA.PELSALIA.OBDALIO.View.Environment.APPLICATION_DEFAULT_DATA_DIRECTORY = folder;
+            // A first start: the program's configuration file holds no data path yet; the start keeps the one it makes.
+            string configurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile;
+            XDocument configuration = XDocument.Load(configurationFile);
+            configuration.Descendants("add").Where(setting => (string)setting.Attribute("key") == "DataPath").Remove();
+            configuration.Save(configurationFile);
 
             using (FormDangerousGoodsManager form = Program.Start())
             {
                 Assert.StartsWith(folder, Configuration<AppConfiguration>.GetInstance().DataPath);
+                Assert.True(IsConfigurationExisting());
                 Assert.EndsWith("OBDALIO_CLIENT.sdf", Configuration<AppConfiguration>.GetInstance().ClientDataConnectionString);
                 Assert.Equal(Configuration<AppConfiguration>.GetInstance().OwnerClientId, form.Client.ID);
                 Assert.StartsWith("Dangerous Goods Manager - " + form.Client.Name.CurrentCulture + " ( DEMO | V ", form.Text);
