@@ -68,6 +68,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                     // Article numbers have 4–5 characters, a dot, 4 characters, a dot and 4
                     // characters, e.g. "abcd.1234.ef56".
                     MatchCollection articleMatches = new Regex("([a-z0-9]{4,5}[.][a-z0-9]{4}[.][a-z0-9]{4})").Matches(pdfContent);
+                    MatchCollection quantityMatches = new Regex("(gb.|stk.)([0-9]{1,4})([^.])").Matches(pdfContent);
 
                     for (int i = 0; i < articleMatches.Count; i++)
                     {
@@ -79,7 +80,6 @@ namespace TELTATRA.PELSALIA.Base.IO
                             // The i-th "gb." or "stk." quantity is paired by position with the
                             // i-th article match. Group 2 holds 1–4 digits, and a failed parse,
                             // a missing quantity or 0 becomes 1.
-                            MatchCollection quantityMatches = new Regex("(gb.|stk.)([0-9]{1,4})([^.])").Matches(pdfContent);
                             if (i < quantityMatches.Count)
                             {
                                 int.TryParse(quantityMatches[i].Groups[2].Value, out quantity);
