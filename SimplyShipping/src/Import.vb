@@ -44,6 +44,7 @@ Public Class Import
         End If
 
         SimplyShippingIO.SetShippingPaper(dg, AppUser, False)
+        ShippingPaperViewModel.ShippingDate = CDate(dg.ShippingDate)
         ' The last part keeps only the text after the last backslash, so "C:\a\b.pdf" gives
         ' "b.pdf"; with no backslash, LastIndexOf gives -1 and nothing is removed.
         ShippingPaperViewModel.Name = String.Format("{0}-{1} {2} [{3}]",
@@ -51,7 +52,6 @@ Public Class Import
                                          ShippingPaperViewModel.ShippingDate, FileName.Remove(0, FileName.LastIndexOf("\") + 1))
         ShippingPaperViewModel.Description = String.Format("Import {0}", DateTime.Now.ToShortDateString)
         ShippingPaperViewModel.Reference = dg.Reference
-        ShippingPaperViewModel.ShippingDate = CDate(dg.ShippingDate)
 
         'Load Position data
         ShippingPaperViewModel.SetShippingPaper(dg)
