@@ -56,31 +56,33 @@ Public Class frmAdressList
 		Dim form As New FormAddress(0)
 		If form.ShowDialog() = DialogResult.OK Then
 			SimplyShippingIO.SetAddress(form.Address, AppUser)
-			' The new entry is appended, so it shows as the last row.
+			' The new entry is appended, so it shows as the last row when it matches the search text.
 			addressEntryListUser.Add(SimplyShippingIO.GetAddressListEntry(form.Address.ID, AppUser))
-			Call SetDataGridViewItems()
+			Call SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower())
 		End If
 		' A form shown with ShowDialog is not disposed on close.
 		form.Dispose()
 	End Sub
 
 	Private Sub ButtonEditAddress_Click(sender As Object, e As EventArgs) Handles ButtonEditAddress.Click
+		Call SetSelectedAddressId()
 		Dim form As New FormAddress(SimplyShippingIO.GetAddress(SelectedAddressId, AppUser))
 		If form.ShowDialog() = DialogResult.OK Then
 			SimplyShippingIO.SetAddress(form.Address, AppUser)
 			' SelectedAddressId must be in the list, because FindIndex returns -1 otherwise.
 			addressEntryListUser(addressEntryListUser.FindIndex(Function(entry) entry.ID = SelectedAddressId)) = SimplyShippingIO.GetAddressListEntry(SelectedAddressId, AppUser)
-			Call SetDataGridViewItems()
+			Call SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower())
 		End If
 		form.Dispose()
 	End Sub
 
 	Private Sub ButtonCopyAddress_Click(sender As Object, e As EventArgs) Handles ButtonCopyAddress.Click
+		Call SetSelectedAddressId()
 		Dim form As New FormAddress(SimplyShippingIO.GetAddress(SelectedAddressId, AppUser).Copy)
 		If form.ShowDialog() = DialogResult.OK Then
 			SimplyShippingIO.SetAddress(form.Address, AppUser)
 			addressEntryListUser.Add(SimplyShippingIO.GetAddressListEntry(form.Address.ID, AppUser))
-			Call SetDataGridViewItems()
+			Call SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower())
 		End If
 		form.Dispose()
 	End Sub
@@ -95,7 +97,7 @@ Public Class frmAdressList
 		If MsgBox(FormAddressList_RequestMessage_RemoveAddress, MsgBoxStyle.Question + vbYesNo) = MsgBoxResult.Yes Then
 			SimplyShippingIO.RemoveAddress(adressToDelete, AppUser)
 			addressEntryListUser.RemoveAt(addressEntryListUser.FindIndex(Function(entry) entry.ID = adressToDelete))
-			Call SetDataGridViewItems()
+			Call SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower())
 		End If
 	End Sub
 
@@ -119,6 +121,7 @@ Public Class frmAdressList
 			If Me.HasApplyButton Then
 				Call ApplyAndClose()
 			Else
+				Call SetSelectedAddressId()
 				Call EditAddress(Me.SelectedAddressId)
 			End If
 		End If
@@ -187,7 +190,7 @@ Public Class frmAdressList
 		If form.ShowDialog = DialogResult.OK Then
 			SimplyShippingIO.SetAddress(form.Address, AppUser)
 			addressEntryListUser(addressEntryListUser.FindIndex(Function(entry) entry.ID = AddressId)) = SimplyShippingIO.GetAddressListEntry(AddressId, AppUser)
-			Call SetDataGridViewItems()
+			Call SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower())
 		End If
 		form.Dispose()
 	End Sub
