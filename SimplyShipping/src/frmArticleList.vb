@@ -58,12 +58,12 @@ Public Class frmArticleList
 	End Sub
 
 	Private Sub ButtonRemoveArticle_Click(sender As Object, e As EventArgs) Handles ButtonRemoveArticle.Click
-		If MsgBox(My.Resources.Request_RemoveItem, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+		If SelectedObjectId > 0 AndAlso MsgBox(My.Resources.Request_RemoveItem, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 			SimplyShippingIO.RemoveArticle(SelectedObjectId, Nothing)
 			' Runs before SetDataGridViewItems rebinds the grid, so SelectedObjectId still returns
 			' the row being removed.
 			articleEntryListUser.RemoveAt(articleEntryListUser.FindIndex(Function(entry As ArticleItemListEntry) entry.ID = SelectedObjectId))
-			SetDataGridViewItems()
+			SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower)
 		End If
 	End Sub
 
@@ -162,7 +162,10 @@ Public Class frmArticleList
 		'-> Wenn Neuen Artikel
 		If ArticleItemId <= 0 Then
 			Dim dlg As New FormSetArticleItemType
-			If dlg.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+			If dlg.ShowDialog <> Windows.Forms.DialogResult.OK Then
+				dlg.Dispose()
+				Exit Sub
+			End If
 
 			SelectedType = dlg.ArticleItemType
 			dlg.Dispose()
@@ -170,11 +173,13 @@ Public Class frmArticleList
 
 		'-> Dialog erstellen
 		Dim articleItemDialog As Form
+		Dim articleSelectionForm As frmArticleList = Nothing
 		' Existing articles with child articles, and new sets, open the set dialog.
 		If SelectedType <> FormSetArticleItemType.ArticleItemTypeSelection.SetArticle Then
 			' A nested list dialog lets the user pick child articles. It loads the article list
 			' again.
-			articleItemDialog = New FormArticleItemSet(currentArticle) With {.CustomArticleSelectionForm = New frmArticleList}
+			articleSelectionForm = New frmArticleList
+			articleItemDialog = New FormArticleItemSet(currentArticle) With {.CustomArticleSelectionForm = articleSelectionForm}
 		Else
 			articleItemDialog = New FormArticleItem(currentArticle, False)
 		End If
@@ -189,10 +194,11 @@ Public Class frmArticleList
 			' Replaces the entry so the grid shows the saved values. For a new article this relies
 			' on currentArticle.ID holding the stored ID after SetArticle.
 			articleEntryListUser(articleEntryListUser.FindIndex(Function(entry As ArticleItemListEntry) entry.ID = currentArticle.ID)) = SimplyShippingIO.GetArticleListEntry(currentArticle.ID, Nothing)
-			SetDataGridViewItems() 'Updating UI
+			SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower) 'Updating UI
 		End If
 		'-> Dialog beenden
-		articleItemDialog.Close()
+		articleItemDialog.Dispose()
+		If articleSelectionForm IsNot Nothing Then articleSelectionForm.Dispose()
 	End Sub
 
 	Private Sub ApplyAndClose()
