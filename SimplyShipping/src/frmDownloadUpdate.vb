@@ -9,7 +9,11 @@ Public Class frmDownloadUpdate
     End Sub
 
     Public Sub OnDownloadCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
-        DialogResult = DialogResult.OK
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            DialogResult = DialogResult.Cancel
+        Else
+            DialogResult = DialogResult.OK
+        End If
         Close()
     End Sub
 End Class
