@@ -117,6 +117,7 @@ Public Class frmLayout
             SaveDataToDatabase()
             textIOShippingPaperName.Focus()
         End If
+        openFrmShippingPaperList.Dispose()
 
     End Sub
     Public Function GetNextFormName() As String Implements IFormNavigation.GetNextFormName
@@ -133,6 +134,7 @@ Public Class frmLayout
                 ' before the paper is written.
                 item.SetEquivalentDangerousGood(ShippingPaperViewModel.TransportMode, 0)
             Next
+            IsMultimodalShipmentWithExistingItems = False
         End If
 
         SimplyShippingIO.SetShippingPaper(ShippingPaperViewModel.ShippingPaper, AppUser, True)
@@ -159,6 +161,7 @@ Public Class frmLayout
                     ShippingPaperViewModel.Consignee = SimplyShippingIO.GetAddress(form.SelectedAddressId, AppUser).FullPostAdress
             End Select
         End If
+        form.Dispose()
     End Sub
 
     Private Sub CheckBoxDeliverySale_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxDeliverySale.CheckedChanged
