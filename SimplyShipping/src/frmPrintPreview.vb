@@ -25,21 +25,24 @@ Public Class frmPrintPreview : Implements IFormNavigation
     Public Sub PrintDocument()
         Dim doc As IPdfDocument = PdfViewer.Document
         If doc IsNot Nothing AndAlso doc.PageCount > 0 Then
-            ' The shipment is added to the annual report before the print dialog opens, so it is
-            ' recorded even when the user then cancels printing.
-            AddShippingItemsToAnnualReport()
+            ' The shipment is added to the annual report once, after the document is printed.
             Dim printDoc = PdfViewer.Document.CreatePrintDocument(PdfViewer.DefaultPrintMode)
             Dim ppd As Windows.Forms.PrintDialog = New Windows.Forms.PrintDialog() With {
                 .Document = printDoc
             }
             If ppd.ShowDialog() = DialogResult.OK Then
                 ppd.Document.Print()
+                AddShippingItemsToAnnualReport()
             End If
         End If
     End Sub
 
+    Private _shipmentAddedToAnnualReport As Boolean
+
     Private Sub AddShippingItemsToAnnualReport()
+        If _shipmentAddedToAnnualReport Then Return
         If IsAddShippingItemsToAnnualReportRequired() Then
+            _shipmentAddedToAnnualReport = True
             TELTATRA.PELSALIA.Base.Regulations.AnnualReport.FilePath = PATH_FILES_USER
             TELTATRA.PELSALIA.Base.Regulations.AnnualReport.AddShipment(ShippingPaperViewModel.ShippingPaper)
         End If
