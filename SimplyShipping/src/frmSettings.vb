@@ -183,7 +183,7 @@ Public Class frmSettings
                     ' merged so that IDs from different user folders do not collide. For example,
                     ' if the last merged ID is 40, incoming IDs 1 to 5 become 41 to 45. This
                     ' relies on the last row holding the highest ID.
-                    Dim offset As Integer = CInt(workingTable.Rows(workingTable.Rows.Count - 1)("REPORT_ID"))
+                    Dim offset As Integer = If(workingTable.Rows.Count > 0, CInt(workingTable.Rows(workingTable.Rows.Count - 1)("REPORT_ID")), 0)
 
                     For i As Integer = 0 To newTable.Rows.Count - 1
                         newTable.Rows(i)("REPORT_ID") = CInt(newTable.Rows(i)("REPORT_ID")) + offset
