@@ -98,6 +98,7 @@ Public Class frmSpecific
             ' put into the picker, whose MinDate lies far above it. Past dates are replaced by
             ' now.
             DateTimePickerShippingDate.Value = Now
+            CheckBoxHasUnknownShippingDate.Checked = True
         Else
             If ShippingPaperViewModel.ShippingDate >= Now Then
                 DateTimePickerShippingDate.Value = ShippingPaperViewModel.ShippingDate
@@ -376,9 +377,9 @@ Public Class frmSpecific
         Dim FilePath = $"{PATH_FILES_USER}\{InstructionInWritingsRoad(ComboDataIOInstructionWriting.SelectedIndex).PdfFileName}"
 
         If File.Exists(FilePath) = False Then
-            Dim Stream As FileStream = File.Create(FilePath)
-            InstructionInWritingsRoad(ComboDataIOInstructionWriting.SelectedIndex).GetStream().CopyTo(Stream)
-            Stream.Close()
+            Using Stream As FileStream = File.Create(FilePath), Source = InstructionInWritingsRoad(ComboDataIOInstructionWriting.SelectedIndex).GetStream()
+                Source.CopyTo(Stream)
+            End Using
         End If
         Try
             ' Any failure to open the file ends in MSG_PUBLIC_11 instead of an exception.
@@ -534,12 +535,13 @@ Public Class frmSpecific
     ''' Returns 0 when the dialog is cancelled; callers only act on ids above 0.
     ''' </summary>
     Private Function ShowTemplateText() As Integer
-        Dim SelectTemplateTextForm As New frmTemplateTextList
+        Using SelectTemplateTextForm As New frmTemplateTextList
 
-        If SelectTemplateTextForm.ShowDialog = DialogResult.OK Then
-            Return SelectTemplateTextForm.SelectedTemplateTextId
-        Else
-            Return 0
-        End If
+            If SelectTemplateTextForm.ShowDialog = DialogResult.OK Then
+                Return SelectTemplateTextForm.SelectedTemplateTextId
+            Else
+                Return 0
+            End If
+        End Using
     End Function
 End Class
