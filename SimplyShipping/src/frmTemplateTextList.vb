@@ -54,7 +54,7 @@ Public Class frmTemplateTextList
             ' Only the saved entry is fetched and appended to the cached list instead of reloading
             ' all entries.
             Me.templateTextEntryList.Add(IO.SimplyShippingIO.GetTemplateTextListEntry(frmEditTemplateText.TemplateText.ID, AppUser))
-            Me.SetDataGridViewItems()
+            Me.SetDataGridViewItems(Me.TextDataIOFullTextFilter.ValueText.ToLower())
         End If
         ' A form shown with ShowDialog is not disposed on closing, so it is disposed here.
         frmEditTemplateText.Dispose()
@@ -71,7 +71,7 @@ Public Class frmTemplateTextList
             Me.templateTextEntryList(Me.templateTextEntryList.FindIndex(Function(entry As TemplateTextListEntry) As Boolean
                                                                             Return entry.ID = Me.SelectedTemplateTextId
                                                                         End Function)) = IO.SimplyShippingIO.GetTemplateTextListEntry(Me.SelectedTemplateTextId, AppUser)
-            Me.SetDataGridViewItems()
+            Me.SetDataGridViewItems(Me.TextDataIOFullTextFilter.ValueText.ToLower())
         End If
         frmEditTemplateText.Dispose()
 
@@ -83,7 +83,7 @@ Public Class frmTemplateTextList
             Me.templateTextEntryList.RemoveAt(Me.templateTextEntryList.FindIndex(Function(entry As TemplateTextListEntry) As Boolean
                                                                                      Return entry.ID = Me.SelectedTemplateTextId
                                                                                  End Function))
-            Me.SetDataGridViewItems()
+            Me.SetDataGridViewItems(Me.TextDataIOFullTextFilter.ValueText.ToLower())
         End If
 
     End Sub
@@ -163,7 +163,7 @@ Public Class frmTemplateTextList
             Me.templateTextEntryList(Me.templateTextEntryList.FindIndex(Function(entry As TemplateTextListEntry) As Boolean
                                                                             Return entry.ID = TemplateTextId
                                                                         End Function)) = IO.SimplyShippingIO.GetTemplateTextListEntry(TemplateTextId, AppUser)
-            Me.SetDataGridViewItems()
+            Me.SetDataGridViewItems(Me.TextDataIOFullTextFilter.ValueText.ToLower())
         End If
         frmEditTemplateText.Dispose()
 
