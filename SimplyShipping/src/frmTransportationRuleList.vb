@@ -67,7 +67,7 @@ Public Class frmTransportationRuleList
             ' This must run before the rebind, while the removed row is still selected. If the id
             ' is not in the list, FindIndex gives -1 and RemoveAt throws.
             transportationRuleListEntries.RemoveAt(transportationRuleListEntries.FindIndex(Function(entry) entry.ID = SelectedObjectId))
-            SetDataGridViewItems()
+            SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower)
         End If
     End Sub
 
@@ -159,10 +159,11 @@ Public Class frmTransportationRuleList
                 End If
 
                 transportationRuleListEntries(transportationRuleListEntries.FindIndex(Function(entry) entry.ID = TransportationRule.ID)) = SimplyShippingIO.GetTransportationRuleListEntry(TransportationRule.ID)
-                SetDataGridViewItems()
+                SetDataGridViewItems(TextBoxFullTextSearch.Text.ToLower)
             End If
 
             .Close()
+            .Dispose()
         End With
     End Sub
 #End Region
