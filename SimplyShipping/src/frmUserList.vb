@@ -13,7 +13,7 @@ Public Class frmUserList
 
     Public ReadOnly Property SelectedUserId() As Integer
         Get
-            If DataGridViewUserEntryList.SelectedRows Is Nothing Then
+            If DataGridViewUserEntryList.SelectedRows.Count = 0 Then
                 Return 0
             Else
                 ' MultiSelect is off, so at most one row is selected; the ID comes from the hidden
@@ -40,7 +40,7 @@ Public Class frmUserList
         If dialog.ShowDialog = DialogResult.OK Then
             SimplyShippingIO.SetUser(dialog.User)
             userEntryList.Add(SimplyShippingIO.GetUserListEntry(dialog.User.ID))
-            SetDataGridViewItems()
+            SetDataGridViewItems(TextDataIOFullTextSearch.ValueText.ToLower)
             SetUserOfUsers()
         End If
         dialog.Dispose()
@@ -51,7 +51,7 @@ Public Class frmUserList
         If dialog.ShowDialog = DialogResult.OK Then
             SimplyShippingIO.SetUser(dialog.User)
             userEntryList(userEntryList.FindIndex(Function(ByVal entry As UserListEntry) entry.ID = SelectedUserId)) = SimplyShippingIO.GetUserListEntry(SelectedUserId)
-            SetDataGridViewItems()
+            SetDataGridViewItems(TextDataIOFullTextSearch.ValueText.ToLower)
         End If
         dialog.Dispose()
     End Sub
@@ -64,7 +64,7 @@ Public Class frmUserList
             If MsgBox(My.Resources.FormUserList_RequestMessage_RemoveUser, vbQuestion + vbYesNo) = MsgBoxResult.Yes Then
                 SimplyShippingIO.RemoveUser(SelectedUserId)
                 userEntryList.RemoveAt(userEntryList.FindIndex(Function(ByVal entry As UserListEntry) entry.ID = SelectedUserId))
-                SetDataGridViewItems()
+                SetDataGridViewItems(TextDataIOFullTextSearch.ValueText.ToLower)
                 SetUserOfUsers()
             End If
         End If
@@ -122,7 +122,7 @@ Public Class frmUserList
         If dialog.ShowDialog = DialogResult.OK Then
             SimplyShippingIO.SetUser(dialog.User)
             userEntryList(userEntryList.FindIndex(Function(ByVal entry As UserListEntry) entry.ID = UserId)) = SimplyShippingIO.GetUserListEntry(UserId)
-            SetDataGridViewItems()
+            SetDataGridViewItems(TextDataIOFullTextSearch.ValueText.ToLower)
         End If
         dialog.Dispose()
     End Sub
