@@ -32,7 +32,7 @@ Module modPublic
         Else
             If (AppUser.Login = String.Empty) Or
                String.IsNullOrEmpty(Password) Or
-               Password <> GetPlaintextPassword(AppUser) Then
+               Not String.Equals(Password, GetPlaintextPassword(AppUser), StringComparison.Ordinal) Then
                 MsgBox(My.Resources.FormLogin_ErrorMessage_LoginOrPasswordWrong, MsgBoxStyle.Exclamation, Nothing)
                 Return False
             End If
@@ -130,7 +130,7 @@ Module modPublic
         Dim LastShippingPaperId = If(IsMultimodalShipment, 0, GetLastShippingPaperId(TransportMode))
         Dim ShippingPapersLists = SimplyShippingIO.GetShippingPaperListEntries(TransportMode, AppUser)
         Dim ShippingPaper As IShippingPaper
-        If IsMultimodalShipment Or ((LastShippingPaperId = 0) And (ShippingPapersLists.Count = 0)) Then
+        If IsMultimodalShipment Or (ShippingPapersLists.Count = 0) Then
             ' Create new ShippingPaper
             ShippingPaper = GetNewShippingPaper(TransportMode, IsMultimodalShipment)
         Else
