@@ -12,6 +12,7 @@ Module modXML
     Private oNode As XmlNode
 
     Public sXMLFileName As String = ""
+    Private sXMLFilePath As String = ""
 
 #End Region
 
@@ -144,7 +145,7 @@ Module modXML
                         Else                                                                'Wert des angegebenen Attributs der einzelnen Unterknoten
                             sTmp = oNode.ChildNodes.Item(i).Attributes.GetNamedItem(sParam).Value
                         End If
-                        If sOutput <> "" Then
+                        If sOutput <> "" AndAlso (sFilter = Nothing OrElse sFilter = "" OrElse sTmp.Contains(sFilter)) Then
                             sOutput = sOutput + sDelimiter
                         End If
                         If sFilter = Nothing Or sFilter = "" Then                           'Filter ist nicht gesetzt
@@ -176,7 +177,7 @@ Module modXML
             End If
         End If
         If Not sFileName.EndsWith(".xml") Then sFileName = sFileName & ".xml"           'Wenn gewünscht XML-Dateiendung ergänzen
-        If sXMLFileName = sFileName Then                                                'Datei ist bereits geladen
+        If sXMLFileName = sFileName AndAlso sXMLFilePath = sPath Then                   'Datei ist bereits geladen
             Return True
         Else
             If Not IO.File.Exists(sPath & "\" & sFileName) Then                         'Exit Function wenn Datei nicht vorhanden ist
@@ -187,12 +188,14 @@ Module modXML
         oXMLReader = XmlReader.Create(sPath & "\" & sFileName)
         Try
             oXMLDoc.Load(oXMLReader)                                                    'XML-Datei laden
-            oXMLReader.Close()
         Catch ex As Exception                                                           'Fehler in XML-Datei
             XML_ErrorMessage(2, sFileName)
             Return False
+        Finally
+            oXMLReader.Close()
         End Try
         sXMLFileName = sFileName                                                        'Dateiname merken
+        sXMLFilePath = sPath
         Return True
     End Function
 
