@@ -72,7 +72,7 @@ Public Class frmShippingPaperList
                 ' ID and user on every call. The "=" on User is case-insensitive under Option
                 ' Compare Text.
                 shippingPaperEntryList.RemoveAt(shippingPaperEntryList.FindIndex(Function(entry) entry.ID = SelectedShippingPaperId And entry.User = SelectedShippingPaperUser))
-                SetDataGridViewItems()
+                SetDataGridViewItems(TextDataIOFullTextSearch.ValueText)
             End If
         End If
     End Sub
