@@ -234,6 +234,7 @@ Public Class frmMain
         If _Form.ShowDialog() = DialogResult.OK Then
             SetNavigation(NavigationDirection.NextForm, frmLayout.Name)
         End If
+        _Form.Dispose()
 
     End Sub
 
