@@ -93,6 +93,8 @@ Public Class StartTests
                                        Try
                                            ' From the settings page, as Datei › Neu opens a paper there.
                                            main.ToolStripMenuItemEditSettings.PerformClick()
+                                           ' The last sea paper kept in the settings is one this user does not have (another user's).
+                                           SetLastShippingPaperId(TELTATRA.PELSALIA.Base.Client.TransportMode.Sea, 9)
                                            SetupShippingPaper(TELTATRA.PELSALIA.Base.Client.TransportMode.Sea)
                                            AppDomain.CurrentDomain.SetData("back", main.ActiveMdiChild.Name & ": " & main.cmdBack.Text)
                                            GetType(frmMain).GetMethod("CreateShippingPaper", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
@@ -166,9 +168,10 @@ Public Class StartTests
             Assert.Equal(0, messages)
 
             Assert.False(CheckLoginAndPassword("Hans", "Geheim-2"))
+            Assert.False(CheckLoginAndPassword("Hans", "geheim-1"))
             Assert.False(CheckLoginAndPassword("Hans", ""))
             Assert.False(CheckLoginAndPassword("Niemand", "welcome"))
-            Assert.Equal(3, messages)
+            Assert.Equal(4, messages)
         Finally
             timer.Stop()
             SimplyShippingIO.InstallFolderPath = installFolder
