@@ -259,6 +259,9 @@ namespace TELTATRA.PELSALIA.Base.IO
                 DataTable.TableName = tableName;
                 DataTable.PrimaryKey = new DataColumn[] { DataTable.Columns[PrimaryKeyColumnName] };
             }
+            // A table kept from an earlier load (client entities persisted) gives way to the new one.
+            if (simplyShippingDataSet.Tables.Contains(DataTable.TableName))
+                simplyShippingDataSet.Tables.Remove(DataTable.TableName);
             simplyShippingDataSet.Tables.Add(DataTable);
         }
 
