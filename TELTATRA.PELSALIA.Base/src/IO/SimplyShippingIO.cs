@@ -317,19 +317,19 @@ namespace TELTATRA.PELSALIA.Base.IO
                     // Rows are sorted newest first, so the first row left by each carrier filter
                     // is the latest paper for that carrier. Each latest SP_ID is added to an OR
                     // list. For example, Road 12 and Sea 40 give "SP_ID = 12 OR SP_ID = 40", and
-                    // that list then replaces the whole filter.
+                    // that list then replaces the whole filter. An empty list keeps no row.
                     dataView.Sort = "SP_SHIPPING_DATE DESC";
                     foreach (RegulationType regulationType in Enum.GetValues(typeof(RegulationType)))
                     {
                         // SP_CARRIER holds TransportMode names, so only RegulationType members
                         // with the same name find rows.
                         dataView.RowFilter = rowFilter + " AND SP_CARRIER = '" + regulationType.ToString("F") + "'";
-                        if (!string.IsNullOrEmpty(sqlWhereCondition))
+                        if (!string.IsNullOrEmpty(sqlWhereCondition) && dataView.ToTable().Rows.Count > 0)
                             sqlWhereCondition += " OR ";
                         if (dataView.ToTable().Rows.Count > 0)
                             sqlWhereCondition += "SP_ID = " + dataView.ToTable().Rows[0]["SP_ID"].ToString();
                     }
-                    dataView.RowFilter = sqlWhereCondition;
+                    dataView.RowFilter = string.IsNullOrEmpty(sqlWhereCondition) ? "false" : sqlWhereCondition;
                 }
                 shippingPaperDataRows = dataView.ToTable().Rows;
 
