@@ -152,7 +152,8 @@ namespace Tests
             set.ArticleNumber = "SET-1";
             set.AddArticleItem(SimplyShippingIO.GetArticle(article.ID, null));
             set.ChildArticleItems[0].CountOfArticles = 4;
-            SimplyShippingIO.SetArticle(set, null);
+            // Saved by a logged-in user, the set still goes to the shared tables.
+            SimplyShippingIO.SetArticle(set, new User { Login = "Admin" });
 
             Assert.Equal("\"1\",\"2\",\"1\",\"4\",\"False\"", Lines("files/default", "ARTICLE_SET")[1]);
 

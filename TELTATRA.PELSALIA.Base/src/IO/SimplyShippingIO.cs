@@ -910,7 +910,7 @@ namespace TELTATRA.PELSALIA.Base.IO
 
                 SetChildArticles(ArticleItem, User);
 
-                ExportCsvData(ARTICLE_TABLENAME, User?.Login ?? string.Empty);
+                ExportCsvData(ARTICLE_TABLENAME, string.Empty);
             }
         }
 
@@ -938,14 +938,14 @@ namespace TELTATRA.PELSALIA.Base.IO
                     var articleItemSetDataRow = articleItemSetDataRows.FirstOrDefault(item => item["SET_CHILD_ARTICLE_ID"].ToString() == childArticleItem.ID.ToString());
                     if (articleItemSetDataRow == null)
                     {
-                        articleItemSetDataRow = AddNewRow(ARTICLE_SET_TABLENAME, User?.Login ?? string.Empty);
+                        articleItemSetDataRow = AddNewRow(ARTICLE_SET_TABLENAME, string.Empty);
                         articleItemSetDataRow["SET_PARENT_ARTICLE_ID"] = ParentArticleItem.ID.ToString();
                         articleItemSetDataRow["SET_CHILD_ARTICLE_ID"] = childArticleItem.ID.ToString();
                         articleItemSetDataRow["SET_COUNT_OF_CHILD_ARTICLE"] = childArticleItem.CountOfArticles.ToString();
                     }
                 }
 
-                ExportCsvData(ARTICLE_SET_TABLENAME, User?.Login ?? string.Empty);
+                ExportCsvData(ARTICLE_SET_TABLENAME, string.Empty);
             }
         }
 
@@ -959,7 +959,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 if (articleItemDataRow != null)
                 {
                     articleItemDataRow["AL_DELETED"] = true.ToString();
-                    ExportCsvData(ARTICLE_TABLENAME, User?.Login ?? string.Empty);
+                    ExportCsvData(ARTICLE_TABLENAME, string.Empty);
                 }
 
                 // Child articles are removed recursively and their links flagged.
@@ -976,7 +976,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 foreach (var articleItemSetDataRow in articleItemSetDataRows.ToList())
                     articleItemSetDataRow["SET_DELETED"] = true.ToString();
 
-                ExportCsvData(ARTICLE_SET_TABLENAME, User?.Login ?? string.Empty);
+                ExportCsvData(ARTICLE_SET_TABLENAME, string.Empty);
                 // The children go after the links are written: without a user each removal reloads the tables.
                 childArticleItemIds.ForEach(childArticleItemId => RemoveArticle(childArticleItemId, User));
             }
