@@ -84,6 +84,8 @@ namespace TELTATRA.PELSALIA.Base.Common
         public void SetFromString(string Expression)
         {
             Quantity tmp = Quantity.FromString(Expression);
+            // Text that gives no quantity leaves this one as it is.
+            if (tmp == null) return;
             Number = tmp.Number;
             Unit = tmp.Unit;
         }
