@@ -1508,7 +1508,7 @@ namespace TELTATRA.PELSALIA.Base.Client
 
         public string GetSeparatedPrecautionaryPhraseNumbers()
         {
-            return HazardSubstance.GetSeparatedHazardPhraseNumbers(";");
+            return HazardSubstance.GetSeparatedPrecautionaryPhraseNumbers(";");
         }
 
         public void AddHazardPhrase(int BasicHazardPhraseID)
