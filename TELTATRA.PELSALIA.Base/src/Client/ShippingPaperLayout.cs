@@ -511,8 +511,8 @@ namespace TELTATRA.PELSALIA.Base.Client
             // means the full maximum. With MaxSize 500 x 800, "50%;100" gives 250 x 100 and ";50%"
             // gives 500 x 400. A missing attribute yields MaxSize itself.
             var size = GetAttributeValue(Element, XML_ATTRIBUTE_SIZE)?.Split(';') ??
-                       new[] {MaxSize.Width.ToString("N", CultureInfo.InvariantCulture),
-                           MaxSize.Height.ToString("N", CultureInfo.InvariantCulture)};
+                       new[] {MaxSize.Width.ToString("F", CultureInfo.InvariantCulture),
+                           MaxSize.Height.ToString("F", CultureInfo.InvariantCulture)};
             return new XSize(GetAbsolutValue(MaxSize.Width, size[0]),
                 GetAbsolutValue(MaxSize.Height, size[1]));
         }
