@@ -34,7 +34,7 @@ namespace Tests
 
         /// <summary>
         /// The article form: the quantity fields follow the dangerous good's unit and an explosive's net
-        /// explosive mass, and typed pH and flashpoint values are kept within their bounds.
+        /// explosive mass, an empty closure clears them, and typed pH and flashpoint values are kept within their bounds.
         /// </summary>
         [Fact]
         public void ArticleQuantityFieldsFollowTheDangerousGood()
@@ -56,7 +56,18 @@ namespace Tests
             article.SetDangerousGood(explosive.ID, TransportMode.Road, true);
             Assert.Equal(5m, article.NetWeightValue);
             Assert.Equal(0m, article.NetVolumeValue);
+            // An empty closure clears the quantities, and the fields bound to them are told so.
+            List<string> changed = new List<string>();
+            article.PropertyChanged += (sender, e) => changed.Add(e.PropertyName);
+            article.IsEmptyClosure = true;
+            Assert.Equal(0m, article.NetWeightValue);
+            Assert.Contains("NetWeightValue", changed);
 
+            // A comma is read as the decimal point, and the text stays as typed.
+            article.PhValue = "6,5";
+            article.LowerFlashpoint = "-20,5";
+            Assert.Equal(new[] { 6.5m, -20.5m }, new[] { cartridges.HazardSubstance.PhValue, cartridges.HazardSubstance.LowerFlashpoint });
+            Assert.Equal("6,5", article.PhValue);
             article.PhValue = "15";
             article.LowerFlashpoint = "-300";
             Assert.Equal("15", article.PhValue);

@@ -186,10 +186,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 if (string.Equals(this.phValue, value, StringComparison.Ordinal))
                     return;
 
-                this.phValue = value.Replace(',', '.');
+                this.phValue = value;
                 this.NotifyPropertyChanged("PhValue");
                 decimal number;
-                if (decimal.TryParse(value, NumberStyles.Float, CultureInfo.InvariantCulture, out number))
+                if (decimal.TryParse(value.Replace(',', '.'), NumberStyles.Float, CultureInfo.InvariantCulture, out number))
                 {
                     if (number < 0 || number > 14)
                         this.ArticleItemModel.HazardSubstance.PhValue = -1;
@@ -219,10 +219,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                 if (string.Equals(this.lowerFlashpoint, value, StringComparison.Ordinal))
                     return;
 
-                this.lowerFlashpoint = value.Replace(',', '.');
+                this.lowerFlashpoint = value;
                 this.NotifyPropertyChanged("LowerFlashpoint");
                 decimal number;
-                if (decimal.TryParse(value, NumberStyles.Float, CultureInfo.InvariantCulture, out number))
+                if (decimal.TryParse(value.Replace(',', '.'), NumberStyles.Float, CultureInfo.InvariantCulture, out number))
                 {
                     if (number <= -274)
                         this.ArticleItemModel.HazardSubstance.LowerFlashpoint = -274;
@@ -605,7 +605,8 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
         {
             get { return ArticleItemModel.Packaging.IsEmpty; }
             // Toggling the empty closure resets all quantities and recomputes which fields apply.
-            // The enabled flags have no setters of their own and are raised here.
+            // The enabled flags have no setters of their own and are raised here, as are the
+            // reset values.
             set
             {
                 if (this.IsEmptyClosure != value)
@@ -615,6 +616,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Models
                     this.SetQuantityProperties(this.ArticleItemModel.TransportationProperty.GetPrimaryTransportMode());
                     this.NotifyPropertyChanged("IsNetWeightEnabled");
                     this.NotifyPropertyChanged("IsGrossWeightEnabled");
+                    this.NotifyPropertyChanged("NetWeightValue");
+                    this.NotifyPropertyChanged("NetVolumeValue");
+                    this.NotifyPropertyChanged("GrossWeightValue");
+                    this.NotifyPropertyChanged("NetExplosiveMassValue");
                     this.NotifyPropertyChanged("IsEmptyClosure");
                 }
             }
