@@ -142,7 +142,7 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 
             if ((singlePackingViewModel.IsNetExplosiveMassEnabled == true) && (singlePackingViewModel.IsNetExplosiveMassMandatory == true) && (singlePackingViewModel.TransportMode == TransportMode.Air))
             {
-                textIONetVolumeValue.MaxValue = singlePackingViewModel.LimitPerPackageCargoAircraftOnlyValue;
+                textIONetExplosiveMassValue.MaxValue = singlePackingViewModel.LimitPerPackageCargoAircraftOnlyValue;
             }
 
             labelTransportCategoryValue.DataBindings.Add("Text", singlePackingViewModel, "TransportCategory", false, DataSourceUpdateMode.OnPropertyChanged);
