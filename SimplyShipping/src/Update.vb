@@ -1349,6 +1349,7 @@ Public Class Update
 
                         Dim IdOfOverpack As Integer = ShippingPaperItemTable.Rows.Count + 1
                         NewOverpackRow("SPI_ID") = IdOfOverpack
+                        NewOverpackRow("SPI_SHIPPING_PAPER_ID") = ShippingPaperItemTable.Rows(RowIndex)("SPI_SHIPPING_PAPER_ID")
                         NewOverpackRow("SPI_PACKAGE_STATE") = PackageState.Overpack.ToString()
                         NewOverpackRow("SPI_USE_TOTAL_QUANTITIES") = False.ToString()
                         NewOverpackRow("SPI_COUNT_OF_ARTICLES") = 1
@@ -1366,6 +1367,7 @@ Public Class Update
 
                         Dim IdOfOverpack As Integer = ShippingPaperItemTable.Rows.Count + 1
                         NewOverpackRow("SPI_ID") = IdOfOverpack
+                        NewOverpackRow("SPI_SHIPPING_PAPER_ID") = ShippingPaperItemTable.Rows(RowIndex)("SPI_SHIPPING_PAPER_ID")
                         NewOverpackRow("SPI_PACKAGE_STATE") = PackageState.Overpack.ToString()
                         NewOverpackRow("SPI_USE_TOTAL_QUANTITIES") = False.ToString()
                         NewOverpackRow("SPI_COUNT_OF_ARTICLES") = 1
@@ -1411,7 +1413,7 @@ Public Class Update
                 Dim PackageStateString As PackageState
                 If System.Enum.TryParse(ShippingPaperItemTable.Rows(RowIndex)("SPI_PACKAGE_STATE").ToString(), PackageStateString) Then
                     If PackageStateString = PackageState.Overpack Then
-                        ShippingPaperItemTable.Rows(RowIndex)("SPI_PACKAGING_IDENTIFICATION") = ShippingPaperItemTable.Rows(RowIndex)("DG_ITEM_OPTION")
+                        ShippingPaperItemTable.Rows(RowIndex)("SPI_PACKAGING_IDENTIFICATION") = GetOptionValue(ShippingPaperItemTable.Rows(RowIndex)("DG_ITEM_OPTION").ToString(), MARKED_IDENTIFICATION_EXPRESSION)
                     End If
                 End If
             Next
