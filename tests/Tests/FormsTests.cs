@@ -208,6 +208,32 @@ namespace Tests
             }
         }
 
+        /// <summary>The packing type chosen is kept as the next default only with its box checked.</summary>
+        [Fact]
+        public void PackageTypeIsKeptForNextTimeOnlyWhenAsked()
+        {
+            TELTATRA.PELSALIA.OBDALIO.View.Properties.Settings settings = TELTATRA.PELSALIA.OBDALIO.View.Properties.Settings.Default;
+            int saved = settings.AddPackingListItemSelectionDefault;
+            try
+            {
+                settings.AddPackingListItemSelectionDefault = (int)FormSetPackageType.CreatePackageSelection.NewSinglePacking;
+                foreach (bool apply in new[] { false, true })
+                    using (FormSetPackageType form = new FormSetPackageType())
+                    {
+                        form.Show();
+                        ((CheckBox)form.Controls.Find("checkBoxApplyForNextTime", true)[0]).Checked = apply;
+                        ((Button)form.Controls.Find("ButtonCompositePacking", true)[0]).PerformClick();
+                        Assert.Equal(apply ? FormSetPackageType.CreatePackageSelection.NewCompositePacking : FormSetPackageType.CreatePackageSelection.NewSinglePacking,
+                            (FormSetPackageType.CreatePackageSelection)settings.AddPackingListItemSelectionDefault);
+                    }
+            }
+            finally
+            {
+                settings.AddPackingListItemSelectionDefault = saved;
+                settings.Save();
+            }
+        }
+
         [Fact]
         public void CompositePackingTreeShowsEachEntryOnOneLine()
         {

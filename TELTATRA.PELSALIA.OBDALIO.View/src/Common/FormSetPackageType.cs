@@ -125,13 +125,13 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common
         private void FormSetPackageType_FormClosing(object sender, FormClosingEventArgs e)
         {
             // Only the choice buttons set OK, so closing the window any other way saves nothing.
-            // Every OK choice replaces the stored default, and Save runs only when something
-            // changed.
+            // An OK choice replaces the stored default while its box is checked, and Save runs
+            // only when something changed.
             if(this.DialogResult == DialogResult.OK)
             {
                 bool defaultChanged = false;
                 // save selection for next times as default
-                if (Settings.Default.AddPackingListItemSelectionDefault != (int)this.CreateSelection)
+                if (this.checkBoxApplyForNextTime.Checked && Settings.Default.AddPackingListItemSelectionDefault != (int)this.CreateSelection)
                 {
                     Settings.Default.AddPackingListItemSelectionDefault = (int)this.CreateSelection;
                     defaultChanged = true;
