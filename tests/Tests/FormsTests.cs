@@ -235,6 +235,31 @@ namespace Tests
         }
 
         [Fact]
+        public void StartupModeUncheckedInTheSettingsIsNoLongerSaved()
+        {
+            AppConfiguration configuration = Configuration<AppConfiguration>.GetInstance();
+            string[] saved = { configuration.StartupMode, configuration.UpdatePath };
+            try
+            {
+                configuration.StartupMode = "SimplyShipping";
+                configuration.UpdatePath = "http://127.0.0.1:9/";
+                using (FormAppSettings form = new FormAppSettings())
+                {
+                    form.Show();
+                    ((CheckBox)form.Controls.Find("checkBoxStartupModeSimplyShipping", true)[0]).Checked = false;
+                    ((Button)form.Controls.Find("buttonOk", true)[0]).PerformClick();
+                }
+                Assert.Equal("StartOBDALIO", configuration.StartupMode);
+            }
+            finally
+            {
+                configuration.StartupMode = saved[0];
+                configuration.UpdatePath = saved[1];
+                configuration.Save();
+            }
+        }
+
+        [Fact]
         public void CompositePackingTreeShowsEachEntryOnOneLine()
         {
             ArticleItem bottle = ArticleItem.GetNew();

@@ -86,6 +86,10 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
                     Configuration<AppConfiguration>.GetInstance().StartupMode =
                         System.Enum.GetName(typeof(Environment.ProgramStartupMode),
                             Environment.ProgramStartupMode.SimplyShipping);
+                // Unchecked, a stored SimplyShipping mode gives way to the manager's own start;
+                // another stored mode stays.
+                else if (Configuration<AppConfiguration>.GetInstance().StartupMode == System.Enum.GetName(typeof(Environment.ProgramStartupMode), Environment.ProgramStartupMode.SimplyShipping))
+                    Configuration<AppConfiguration>.GetInstance().StartupMode = nameof(Environment.ProgramStartupMode.StartOBDALIO);
                 // Items were added in list order, so each SelectedIndex points into the list that
                 // filled its combo box. The IDs are written in the same road;rail;sea;air order
                 // that loading parses.
