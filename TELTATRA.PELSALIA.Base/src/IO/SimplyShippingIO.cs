@@ -808,6 +808,10 @@ namespace TELTATRA.PELSALIA.Base.IO
                 var regulations = CoreDataContext.GetInstance().DangerousGoodsRoad.Where(item => item.UnNumber == unNumber && item.PackingGroup == packingGroup).ToList();
                 if (regulations.Count > 1 && !string.IsNullOrEmpty(articlePatternDataRow["ARTICLE_TECHNICAL_NAME_DE"].ToString()) && !regulations[0].IsTechnicalNameRequired)
                     regulations = regulations.Where(item => item.ProperShippingNameGerman == articlePatternDataRow["ARTICLE_TECHNICAL_NAME_DE"].ToString()).ToList();
+                // With no road entry left the pattern gives no article, as a number without a
+                // pattern row does.
+                if (regulations.Count == 0)
+                    return null;
 
                 var articleItemForComposition = articleItem;
                 // An inner package is used only when the weight fits the first regulation's limit
@@ -822,7 +826,6 @@ namespace TELTATRA.PELSALIA.Base.IO
                 }
 
                 articleItemForComposition.ArticleNumber = ArticleNumber.ToUpper();
-                // regulations[0] needs at least one entry left after the narrowing above.
                 articleItemForComposition.SetDangerousGoodAllTransportModes(regulations[0]);
                 articleItemForComposition.TransportationProperty.TechnicalName.German = articlePatternDataRow["ARTICLE_TECHNICAL_NAME_DE"].ToString();
                 articleItemForComposition.TransportationProperty.TechnicalName.English = articlePatternDataRow["ARTICLE_TECHNICAL_NAME_EN"].ToString();
@@ -1571,7 +1574,7 @@ namespace TELTATRA.PELSALIA.Base.IO
         {
             CheckAndImportCsvDataIfRequired(User);
 
-            return GetPerson(PersonId, User?.Login ?? string.Empty);
+            return GetPerson(PersonId);
         }
 
         private static Client.Person GetPerson(int PersonId, string UserName = "")
@@ -1609,11 +1612,11 @@ namespace TELTATRA.PELSALIA.Base.IO
                 DataRow personDataRow;
                 if (Person.ID == 0)
                 {
-                    personDataRow = AddNewRow(CONTACT_TABLENAME, User?.Login ?? string.Empty);
+                    personDataRow = AddNewRow(CONTACT_TABLENAME, string.Empty);
                     Person.ID = int.Parse(personDataRow[0].ToString());
                 }
                 else
-                    personDataRow = simplyShippingDataSet.Tables[GetTableName(CONTACT_TABLENAME, User?.Login ?? string.Empty)].Rows.Find(Person.ID.ToString());
+                    personDataRow = simplyShippingDataSet.Tables[CONTACT_TABLENAME].Rows.Find(Person.ID.ToString());
 
                 personDataRow["CONTACT_TITLE"] = Person.Title;
                 personDataRow["CONTACT_SURNAME"] = Person.Name;
@@ -1622,7 +1625,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                 personDataRow["CONTACT_EMAIL"] = Person.EmailAddress;
                 personDataRow["CONTACT_MOBILE"] = Person.MobileNumber;
 
-                ExportCsvData(CONTACT_TABLENAME, User?.Login ?? string.Empty);
+                ExportCsvData(CONTACT_TABLENAME, string.Empty);
             }
         }
 
@@ -1690,16 +1693,17 @@ namespace TELTATRA.PELSALIA.Base.IO
                 if (!string.IsNullOrEmpty(articleItemDataRow["SPI_SEGREGATION_GROUP"]?.ToString() ?? string.Empty))
                     articleItem.TransportationProperty.SegregationGroup = articleItemDataRow["SPI_SEGREGATION_GROUP"]?.ToString();
 
-                // Here SPI_ARTICLE_LIST_ID is used as a 1-based row position, so 3 reads Rows[2]
-                // of the loaded article table. Further down, the same number is looked up by
-                // primary key through Rows.Find.
+                // SPI_ARTICLE_LIST_ID holds the article's AL_ID (see SetShippingPaperItem) and is
+                // looked up by primary key: deleted articles are dropped at load, so a row
+                // position would give another article.
                 var articleListRowIndexNumber = ConvertTextToInteger(articleItemDataRow["SPI_ARTICLE_LIST_ID"]?.ToString() ?? "0");
-                if (articleListRowIndexNumber > 0 && articleListRowIndexNumber <= articleListDataTable.Rows.Count)
+                var articleListDataRow = articleListDataTable.Rows.Find(articleListRowIndexNumber.ToString());
+                if (articleListDataRow != null)
                 {
-                    articleItem.ArticleNumber = articleListDataTable.Rows[articleListRowIndexNumber - 1]["AL_ARTICLE_NUMBER"].ToString();
-                    articleItem.Name.SetFromArray(articleListDataTable.Rows[articleListRowIndexNumber - 1]["AL_NAME"].ToString().Split(LANGUAGE_STRING_DELIMITER));
-                    articleItem.Description1.SetFromArray(articleListDataTable.Rows[articleListRowIndexNumber - 1]["AL_DESCRIPTION_1"].ToString().Split(LANGUAGE_STRING_DELIMITER));
-                    articleItem.Description2.SetFromArray(articleListDataTable.Rows[articleListRowIndexNumber - 1]["AL_DESCRIPTION_2"].ToString().Split(LANGUAGE_STRING_DELIMITER));
+                    articleItem.ArticleNumber = articleListDataRow["AL_ARTICLE_NUMBER"].ToString();
+                    articleItem.Name.SetFromArray(articleListDataRow["AL_NAME"].ToString().Split(LANGUAGE_STRING_DELIMITER));
+                    articleItem.Description1.SetFromArray(articleListDataRow["AL_DESCRIPTION_1"].ToString().Split(LANGUAGE_STRING_DELIMITER));
+                    articleItem.Description2.SetFromArray(articleListDataRow["AL_DESCRIPTION_2"].ToString().Split(LANGUAGE_STRING_DELIMITER));
                 }
                 if (!string.IsNullOrEmpty(articleItemDataRow["SPI_USE_TOTAL_QUANTITIES"]?.ToString() ?? string.Empty))
                     articleItem.IsTotalQuantity = bool.Parse(articleItemDataRow["SPI_USE_TOTAL_QUANTITIES"].ToString());
@@ -1707,8 +1711,8 @@ namespace TELTATRA.PELSALIA.Base.IO
                 if ((int)packageState <= (int)PackageState.SinglePacking)
                 {
                     // try to set dangerous good first from article list if index number of the article list is > 0
-                    if (articleListRowIndexNumber > 0 && articleListRowIndexNumber <= articleListDataTable.Rows.Count)
-                        SetTransportionPropertiesFromArticle(ref articleItem, simplyShippingDataSet.Tables[ARTICLE_TABLENAME].Rows.Find(articleListRowIndexNumber));
+                    if (articleListDataRow != null)
+                        SetTransportionPropertiesFromArticle(ref articleItem, articleListDataRow);
                     // otherwise set it via the dangerous good id
                     else if (ConvertTextToInteger(articleItemDataRow["SPI_DANGEROUS_GOOD_ID"]?.ToString() ?? "0") > 0)
                     {
