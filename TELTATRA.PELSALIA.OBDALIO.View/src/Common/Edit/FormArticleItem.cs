@@ -626,6 +626,11 @@ namespace TELTATRA.PELSALIA.OBDALIO.View.Common.Edit
 					articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms.RemoveAt(pictogramNumber);
 				}
 			}
+			// The list keeps no gaps, so the slots show it in order from the first one and the
+			// slots after it stay empty.
+			SetGhsPictograms();
+			for (int i = articleItemViewModel.ArticleItemModel.HazardSubstance.GhsPictograms.Count; i < 5; i++)
+				(tableLayoutPanelClassification.Controls.Find("comboBoxGhsPictogram" + i.ToString(), false)[0] as ComboBox).SelectedIndex = 0;
 		}
 		private void buttonSelectDangerousGoodRoad_Click(object sender, EventArgs e)
 		{
