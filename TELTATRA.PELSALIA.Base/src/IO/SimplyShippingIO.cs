@@ -324,7 +324,7 @@ namespace TELTATRA.PELSALIA.Base.IO
                         // SP_CARRIER holds TransportMode names, so only RegulationType members
                         // with the same name find rows.
                         dataView.RowFilter = rowFilter + " AND SP_CARRIER = '" + regulationType.ToString("F") + "'";
-                        if (!string.IsNullOrEmpty(sqlWhereCondition) && dataView.ToTable().Rows.Count > 0)
+                        if (!string.IsNullOrEmpty(sqlWhereCondition) && dataView.Count > 0)
                             sqlWhereCondition += " OR ";
                         if (dataView.ToTable().Rows.Count > 0)
                             sqlWhereCondition += "SP_ID = " + dataView.ToTable().Rows[0]["SP_ID"].ToString();
@@ -1710,7 +1710,7 @@ namespace TELTATRA.PELSALIA.Base.IO
 
                 if ((int)packageState <= (int)PackageState.SinglePacking)
                 {
-                    // try to set dangerous good first from article list if index number of the article list is > 0
+                    // try to set dangerous good first from the article list if the item's article is found there
                     if (articleListDataRow != null)
                         SetTransportionPropertiesFromArticle(ref articleItem, articleListDataRow);
                     // otherwise set it via the dangerous good id
